@@ -1,0 +1,50 @@
+Partial Class mainFormVS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tableAllDevices As System.Windows.Forms.DataGridView
+    Friend WithEvents codeDevice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DeviceType As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents NameDevice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents numTelDevice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents comment As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ВыходToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents КопияБДToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ФайлToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ВыборТактикиToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents УправлениетепломToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents МинимальнаяВСПК2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ДачаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ДляДомаИОфисаВариант1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ДляДомаИОфисаВариант2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ОхранаОтПожараToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents НадежнаяОхранаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents НастройкаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuImagePro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents УстановкаЧасовРеальногоВремениПрибораToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents КонфигурацияToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ЧтениеToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ЗаписьКонфигурацииToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents КонтрольТемпературыToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ЖурналСобытийToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ОПрограммеToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents typeZone As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents numberZone As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents codeZone As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnExtraZone As System.Windows.Forms.Button
+    Friend WithEvents commentTableZones As System.Windows.Forms.Label
+    Friend WithEvents nameZone As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Parametr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Division As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents DataGridViewComboBoxColumn1 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents sms As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents KeysZone As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+End Class

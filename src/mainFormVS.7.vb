@@ -1,0 +1,434 @@
+Imports System.Data.OleDb
+Imports System.Drawing.Color
+Imports System.Runtime.InteropServices
+Imports System.ComponentModel
+Imports System.IO.Ports
+
+Partial Public Class mainFormVS
+    Inherits System.Windows.Forms.Form
+
+    Private Sub btnOkZone_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkZone.MouseDown
+        Dim newCode As Object
+        Dim newNumDivReset As Integer, OldCode As UInteger
+        Dim maskT(8) As Boolean
+        Dim rel As UInteger
+        Dim oldTypeZone As Integer
+
+        Dim mass_() As UInteger
+        newCode = tableAllDevices(0, tableAllDevices.CurrentRow.Index).Value
+        Dim mask() As UInteger
+        'Preparation executed query
+        Dim type_zone As String = 4
+        Dim query As String = ""
+        Dim reader As OleDbDataReader
+        'Preparation data for executed query
+        Dim inMaskRel() As UInteger = {1, 0, 10}
+        mass_ = inMaskRel
+        ' This row index, not a zone type, is the bit position used in the partition and relay
+        ' masks; for example, row 3 gives 1 << 3 = 8.
+        oldTypeZone = tableZones.CurrentRow.Index
+        ReDim mask(3)
+        Dim nmb_Up_PurSectn As Integer
+        nmb_Up_PurSectn = 4
+        Dim model As String = Trim(tableAllDevices(2, tableAllDevices.SelectedRows(0).Index).Value)
+
+
+        ' These models have two partitions, so only the first two PART masks are written back
+        ' later; all other models write four.
+        If model = "ВС-ПК2 GSM" Or model = "ВС-ПК2 GSM 2" Or model = "MIRAVIO – ДОМ  GSM – В2" Then nmb_Up_PurSectn = 2
+        If Not btnNewChgZone.Enabled Then
+            newNumDivReset = 0
+            Dim indSel As Integer = 0
+            Dim NewName As UInteger
+
+            Dim splith(0) As String
+            splith(0) = "'"
+            Dim oldNumDiv As Integer = 0
+
+            Dim sim As String = ""
+            ' A "-" in the partition column means the zone is in no partition.
+            If tableZones(5, tableZones.CurrentRow.Index).Value <> "-" Then
+                oldNumDiv = tableZones(5, tableZones.CurrentRow.Index).Value
+                ' The partition column holds a 1-based number, and row number-1 of tableDivisions
+                ' holds that partition's code. Only the first zone returned is compared, and a
+                ' partition with no zones skips the check.
+                sim = "SELECT Зоны.Т_Круглосуточно FROM Зоны WHERE Зоны.КодРаздела=" & tableDivisions(0, oldNumDiv - 1).Value
+                reader = MakeQuery(sim)
+                Dim oldFullDay, newFullDay As Boolean
+                If reader.Read Then
+                    oldFullDay = reader.GetBoolean(0)
+                    sim = "Select  Зоны.Т_Круглосуточно FROM Зоны WHERE Зоны.КодЗоны=" & tableZones(0, tableZones.CurrentRow.Index).Value
+                    reader = MakeQuery(sim)
+                    If reader.Read Then
+                        newFullDay = reader.GetBoolean(0)
+                    End If
+                    If oldFullDay <> newFullDay Then
+                        MsgBox("Внимание! В раздел включаются зоны с одинаковым значением тактики 'Круглосуточно' ! ", MsgBoxStyle.Information, "Внимание!!!")
+                        Exit Sub
+                    End If
+                End If
+            End If
+
+            ' Values are spliced into SQL text inside quotes, so an apostrophe is rejected before
+            ' anything is saved.
+            If Not CheckDateSimAndLen(tableZones(3, tableZones.CurrentRow.Index).Value, "Наименование", splith, maxLenStr) Then Exit Sub
+            If Not CheckDateSimAndLen(tableZones(7, tableZones.CurrentRow.Index).Value, "SMS", splith, 15) Then Exit Sub
+            ' The SMS text is written before the change check below, so it is saved even when
+            ' type, name and partition are unchanged.
+            sim = "update Зоны Set Зоны.SMS = '" & tableZones(7, tableZones.CurrentRow.Index).Value & "'  where Зоны.КодЗоны = " & _
+                        tableZones(0, tableZones.CurrentRow.Index).Value
+            reader = MakeQuery(sim)
+            rel = 0
+
+            indSel = tableZones.SelectedRows(0).Index
+            btnCancelZone.Enabled = False
+            btnOkZone.Enabled = False
+            btnNewChgZone.Enabled = True
+
+            type_zone = CType(tableZones(2, indSel).Value, String)
+            Dim Name As String = CType(tableZones(3, indSel).Value, String)
+            NewName = tableZones(0, indSel).Value
+            If tableZones(5, indSel).Value = "-" Then
+                newNumDivReset = 0
+            Else
+                newNumDivReset = tableZones(5, indSel).Value
+            End If
+            OldCode = ConvTypeZoneTextToDig(type_zone)
+            Dim sectn As String = Nothing
+            sectn = Trim(tableZones(6, indSel).Value)
+            If Not sectn = "-" And Not sectn = "" Then
+                Dim TZona As Object
+                TZona = tableZones(2, indSel).Value
+                ' Keys are deleted only for these three types and only when column 6 holds
+                ' something other than "-" or blank.
+                If (TZona = "Неиспользуемая") OrElse (TZona = "Пожарная") OrElse (TZona = "Технологическая") Then
+                    query = " DELETE * FROM Ключи WHERE Ключи.КодЗоны = " & NewName.ToString
+                    ExecuteQuery(query)
+                End If
+
+            End If
+
+            ' recTabZones holds the type, name and partition number taken before editing. The zone
+            ' row is updated only if one of them differs.
+            If recTabZones(0) <> type_zone Or recTabZones(1) <> Name Or CInt(recTabZones(2)) <> newNumDivReset Then
+                ' An unused zone whose name was not edited gets the default name.
+                If type_zone = "Неиспользуемая" And recTabZones(1) = Name Then
+                    Name = "Имя зоны"
+                    tableZones(3, indSel).Value = Name
+                End If
+                ' rel is the partition's code, or 0 when the zone has no partition.
+                If newNumDivReset > 0 Then rel = tableDivisions(0, newNumDivReset - 1).Value
+                UpdateZonesPrt1(NewName, OldCode, rel, Name)
+                If tableZones.Columns(4).Visible Then OutAddValuesInFieldParamtrs(indSel, tableZones.Rows(indSel).Cells(2).Value, tableZones.Rows(indSel).Cells(0).Value)
+            End If
+            tableZones.ReadOnly = True
+            EnabledOtherTableBtn(3, True)
+            ' Zone types are recalculated only for types whose text starts with "Охранная".
+            If Mid(Trim(type_zone), 1, 8) = "Охранная" Then CalcTypeZone()
+            updAftrChngDivOrZone(False, tableAllDevices.SelectedRows(0).Cells(0).Value, tableDivisions.CurrentRow.Index, indSel)
+            isExitEditRowZ = False
+            ' PART masks are recalculated only when type or partition changed; a name-only edit
+            ' leaves them alone.
+            If recTabZones(0) <> type_zone Or CInt(recTabZones(2)) <> newNumDivReset Then
+                ' mask(i) is written back to the partition in tableDivisions row i, so this
+                ' ordering must match the grid's row order.
+                sim = "Select Разделы.PART FROM Разделы WHERE Разделы.КодПрибора = " & newCode & " ORDER BY Разделы.ПорядковыйНомер;"
+                reader = MakeQuery(sim)
+                Dim i_indx_mask As Integer = 0
+                Do While reader.Read
+                    mask(i_indx_mask) = reader.GetInt32(0)
+                    i_indx_mask += 1
+                Loop
+                If CInt(recTabZones(2)) > 0 Then
+                    ' And binds tighter than Or. The old partition loses this zone's bit when the
+                    ' type changed, unless it is only "Охранная" to "Охранная - Точка доступа", or
+                    ' when the partition changed.
+                    If recTabZones(0) <> type_zone And Not (recTabZones(0) = "Охранная" And type_zone = "Охранная - Точка доступа") Or CInt(recTabZones(2)) <> newNumDivReset Then mask(CInt(recTabZones(2)) - 1) = (mask(CInt(recTabZones(2)) - 1) And maxLenStr - (1 << oldTypeZone))
+                End If
+                ' The bit is set in the new partition only when the partition actually changed.
+                If newNumDivReset > 0 And Not (CInt(recTabZones(2)) = newNumDivReset) Then mask((newNumDivReset - 1)) = (mask((newNumDivReset - 1)) Or (1 << oldTypeZone))
+                For ind As Integer = 0 To nmb_Up_PurSectn - 1
+                    sim = "update Разделы Set Разделы.PART = " & CType(mask(ind), String) & "  where Разделы.Кодраздела = " & tableDivisions(0, ind).Value
+                    reader = MakeQuery(sim)
+                Next
+            End If
+        End If ' for if_NewChgZone_Enabled
+        'Update data in tableParamTypeDev and Relay in the tableAllDevices if changed type zone
+        If recTabZones(0) <> type_zone Then
+            Dim newNumZn As Integer = CType(tableZones(0, tableZones.CurrentRow.Index).Value, Integer)
+            ' All nine tactic flags are cleared, so a zone whose type changed starts from default
+            ' tactics.
+            For ind_tkt As Integer = 0 To 8
+                maskT(ind_tkt) = False
+            Next
+            'Record takts and numdivision in table Zones
+            SetDefTaktsZone(newNumZn, maskT)
+            saveSmsReleInZone(newNumZn, "", False, False, False)
+            Dim tabRelDev() As UInteger = GetRele(CType(newCode, String))
+            ' With both options checked, all three relay masks are emptied; otherwise only this
+            ' zone's bit is removed from each.
+            If (childSetting.cbResetZoneToRele.Checked AndAlso childExtraOnDevice.doubleRele.Checked) Then
+                tabRelDev(3) = 0 : tabRelDev(4) = 0 : tabRelDev(5) = 0
+            Else
+                tabRelDev(3) = tabRelDev(3) And maxLenStr - (1 << oldTypeZone)
+                tabRelDev(4) = tabRelDev(4) And maxLenStr - (1 << oldTypeZone)
+                tabRelDev(5) = tabRelDev(5) And maxLenStr - (1 << oldTypeZone)
+            End If
+            For indRel = 0 To 2
+                ' A relay left with no zones reverts to its default type from releDefault, except
+                ' type 20, which is kept.
+                If tabRelDev(indRel + 3) = 0 And tabRelDev(indRel) <> 20 Then tabRelDev(indRel) = releDefault(indRel, 0)
+            Next
+            ' Every zone type change also clears the Double and AlternLogicRele flags of the
+            ' device.
+            query = " UPDATE Приборы SET Приборы.Double = false, Приборы.AlternLogicRele = false " & _
+                            " , Приборы.ТипРеле1 = " & tabRelDev(0) & ", Приборы.ТипРеле2 = " & tabRelDev(1) & _
+                            ", Приборы.ТипРеле3 = " & tabRelDev(2) & ", Приборы.Реле1 = " & CType(tabRelDev(3), String) & _
+                            ", Приборы.Реле2 = " & CType(tabRelDev(4), String) & ", Приборы.Реле3 = " & CType(tabRelDev(5), String) & _
+                            " WHERE Приборы.КодПРИБОРА=" & newCode
+            reader = MakeQuery(query)
+
+
+        End If
+    End Sub
+    Private Sub tableAllDevices_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles tableAllDevices.RowValidating
+        ' While the device row is being edited (change button disabled), leaving the row is
+        ' blocked as long as isExitEditRowD is set.
+        If Not btnChgDevice.Enabled Then e.Cancel = isExitEditRowD
+    End Sub
+
+    Private Sub tableTel_GrpEvents_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles tableTel_GrpEvents.RowValidating
+        If Not btnChgTelDev.Enabled Then e.Cancel = isExitEditRowT
+    End Sub
+
+    Private Sub tableDivisions_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles tableDivisions.RowValidating
+        ' Partition rows are held only while the partition panel is enabled.
+        If Not btnNewChgDivsn.Enabled And SplitVtlDivisionZones.Panel1.Enabled Then e.Cancel = isExitEditRowS
+    End Sub
+
+
+    ''' <summary>
+    ''' Returns False at the first string from sim found in text and shows which one it was.
+    ''' </summary>
+    Private Function CheckDateSimAndLen(ByVal text As String, ByVal nameField As String, ByVal sim() As String, ByVal maxLength As Integer) As Boolean
+        For ind As Integer = 0 To sim.Length - 1
+            If InStr(text, sim(ind)) <> 0 Then
+                MsgBox("ВНИМАНИЕ! В тексте поля " & nameField & " присутствует недопустимый символ (" & sim(ind) & ") !", MsgBoxStyle.Information, Nothing)
+                Return False
+            End If
+
+        Next
+
+        Return True
+    End Function
+    Private Sub btnOkDevice_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkDevice.MouseDown
+        Dim oldType As Integer = 0
+        Dim thin_cln As Object = False
+        Dim recModel_ As String = "", newModel As String
+        Dim strError As String = ""
+        Dim numTel As String = ""
+        Dim newNumDevice As String
+        Dim splith(0) As String
+        Dim subtypeDev As Integer = 0
+        ВыборТактикиToolStripMenuItem.Enabled = True
+        splith(0) = "'"
+        'Проверка имени прибора  на наличие "'"
+        If Not CheckDateSimAndLen(tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value, "Номер прибора", splith, maxLenStr) Then Exit Sub
+        ' One or two spaces would trim to an empty string, which the digit loop below accepts, so
+        ' they are rejected here.
+        If tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value = " " Or tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value = "  " Then
+            MsgBox("ВНИМАНИЕ! В тексте поля 'Номер прибора' присутствует недопустимый символ - пробел!", MsgBoxStyle.Information, "")
+            Exit Sub
+        End If
+        newNumDevice = ""
+        newNumDevice = Trim(tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value)
+        'Проверка имени прибора на наличие не числа
+        For tt = 1 To newNumDevice.Length
+            If Not (Mid(newNumDevice, tt, 1) Like "[0-9]") Then
+                MsgBox("Внимание! Поле 'Номер прибора' может содержать только цифровые значения !", MsgBoxStyle.OkOnly, "")
+
+                Exit Sub
+            End If
+        Next
+        'Проверка примечания к прибору  на наличие "'"
+        If Not CheckDateSimAndLen(tableAllDevices(5, tableAllDevices.CurrentRow.Index).Value, "Примечание", splith, maxLenStr) Then Exit Sub
+
+        Dim CellValue As String
+        'Проверка правильности номера телефона СМС
+        CellValue = tableAllDevices(4, tableAllDevices.CurrentRow.Index).Value
+        If CellValue Is Nothing Then CellValue = ""
+        Dim recNumTelSMS As String = GetOnlyDigitInStr(CellValue)
+        ' "error" is the failure result of GetOnlyDigitInStr; no further checks or saves follow
+        ' it.
+        If recNumTelSMS = "error" Then Exit Sub
+        ' The 15-digit limit is measured after separators are stripped.
+        If recNumTelSMS.Length > 15 Then
+            MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & CType(15, String) & " символов !", MsgBoxStyle.OkOnly, "")
+            Exit Sub
+        End If
+        'Define New Type device
+        newModel = tableAllDevices(2, tableAllDevices.CurrentRow.Index).Value
+
+        If isPressNew Then
+            Dim inx_ As Integer = 0, SetNewTypeDev As Integer = CreateNewDeviceTelCalls()
+            tableAllDevices.CurrentCell = tableAllDevices(3, tableAllDevices.RowCount - 1)
+            If tableTel_GrpEvents.RowCount < 1 Then thin_cln = True
+            checkAndUpdate(CType(thin_cln, Boolean))
+            isPressNew = False
+            ReSizeTable(isResize)
+            УправлениетепломToolStripMenuItem.BackColor = Color.LightGray
+            ManageHeat(False)
+            btnDelAllDevice.Enabled = True
+            ToolStripDropDownButton2.Enabled = True
+            ЗаписьПараметровToolStripMenuItem.Enabled = True
+            ToolStripButton5.Enabled = True
+        Else
+            ' The sixth character of the model name is a digit, and subtracting 48 from its code
+            ' gives its value; for example, AscW("3") = 51 gives 3. The model name must be at
+            ' least six characters long.
+            Dim numOldType As Integer = AscW(recTablDevices_(0)(5)) - 48
+            Dim numNewType As Integer = AscW(newModel(5)) - 48
+            IsChangeTypeDev(CUInt(numNewType), CUInt(numOldType))
+
+            Dim selectTypeDev As String = tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value
+            ' An empty device number is stored as "0" in both the grid and the save.
+            If selectTypeDev Is Nothing Then
+                selectTypeDev = "0"
+                tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value = "0"
+            End If
+            Dim recNumTelCall As String = tableAllDevices(5, tableAllDevices.CurrentRow.Index).Value
+
+            ' The device is written only if the model, number, SMS phone or column 5 text differs
+            ' from the snapshot taken before editing.
+            If recTablDevices_(0) <> newModel Or recTablDevices_(1) <> selectTypeDev Or recTablDevices_(2) <> CellValue Or recTablDevices_(3) <> recNumTelCall Then
+                Dim cellOldIndex As Integer = tableAllDevices(0, tableAllDevices.CurrentRow.Index).Value
+                Dim NewName_ As Integer = tableAllDevices(1, tableAllDevices.CurrentRow.Index).Value
+                'Find Modification device and Subtype 
+                oldType = ConvTypeDeviceTextToDig(newModel, subtypeDev)
+                UpdateDeviceToDB(CType(cellOldIndex, UInteger), CType(NewName_, UInteger), CType(oldType, String), selectTypeDev, CellValue, recNumTelSMS, recNumTelCall)
+            End If
+        End If  ' for if_Only_recNewModel_changed
+        btnCancelDev.Enabled = False : btnOkDevice.Enabled = False
+        btnChgDevice.Enabled = True : newDevice.Enabled = True
+        btnDelDevice.Enabled = True
+        btnExtraDevices.Enabled = True
+
+        ' Every row except the last is made read-only again.
+        For ch = 0 To tableAllDevices.Rows.Count - 2
+            tableAllDevices.Rows(ch).ReadOnly = True
+        Next
+
+        isPressNew = False
+        tableAllDevices.ReadOnly = True
+        EnabledOtherTableBtn(0, True)
+        Dim indD As Integer
+        indD = tableAllDevices.CurrentRow.Index
+        isExitEditRowD = False
+        nTDevSelect = tableAllDevices.SelectedRows(0).Index
+        ЗаписьКонфигурацииToolStripMenuItem.Enabled = True
+        ' Called again only to get subtypeDev. Temperature control is offered only for subtypes 4
+        ' to 6.
+        oldType = ConvTypeDeviceTextToDig(newModel, subtypeDev)
+        If subtypeDev > 3 And subtypeDev < 7 Then
+            КонтрольТемпературыToolStripMenuItem1.Enabled = True
+        Else
+            КонтрольТемпературыToolStripMenuItem1.Enabled = False
+        End If
+    End Sub
+    Private Sub btnCancelDev_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnCancelDev.MouseDown
+        btnOkDevice.Enabled = False : newDevice.Enabled = True : btnCancelDev.Enabled = False
+        ВыборТактикиToolStripMenuItem.Enabled = True
+        ' A stale selection index falls back to row 0 so the restore below stays inside the grid.
+        If nTDevSelect < 0 Or nTDevSelect > tableAllDevices.RowCount - 1 Then nTDevSelect = 0
+        If isPressNew Then
+            ' Cancelling a new device removes its unsaved row instead of restoring values.
+            tableAllDevices.Rows.RemoveAt(tableAllDevices.SelectedRows(0).Index)
+        Else
+            tableAllDevices(2, nTDevSelect).Value = recTablDevices_(0)
+            tableAllDevices(3, nTDevSelect).Value = recTablDevices_(1)
+            tableAllDevices(4, nTDevSelect).Value = recTablDevices_(2)
+            tableAllDevices(5, nTDevSelect).Value = recTablDevices_(3)
+        End If
+        isExitEditRowD = False
+        If tableAllDevices.RowCount > 0 Then
+            tableAllDevices.CurrentCell = tableAllDevices(tableAllDevices.CurrentCell.ColumnIndex, nTDevSelect)
+            btnChgDevice.Enabled = True : btnDelDevice.Enabled = True : EnabledOtherTableBtn(0, True)
+        End If
+        isPressNew = False : tableAllDevices.ReadOnly = True
+    End Sub
+    Private Sub btnCancelTelDev_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnCancelTelDev.MouseDown
+        panelMoveTelCall.Enabled = True
+        btnCancelTelDev.Enabled = False : btnOkTelDev.Enabled = False : btnChgTelDev.Enabled = True : btnDelTelDev.Enabled = True
+        ' Cells are restored from the recTablTelCalls snapshot taken before editing.
+        tableTel_GrpEvents(2, tableTel_GrpEvents.CurrentRow.Index).Value = recTablTelCalls.numTel
+        For ind = 0 To 7
+            tableTel_GrpEvents(indGrTelCall(ind), tableTel_GrpEvents.CurrentRow.Index).Value = recTablTelCalls.group(ind).ToString()
+        Next
+        tableTel_GrpEvents(11, tableTel_GrpEvents.CurrentRow.Index).Value = recTablTelCalls.prolongTCall
+        tableTel_GrpEvents(13, tableTel_GrpEvents.CurrentRow.Index).Value = recTablTelCalls.abonent
+        tableTel_GrpEvents(12, tableTel_GrpEvents.CurrentRow.Index).Value = recTablTelCalls.numZone
+        tableTel_GrpEvents.ReadOnly = True
+        EnabledOtherTableBtn(1, True)
+        changeStyleDGCombColmn(DataGridViewComboBoxDisplayStyle.Nothing, FlatStyle.Standard)
+        isExitEditRowT = False
+    End Sub
+    Private Sub btnOkTelDev_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkTelDev.MouseDown
+        Dim groupT(7) As Char
+        Dim prlngTCall As Boolean = False, recAbonent As String = "", recZoneTCall As String = ""
+        Dim recUpdatTComm As Boolean
+        Dim newNumTelCall As String = ""
+        Dim splith(0) As String
+        splith(0) = "'"
+        Dim strError As String = "", strNum As String = ""
+        'Проверка правильности номера телефона СОУ
+        If Not CheckDateSimAndLen(tableTel_GrpEvents(13, tableTel_GrpEvents.CurrentRow.Index).Value, "Абонент", splith, maxLenStr) Then Exit Sub
+        strNum = tableTel_GrpEvents(2, tableTel_GrpEvents.CurrentRow.Index).Value
+        newNumTelCall = GetOnlyDigitInStr(strNum)
+        If newNumTelCall = "error" Then Exit Sub
+        'Проверка правильности номера телефона
+        If Trim(strNum).Length > 0 Then
+            If newNumTelCall.Length > 15 Then
+                MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & CType(15, String) & " символов !", MsgBoxStyle.OkOnly, "")
+                Exit Sub
+            End If
+        End If
+        panelMoveTelCall.Enabled = True
+        btnCancelTelDev.Enabled = False : btnOkTelDev.Enabled = False : btnChgTelDev.Enabled = True : btnDelTelDev.Enabled = True : upRecTel.Enabled = False : downRecTel.Enabled = False
+        For ind = 0 To 7
+            groupT(ind) = tableTel_GrpEvents(indGrTelCall(ind), tableTel_GrpEvents.CurrentRow.Index).Value
+        Next
+        prlngTCall = tableTel_GrpEvents(11, tableTel_GrpEvents.CurrentRow.Index).Value
+        recAbonent = tableTel_GrpEvents(13, tableTel_GrpEvents.CurrentRow.Index).Value
+        recZoneTCall = tableTel_GrpEvents(12, tableTel_GrpEvents.CurrentRow.Index).Value
+        recUpdatTComm = False
+        For ind = 0 To 7
+            ' Any differing group character is enough to force a save.
+            If groupT(ind) <> recTablTelCalls.group(ind) Then
+                recUpdatTComm = True : Exit For
+            End If
+        Next
+
+        If Not recTablTelCalls.numTel = strNum Or Not recTablTelCalls.prolongTCall = prlngTCall Or recUpdatTComm Or Not recTablTelCalls.abonent = recAbonent Or Not recTablTelCalls.numZone = recZoneTCall Then
+            Dim numDev, rec4 As Integer
+            numDev = tableTel_GrpEvents(0, tableTel_GrpEvents.CurrentRow.Index).Value
+            rec4 = tableTel_GrpEvents(1, tableTel_GrpEvents.CurrentRow.Index).Value
+            UpdateTelCallsToDB(numDev, rec4, strNum, newNumTelCall, groupT, prlngTCall, recAbonent, recZoneTCall)
+        End If
+        tableTel_GrpEvents.ReadOnly = True
+        EnabledOtherTableBtn(1, True)
+        changeStyleDGCombColmn(DataGridViewComboBoxDisplayStyle.Nothing, FlatStyle.Standard)
+        isExitEditRowT = False
+    End Sub
+    Private Sub btnCancelDivsn_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnCancelDivsn.MouseDown
+        btnCancelDivsn.Enabled = False : btnOkDivsn.Enabled = False
+        btnNewChgDivsn.Enabled = True : btnDelDivsn.Enabled = True
+
+        tableDivisions(1, tableDivisions.CurrentRow.Index).Value = recTablDivis(0)
+        tableDivisions(2, tableDivisions.CurrentRow.Index).Value = recTablDivis(1)
+        tableDivisions(3, tableDivisions.CurrentRow.Index).Value = recTablDivis(2)
+        tableDivisions(4, tableDivisions.CurrentRow.Index).Value = recTablDivis(3)
+        tableDivisions.ReadOnly = True
+        EnabledOtherTableBtn(2, True)
+        isExitEditRowS = False
+    End Sub
+End Class

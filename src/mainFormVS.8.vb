@@ -1,0 +1,514 @@
+Imports System.IO
+Partial Public Class mainFormVS
+
+#Region "Вызов средств конфигурирования прибора ver5"
+    '============================================================================
+    ' Процедура: WriteConfigDToFile 
+    '  Назначение: Формирование конфиг. файла из данных считанных из БД (записи и сохранение в файл)
+    ' Входные параметры: массив кодов зон и код прибора
+    ' Выходные параметры: ф-ция возвращает состояние выполнения ф-ции:
+    ' код=111-при выходе из процедуры по нажатию кнопки отмена, 0 - в иных случаях
+    '============================================================================
+    Private Function WriteConfigDToFile(ByVal ArrCodeZone() As UInt32, ByVal codeDevice As UInt32) As Integer
+        ' Builds the panel configuration text from configDateDevice, which the caller must fill
+        ' first. Sections are written in a fixed order: GSM, thermo and Z zones (new panels only),
+        ' PK, keys, zone names.
+        Dim namePathToFileConfD As String = "" ' путь к файлу конфигурации
+        Dim answerUser As Integer
+        Dim sw As StreamWriter
+        Dim i As Integer
+        Dim j As Integer
+        Dim tStr As String
+        namePathToFileConfD = ""
+        '---------присваиваем путь по умолчанию
+        'если прибор подключен (на всякий случай проверка без доп. необходимости)
+        tStr = getPathToDeviceVSPKGSM()
+        If (tStr <> "") Then
+            SaveFileDialog1.InitialDirectory = tStr & "CFG" 'прибор подключен 
+        Else
+            'прибор не обнаружен
+            'инструкция по сохранению файла на диск
+            answerUser = MsgBox(" Не обнаружено подключение прибора MIRAVIO – ДОМ  GSM ! Продолжить?",
+                    MsgBoxStyle.YesNo, "")
+            If (answerUser = MsgBoxResult.No) Then
+                ' 111 means the user cancelled. The caller treats any value other than 0 as
+                ' nothing written.
+                Return 111
+            End If
+            SaveFileDialog1.InitialDirectory = pathToHelpS 'прибор не подключен
+        End If
+        'all for all:
+        SaveFileDialog1.FileName = "\LOAD.TXT"
+        SaveFileDialog1.Filter = _
+             "txt-файлы (*.txt)|*.txt|" & "Все файлы (*.*)|*.*"
+        ' Index 2 selects "all files" as the initial filter.
+        SaveFileDialog1.FilterIndex = 2
+        'для нового прибора (>3 < 7)
+        namePathToFileConfD = SaveFileDialog1.InitialDirectory & SaveFileDialog1.FileName ' путь к файлу
+        ' Panel types 4 to 6 need a CFG folder on the panel. LOAD.TXT is created there, and an
+        ' existing file is emptied, before any writing.
+        If (numOrderTypeDevice > 3) And (numOrderTypeDevice < 7) Then
+            'Проверяем на наличие директории
+            If (Directory.Exists(SaveFileDialog1.InitialDirectory)) = False Then
+                MsgBox(" Внимание! Сбой, у прибора отсутствует в корневой директории каталог 'CFG\' !")
+                Return 111
+            End If
+            If File.Exists(namePathToFileConfD) = False Then
+                File.Create(namePathToFileConfD).Dispose()
+            Else 'сохраняем текущее название на диске и перезаписываем файл
+                File.Create(namePathToFileConfD).Dispose()
+            End If
+        Else
+            ' For other types an existing file is left as is here; the writer below overwrites it.
+            If File.Exists(namePathToFileConfD) = False Then
+                File.Create(namePathToFileConfD).Dispose()
+            End If
+        End If
+
+        'если не помню какой режим Help-подключен-не подключен прибор 
+        'устанавливаем путь к файлу прибора 
+        If (numOrderTypeDevice > 3) And (numOrderTypeDevice < 7) Then
+            ' For types 4 to 6 with a panel found, the file goes straight to CFG\LOAD.TXT without
+            ' asking. The dialog is shown only when no panel was found.
+            SaveFileDialog1.FileName = SaveFileDialog1.InitialDirectory & SaveFileDialog1.FileName
+            If (tStr = "") Then
+                If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then
+                    Return 111
+                End If
+            End If
+        Else
+            ' Other panel types always let the user choose where to save.
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then
+                Return 111
+            End If
+        End If
+        'open file for write, if not exist create 
+        sw = New StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.GetEncoding(1251))
+        '-----запись секции GSM прибора
+        sw.WriteLine("**** Конфигурация GSM модуля ****")
+        sw.WriteLine("* TYPE=" & configDateDevice.sectionGSM.headGSM.type)
+        sw.WriteLine("* SUBTYPE=" & configDateDevice.sectionGSM.headGSM.subType)
+        sw.WriteLine("* SVER=" & configDateDevice.sectionGSM.headGSM.sver)
+        sw.WriteLine("* SREV=" & configDateDevice.sectionGSM.headGSM.srev)
+        sw.WriteLine("* HVER=" & configDateDevice.sectionGSM.headGSM.hver)
+        sw.WriteLine("* HREV=" & configDateDevice.sectionGSM.headGSM.hrev)
+        sw.WriteLine("* MOD_ID=" & configDateDevice.sectionGSM.headGSM.mod_id)
+        sw.WriteLine("PROG_ID=" & configDateDevice.sectionGSM.PROG_ID)
+        sw.Write("PRIBOR=")
+        ' PRIBOR is padded to two digits, so 7 is written as "07" and 12 as "12".
+        If (configDateDevice.sectionGSM.PRIBOR < 10) Then
+            sw.WriteLine("0" & configDateDevice.sectionGSM.PRIBOR)
+        Else
+            sw.WriteLine(configDateDevice.sectionGSM.PRIBOR)
+        End If
+        sw.WriteLine("PAROL=" & configDateDevice.sectionGSM.PAROL)
+        sw.WriteLine("UPRAV=" & configDateDevice.sectionGSM.UPRAV)
+        sw.WriteLine("POVTOR=" & configDateDevice.sectionGSM.POVTOR)
+        sw.WriteLine("USSD=" & configDateDevice.sectionGSM.USSD)
+
+        For i = 0 To 9
+            sw.Write("T" + i.ToString + "=")
+            ' An entry whose first field is "*" is written as "T<n>=*". Otherwise field 0 is
+            ' written, then fields 1-8 each prefixed with their index digit, then field 9 bare:
+            ' T3=<f0>,1<f1>,...,8<f8>,<f9>.
+            If configDateDevice.sectionGSM.TEL(i, 0) <> "*" Then
+                sw.Write(configDateDevice.sectionGSM.TEL(i, 0) + ",")
+                For j = 1 To 8
+                    sw.Write(j.ToString + configDateDevice.sectionGSM.TEL(i, j) + ",")
+                Next
+                sw.Write(configDateDevice.sectionGSM.TEL(i, 9))
+            Else
+                sw.Write("*")
+            End If
+            sw.WriteLine()
+        Next
+        sw.WriteLine("PULT_POVTOR=" & configDateDevice.sectionGSM.PULT_POVTOR)
+        '--------конец записи секции GSM
+
+        '---------запись секции ПК
+        'проверка на новый прибор (код подтипа > 100)
+        If (configDateDevice.sectionPK.headPK.SUBTYPE > 100) Then
+            Dim tOn(3) As Boolean
+            tOn(0) = False
+            tOn(1) = False
+            tOn(2) = False
+            tOn(3) = False
+            ' The returned array replaces the defaults above and must hold at least four flags,
+            ' one per thermo zone.
+            tOn = ReadEnabledThermoSensor(codeDevice) 'считываем включенные зоны
+            '-----Пишем секцию термодатчиков Un----
+            ' Первая зона термодатчика  
+            If (tOn(0)) Then
+                sw.Write("U1=" & configDateDevice.sectionGSM.u1.thermMin)
+                sw.WriteLine("," & configDateDevice.sectionGSM.u1.thermMax)
+            Else
+                sw.WriteLine("U1=")
+            End If
+            ' Вторая зона термодатчика
+            If (tOn(1)) Then
+                sw.Write("U2=" & configDateDevice.sectionGSM.u2.thermMin)
+                sw.WriteLine("," & configDateDevice.sectionGSM.u2.thermMax)
+            Else
+                sw.WriteLine("U2=")
+            End If
+            ' Третья зона термодатчика
+            If (tOn(2)) Then
+                sw.Write("U3=" & configDateDevice.sectionGSM.u3.thermMin)
+                sw.WriteLine("," & configDateDevice.sectionGSM.u3.thermMax)
+            Else
+                sw.WriteLine("U3=")
+            End If
+            ' Четвёртая зона термодатчика
+            If (tOn(3)) Then
+                ' U4 differs from U1-U3. It carries the sensor number, a stabilisation value and a
+                ' direction flag (1 when isIncrease) instead of a min/max pair.
+                sw.Write("U4=" & configDateDevice.sectionGSM.u4.numSens)
+                sw.Write("," & configDateDevice.sectionGSM.u4.thermoStabil)
+                If configDateDevice.sectionGSM.u4.isIncrease Then
+                    sw.WriteLine(",1")
+                Else
+                    sw.WriteLine(",0")
+                End If
+            Else
+                sw.WriteLine("U4=")
+            End If
+
+            'пишем секцию ТМ Z0-Z9 изменяем Z0... на !opis!
+            For i = 0 To 9
+                ' A zone marked "-" (spaces ignored) is written with an empty value, "Z<n>=".
+                If (Trim(configDateDevice.sectionGSM.z0_9(i)) = "-") Then
+                    sw.WriteLine("Z" & i & "=")
+                Else
+                    sw.WriteLine("Z" & i & "=" & configDateDevice.sectionGSM.z0_9(i))
+                End If
+            Next 
+        End If
+
+        sw.WriteLine("**** Конфигурация приемно-контрольного прибора ****")
+        sw.WriteLine("* TYPE=" & configDateDevice.sectionPK.headPK.TYPE)
+
+        'проверка на новый прибор (код подтипа > 100)
+        If (configDateDevice.sectionPK.headPK.SUBTYPE > 100) Then
+            ' A SUBTYPE above 100 marks a new panel. The file gets the value minus 100, so a
+            ' stored 104 is written as 4. The same test adds the U1-U4 and Z0-Z9 sections above
+            ' and LIVE below.
+            sw.WriteLine("* SUBTYPE=" & (configDateDevice.sectionPK.headPK.SUBTYPE - 100))
+        Else
+            sw.WriteLine("* SUBTYPE=" & configDateDevice.sectionPK.headPK.SUBTYPE)
+        End If
+        sw.WriteLine("* SVER=" & configDateDevice.sectionPK.headPK.SVER)
+        sw.WriteLine("* SREV=" & configDateDevice.sectionPK.headPK.SREV)
+        sw.WriteLine("* HVER=" & configDateDevice.sectionPK.headPK.HVER)
+        sw.WriteLine("* HREV=" & configDateDevice.sectionPK.headPK.HREV)
+        sw.WriteLine("* MOD_ID=" & configDateDevice.sectionPK.headPK.MOD_ID)
+        '-------------пишем секцию ПК
+        sw.Write("TYPES=")
+        ' здесь нужен массив зон с кодами прибора hh из бд (пока перед записью обнуляю его)
+        '8-ми байтовый массив в 10-ном виде на 8 типов
+        For i = 0 To 6
+            ' Each of the eight TYPES values is built from the stored type and the zone code at
+            ' the same index. ArrCodeZone must hold at least 8 entries.
+            sw.Write(ConvDBToConfFile(configDateDevice.sectionPK.TYPES(i), ArrCodeZone(i)) & ",")
+        Next i
+        sw.Write(ConvDBToConfFile(configDateDevice.sectionPK.TYPES(7), ArrCodeZone(7)))
+        sw.WriteLine("")
+
+        ' Nine values are written in hex without padding, so 10 becomes 0xA. MODE must have
+        ' indices 0 to 8.
+        sw.Write("MODE=") '9 чисел в 16-ной СС
+        For i = 0 To 7
+            sw.Write("0x" & Hex(configDateDevice.sectionPK.MODE(i)) & ",")
+        Next i
+        sw.Write("0x" & Hex(configDateDevice.sectionPK.MODE(8)) & "")
+        sw.WriteLine("")
+
+        ' PART takes four hex values and must have indices 0 to 3. It is written after
+        ' saveChangeMaskInPART has filled it.
+        sw.Write("PART=") '4 байта 16-ная СС
+        For i = 0 To 2
+            sw.Write("0x" & Hex(configDateDevice.sectionPK.PART(i)) & ",")
+        Next i
+        sw.Write("0x" & Hex(configDateDevice.sectionPK.PART(3)))
+        sw.WriteLine()
+
+        For i = 0 To 2
+            sw.Write("RELAY" & (i + 1).ToString + "=")
+            ' With the normal relay logic and relay 2 set to function 11, relay 2 is written as 0
+            ' and relay 3's function 11 is written as 10. Relay 1 is always written as stored.
+            If (isAltLogicRele = False) And (configDateDevice.sectionPK.RELAY(1, 0) = 11) Then 'гаснет при условии отсутствии перемычки
+                Select Case i
+                    Case 1
+                        ' This branch is only reached when relay 2 has function 11, so relay 2
+                        ' always becomes 0 here.
+                        If (configDateDevice.sectionPK.RELAY(i, 0) = 11) Then
+                            sw.Write("0,")
+                        End If
+                    Case 2
+                        If (configDateDevice.sectionPK.RELAY(i, 0) = 11) Then
+                            sw.Write("10,") 'меняем местами 10-ПРОГРЕВ и 11-ОХРАНА(ср.описание прибора)
+                        End If
+                    Case Else
+                        sw.Write(configDateDevice.sectionPK.RELAY(i, 0) & ",")
+                End Select
+            Else
+                sw.Write(configDateDevice.sectionPK.RELAY(i, 0) & ",")
+            End If
+
+            sw.Write("0x" & Hex(configDateDevice.sectionPK.RELAY(i, 1)))
+            sw.WriteLine()
+        Next i
+        sw.WriteLine("D1=" & configDateDevice.sectionPK.D1)
+        sw.WriteLine("D2=" & configDateDevice.sectionPK.D2)
+        sw.WriteLine("D3=" & configDateDevice.sectionPK.D3)
+        sw.WriteLine("D4=" & configDateDevice.sectionPK.D4)
+        sw.WriteLine("D5=" & configDateDevice.sectionPK.D5)
+        sw.WriteLine("E1=" & configDateDevice.sectionPK.E1)
+        sw.WriteLine("E2=" & configDateDevice.sectionPK.E2)
+        sw.WriteLine("DOUBLE=" & configDateDevice.sectionPK.logicDOUBLE)
+
+        'проверка на новый прибор
+        If (configDateDevice.sectionPK.headPK.SUBTYPE > 100) Then
+            sw.WriteLine("LIVE=" & configDateDevice.sectionPK.LIVE)
+        End If
+
+        'пишем секцию ТМ ключей
+        sw.WriteLine("**** Конфигурация ключей ТМ ****")
+        For i = 0 To configDateDevice.sectionKey.Length - 1
+            sw.Write("TM" + i.ToString + "=0x" & configDateDevice.sectionKey(i).keyID)
+            ' The key tail is padded to two digits, so 5 becomes "05". keyLock follows with no
+            ' separator, giving TMn=0x<keyID><tail><keyLock>.
+            If configDateDevice.sectionKey(i).tailOfKey < 10 Then
+                sw.Write("0")
+            End If
+            sw.Write(configDateDevice.sectionKey(i).tailOfKey) '06.06.2012 настройка взаимодействия с прибором
+
+            sw.Write(configDateDevice.sectionKey(i).keyLock)
+            sw.WriteLine()
+        Next i
+
+        'пишем секцию имен зон
+        sw.WriteLine("**** Конфигурация имен зон ****")
+        For i = 0 To configDateDevice.sectionConfNameZone.Length - 1
+            ' Blank zone names are skipped. ZN numbering is 1-based, so index 0 is written as ZN1.
+            If (Trim(configDateDevice.sectionConfNameZone(i).textSms) <> "") Then
+                sw.Write("ZN" & (i + 1).ToString + "=" & configDateDevice.sectionConfNameZone(i).textSms)
+                sw.WriteLine()
+            End If
+        Next i
+
+        ' The config is closed before the temporary file step, so if that step throws, the config
+        ' is already on disk but 0 is not returned.
+        sw.Close()
+        'создание месторасположения файла для прибора
+        sw = New StreamWriter(SaveFileDialog1.InitialDirectory + "\temp", False, System.Text.Encoding.GetEncoding(1251))
+        sw.WriteLine()
+        sw.Close()
+        My.Computer.FileSystem.DeleteFile(SaveFileDialog1.InitialDirectory + "\temp")
+
+        Return 0
+    End Function
+
+    '============================================================================
+    ' Процедура: WriteConfDevToFileAndDevice 
+    '  Назначение: Формирование конфигурационного файла прибора и запись его в прибор
+    ' Входные параметры: нет
+    ' Выходные параметры: возвращает False - если файл не выгружен или прибор не подключен, иначе True
+    '============================================================================
+    Private Function WriteConfDevToFileAndDevice() As Boolean
+        Dim codeDeviceRow As UInt32 = 0
+        Dim selDevice() As UInteger = New UInteger(7) {}  '16-ный код зоны в цифровом виде полученный из БД
+        '=====================================выгрузка конфигурационного файла======================
+        codeDeviceRow = tableAllDevices.SelectedRows.Item(0).Cells(0).Value
+        'пересоздаём структуру
+        CreateStructConfigDateDevice(configDateDevice) 'обновляем весь объект конфигурации
+
+        '-----секция GSM считываем в структуру из бд---------------
+        If (Not ReadGSMFromDB(codeDeviceRow)) Then 'ошибка при заполнении структуры
+            ' A failed read only warns. The export still goes ahead with whatever the structures
+            ' hold.
+            MsgBox(" Внимание! Ошибка при чтении или заполнении промежуточных структур данных," &
+                    " для выгрузки в конфигурационный файл секции GSM! )", MsgBoxStyle.Exclamation, "")
+        End If
+        '-----секция ПК считываем в структуру из бд---------------
+        If (Not ReadPKFromDB(codeDeviceRow, selDevice)) Then 'ошибка при заполнении структуры
+            MsgBox(" Внимание! Ошибка при чтении или заполнении промежуточных структур данных," &
+                    " для выгрузки в конфигурационный файл секции ПК! )", MsgBoxStyle.Exclamation, "")
+        End If
+        ' This has to run after ReadPKFromDB and before the file is written, so that PART carries
+        ' the control masks.
+        saveChangeMaskInPART() '05.07.13 перестанавливаем маски упр. в массив (для корректного вывода в Part)
+
+        '-----считываем в структуру ТМ (ключей)---------------
+        If (Not ReadKeyFromDB(codeDeviceRow)) Then 'ошибка при заполнении структуры
+            MsgBox(" Внимание! Ошибка при чтении или заполнении промежуточных структур данных," &
+                    " для выгрузки в конфигурационный файл секции Кey! )", MsgBoxStyle.Exclamation, "")
+        End If
+        '-----считываем ниже в структуру имен зон---------------
+        If (Not ReadConfNameZoneFromDB(codeDeviceRow)) Then 'ошибка при заполнении структуры
+            MsgBox(" Внимание! Ошибка при чтении или заполнении промежуточных структур данных," &
+                    " для выгрузки в конфигурационный файл секции 'имен зон'! )", MsgBoxStyle.Exclamation, "")
+        End If
+
+        '--------- запись секций в конфигурационный файл
+        Select Case WriteConfigDToFile(selDevice, codeDeviceRow)
+            Case 0
+                'вывод результата
+                If seekingLabel = seekingLabel1 Then
+                    ' The full loading guide is shown only when seekingLabel equals seekingLabel1.
+                    MsgBox(("           Конфигурация  прибора  успешно  выгружена в файл! " & Chr(13) &
+                          " Для загрузки в прибор новых параметров (см.'руководство по эксплуатации' стр.22-24):" & Chr(13) &
+                          "1)Отсоединить прибор от компьютера; " & Chr(13) &
+                          "2)Установить перемычку J2; " & Chr(13) &
+                          "3)Нажать кнопку «БЛОК»; " & Chr(13) &
+                          "4)Набрать с помощью кнопок управления Зонами Код управления прибором: " & Chr(13) &
+                          "    ВС-ПК2 GSM: 2-1-2-1-2-1; " & Chr(13) &
+                          "    ВС-ПК4 GSM: 3-3-3; " & Chr(13) &
+                          "    ВС-ПК8 GSM: 8-2;" & Chr(13) &
+                          "5)Нажать кнопку «ТЕСТ/ЗВУК »; " & Chr(13) &
+                          "6)Подождать секунд 10. Короткий звуковой сигнал - признак успеха;" & Chr(13) &
+                          "7)Удалить перемычку J2."), MsgBoxStyle.Information, "")
+                ElseIf getPathToDeviceVSPKGSM() = "" Then
+                    MsgBox("           Конфигурация  прибора  успешно  выгружена в файл! ", MsgBoxStyle.Information, "")
+                    ' The file was written, yet False is returned when the label differs and no
+                    ' panel is found.
+                    Return False '05.07.13 для показа руководства при запуске по конфигурации прибора
+                End If
+            Case Else
+                Return False
+        End Select
+        ' True after a successful write in every other case, including a connected panel with a
+        ' different label, where no message is shown.
+        Return True
+    End Function
+
+    '--------------------- запись в конфигурационный файл готового файла и и загрузка без перегрузки прибора
+    Private Sub ЗаписьКонфигурацииToolStripMenuItem_Click(ByVal sender As System.Object,
+        ByVal e As System.EventArgs) Handles ЗаписьКонфигурацииToolStripMenuItem.Click,
+        ЗаписьПараметровToolStripMenuItem.Click
+        '---ветвление для записи прибора 4-7 (новый) каждое состояние записи в tek file для него
+        If (numOrderTypeDevice > 3) And (numOrderTypeDevice < 7) Then
+            ' Types 4 to 6 are written by WriteConfNewDev to the panel's default path. All other
+            ' types go through the file dialog.
+            WriteConfNewDev() ' записываем файл с путём по умолчанию из папки tek прибора
+        Else
+            ' для остальных -по технологии старой записи конфигурации файла в программе( элементы 1-2)
+            WriteConfDevToFileAndDevice() ' записываем файл, путь которого выберет пользователь
+        End If
+    End Sub
+
+#End Region
+
+    ' Проверка на размер Базы данных
+    Private Function checkLimSizeDB() As Boolean
+
+        Dim curSizeDB As Integer = 0 'текущий размер Бд
+        'проверка на размер
+        Cursor = Cursors.WaitCursor 'курсор ожидания      
+        ' Compaction runs only when the file is larger than limSizeDB. The wait cursor covers the
+        ' compaction.
+        curSizeDB = FileLen(pathToDBS)
+        '---вызов при превышении размером файла БД лимита
+        If curSizeDB > limSizeDB Then
+            ' The database is compacted only in this case; a file at or below the limit is left
+            ' untouched.
+            compressionDB() ' сжатие базы данных 
+        End If
+        Cursor = Cursors.Default 'курсор обычный
+    End Function
+
+    ' событие по выходу из программы
+    Private Sub ВыходToolStripMenuItem_Click(ByVal sender As System.Object,
+    ByVal e As System.EventArgs) _
+         Handles ВыходToolStripMenuItem.Click, DfgdfgToolStripMenuItem.Click
+        'сжатие базы данных  при необходимости
+        checkLimSizeDB()
+        End ' закрытие если н-но 
+    End Sub
+
+    '--------------подпрограммы выбора и разукрашивания тактик---------------------
+    '---сброс цвета 
+    Private Sub SetDefColotAllTaktik()
+        НадежнаяОхранаToolStripMenuItem.BackColor = Color.WhiteSmoke
+        ОхранаОтПожараToolStripMenuItem.BackColor = Color.WhiteSmoke
+        ДляДомаИОфисаВариант1ToolStripMenuItem.BackColor = Color.WhiteSmoke
+        ДляДомаИОфисаВариант2ToolStripMenuItem.BackColor = Color.WhiteSmoke
+        МинимальнаяВСПК2ToolStripMenuItem.BackColor = Color.WhiteSmoke
+        УправлениетепломToolStripMenuItem.BackColor = Color.WhiteSmoke
+        ДачаToolStripMenuItem.BackColor = Color.WhiteSmoke
+    End Sub
+
+
+    ' ------------Проверка наличия типа и выбор доступности такик
+    Private Sub ВыборТактикиToolStripMenuItem_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ВыборТактикиToolStripMenuItem.MouseDown
+        Dim mTypeDevice As Integer 'тип прибора
+        Dim sizeDevice As Integer = 0
+        Dim answer As Integer
+        Dim tStr As String
+        ' With no current row nothing changes, and the menu items keep their previous Enabled
+        ' state.
+        If (tableAllDevices.CurrentRow Is Nothing) Then
+        Else
+            tStr = tableAllDevices.Item(2, tableAllDevices.CurrentRow.Index).Value
+            If (tStr Is Nothing) Then
+                tStr = ""
+                ' If the user chooses to stay, no item is enabled or disabled and the previous
+                ' state remains.
+                mTypeDevice = 7
+                answer = MsgBox(" Внимание! Тип прибора не удалось определить. Выйти из программы?",
+                                MsgBoxStyle.YesNo)
+                If answer = MsgBoxResult.Yes Then
+                    End
+                    Exit Sub
+                Else
+                End If
+            Else
+                ' All modes are enabled first and then removed per panel type. An old code and its
+                ' code plus 100 get the same set, for example 4 and 104.
+                mTypeDevice = dataIO_DB.ConvTypeDeviceTextToDig(tStr, sizeDevice)
+                'из таблицы устанавливаем доступность и выводим все доступные тактики
+                НадежнаяОхранаToolStripMenuItem.Enabled = True
+                ОхранаОтПожараToolStripMenuItem.Enabled = True
+                ДляДомаИОфисаВариант1ToolStripMenuItem.Enabled = True
+                ДляДомаИОфисаВариант2ToolStripMenuItem.Enabled = True
+                МинимальнаяВСПК2ToolStripMenuItem.Enabled = True
+                УправлениетепломToolStripMenuItem.Enabled = True
+                ДачаToolStripMenuItem.Enabled = True
+
+                Select Case mTypeDevice
+                    Case 8, 108
+                        МинимальнаяВСПК2ToolStripMenuItem.Enabled = False
+                        ДачаToolStripMenuItem.Enabled = False
+                    Case 4, 104
+                        МинимальнаяВСПК2ToolStripMenuItem.Enabled = False
+                    Case 2, 102
+                        'выбор тактик
+                        ДляДомаИОфисаВариант2ToolStripMenuItem.Enabled = False ' скрываем доп. вар. тактики
+                        ДачаToolStripMenuItem.Enabled = False ' скрываем выбор 'дачи' - пока глюк
+
+                    ' For an unknown type every mode is disabled if the user stays in the program.
+                    Case Else
+                        '------------при неопределённом приборе поступаем как будто прибор не определен
+                        answer = MsgBox(" Внимание! Тип прибора не удалось определить. Выйти из программы?",
+                                        MsgBoxStyle.YesNo)
+                        If answer = MsgBoxResult.Yes Then
+                            End
+                        End If
+                        '--------- отключаем все тактики
+                        НадежнаяОхранаToolStripMenuItem.Enabled = False
+                        ОхранаОтПожараToolStripMenuItem.Enabled = False
+                        ДляДомаИОфисаВариант1ToolStripMenuItem.Enabled = False
+                        ДляДомаИОфисаВариант2ToolStripMenuItem.Enabled = False
+                        МинимальнаяВСПК2ToolStripMenuItem.Enabled = False
+                        УправлениетепломToolStripMenuItem.Enabled = False
+                        ДачаToolStripMenuItem.Enabled = False
+                        Exit Sub
+                End Select
+            End If
+        End If
+    End Sub
+
+#Region " Объявления "
+
+#End Region
+
+End Class
