@@ -7,7 +7,7 @@ Public Class DBConnection
     '******************************************************
 
     Private connectionString_ As String
-    Private conn_ As OleDbConnection
+    Protected conn_ As OleDbConnection
 
     '* SetConnectionString устанавливает строку соединения с БД
     Public Sub SetConnectionString(ByVal connectionString As [String])

@@ -127,7 +127,7 @@ Partial Public Class mainFormVS
         Dim ChangeDirPath As String = ""
         Dim pathDBy__ As String = ""
         Dim var_ As Integer = 0
-        path__ = My.Application.Info.DirectoryPath           '******** путь к директории программы
+        path__ = Replace(My.Application.Info.DirectoryPath, "/", "\")           '******** путь к директории программы
         var_ = InStrRev(path__, "\")
         ' Drops the last three folders from the program directory, so "C:\Prog\App\bin\Debug"
         ' becomes "C:\Prog". The path needs at least three backslashes, or InStrRev returns 0 and

@@ -413,7 +413,7 @@ Partial Public Class mainFormVS
 
         ' While a new row is open, Up and PageUp send focus back to the last row. This is done on
         ' both KeyDown and KeyUp, because the grid moves the current cell in between.
-        If e.KeyCode = Keys.Up Or e.KeyCode = Keys.PageUp Then
+        If e.KeyCode = System.Windows.Forms.Keys.Up Or e.KeyCode = System.Windows.Forms.Keys.PageUp Then
             If isPressNew Then
 
                 tableAllDevices.CurrentCell = tableAllDevices.Item(1, tableAllDevices.Rows.Count - 1)
@@ -423,7 +423,7 @@ Partial Public Class mainFormVS
     End Sub
 
     Private Sub tableAllDevices_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tableAllDevices.KeyUp
-        If e.KeyCode = Keys.Up Or e.KeyCode = Keys.PageUp Then
+        If e.KeyCode = System.Windows.Forms.Keys.Up Or e.KeyCode = System.Windows.Forms.Keys.PageUp Then
             If isPressNew Then
                 tableAllDevices.CurrentCell = tableAllDevices.Item(1, tableAllDevices.Rows.Count - 1)
             End If
@@ -588,7 +588,7 @@ Partial Public Class mainFormVS
                 ReSizeTableDivisionsAndZones() ' Тут пересоздаем видимые столбики таблиц внизу
             End If
         End If
-        If Not tableAllDevices.CurrentRow Is Nothing Then
+        If tableAllDevices.SelectedRows.Count > 0 Then
 
             typeDevice = CStr(tableAllDevices.Item(2, tableAllDevices.SelectedRows(0).Index).Value)
 
@@ -618,6 +618,11 @@ Partial Public Class mainFormVS
         End If
 
 
+    End Sub
+
+    ' Mono raises RowEnter before the entered row is selected; the selection reaches the same code.
+    Private Sub tableAllDevices_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tableAllDevices.SelectionChanged
+        tableAllDevices_RowEnter(sender, Nothing)
     End Sub
 
 #Region "Перемещение записей в таблице ТелВызовы"

@@ -53,12 +53,12 @@ Partial Public Class mainFormVS
                 ' holds that partition's code. Only the first zone returned is compared, and a
                 ' partition with no zones skips the check.
                 sim = "SELECT Зоны.Т_Круглосуточно FROM Зоны WHERE Зоны.КодРаздела=" & tableDivisions(0, oldNumDiv - 1).Value
-                reader = MakeQuery(sim)
+                reader = dataIO_DB.MakeQuery(sim)
                 Dim oldFullDay, newFullDay As Boolean
                 If reader.Read Then
                     oldFullDay = reader.GetBoolean(0)
                     sim = "Select  Зоны.Т_Круглосуточно FROM Зоны WHERE Зоны.КодЗоны=" & tableZones(0, tableZones.CurrentRow.Index).Value
-                    reader = MakeQuery(sim)
+                    reader = dataIO_DB.MakeQuery(sim)
                     If reader.Read Then
                         newFullDay = reader.GetBoolean(0)
                     End If
@@ -77,7 +77,7 @@ Partial Public Class mainFormVS
             ' type, name and partition are unchanged.
             sim = "update Зоны Set Зоны.SMS = '" & tableZones(7, tableZones.CurrentRow.Index).Value & "'  where Зоны.КодЗоны = " & _
                         tableZones(0, tableZones.CurrentRow.Index).Value
-            reader = MakeQuery(sim)
+            reader = dataIO_DB.MakeQuery(sim)
             rel = 0
 
             indSel = tableZones.SelectedRows(0).Index
@@ -93,7 +93,7 @@ Partial Public Class mainFormVS
             Else
                 newNumDivReset = tableZones(5, indSel).Value
             End If
-            OldCode = ConvTypeZoneTextToDig(type_zone)
+            OldCode = dataIO_DB.ConvTypeZoneTextToDig(type_zone)
             Dim sectn As String = Nothing
             sectn = Trim(tableZones(6, indSel).Value)
             If Not sectn = "-" And Not sectn = "" Then
@@ -103,7 +103,7 @@ Partial Public Class mainFormVS
                 ' something other than "-" or blank.
                 If (TZona = "Неиспользуемая") OrElse (TZona = "Пожарная") OrElse (TZona = "Технологическая") Then
                     query = " DELETE * FROM Ключи WHERE Ключи.КодЗоны = " & NewName.ToString
-                    ExecuteQuery(query)
+                    dataIO_DB.ExecuteQuery(query)
                 End If
 
             End If
@@ -118,7 +118,7 @@ Partial Public Class mainFormVS
                 End If
                 ' rel is the partition's code, or 0 when the zone has no partition.
                 If newNumDivReset > 0 Then rel = tableDivisions(0, newNumDivReset - 1).Value
-                UpdateZonesPrt1(NewName, OldCode, rel, Name)
+                dataIO_DB.UpdateZonesPrt1(NewName, OldCode, rel, Name)
                 If tableZones.Columns(4).Visible Then OutAddValuesInFieldParamtrs(indSel, tableZones.Rows(indSel).Cells(2).Value, tableZones.Rows(indSel).Cells(0).Value)
             End If
             tableZones.ReadOnly = True
@@ -133,7 +133,7 @@ Partial Public Class mainFormVS
                 ' mask(i) is written back to the partition in tableDivisions row i, so this
                 ' ordering must match the grid's row order.
                 sim = "Select Разделы.PART FROM Разделы WHERE Разделы.КодПрибора = " & newCode & " ORDER BY Разделы.ПорядковыйНомер;"
-                reader = MakeQuery(sim)
+                reader = dataIO_DB.MakeQuery(sim)
                 Dim i_indx_mask As Integer = 0
                 Do While reader.Read
                     mask(i_indx_mask) = reader.GetInt32(0)
@@ -149,7 +149,7 @@ Partial Public Class mainFormVS
                 If newNumDivReset > 0 And Not (CInt(recTabZones(2)) = newNumDivReset) Then mask((newNumDivReset - 1)) = (mask((newNumDivReset - 1)) Or (1 << oldTypeZone))
                 For ind As Integer = 0 To nmb_Up_PurSectn - 1
                     sim = "update Разделы Set Разделы.PART = " & CType(mask(ind), String) & "  where Разделы.Кодраздела = " & tableDivisions(0, ind).Value
-                    reader = MakeQuery(sim)
+                    reader = dataIO_DB.MakeQuery(sim)
                 Next
             End If
         End If ' for if_NewChgZone_Enabled
@@ -162,9 +162,9 @@ Partial Public Class mainFormVS
                 maskT(ind_tkt) = False
             Next
             'Record takts and numdivision in table Zones
-            SetDefTaktsZone(newNumZn, maskT)
+            dataIO_DB.SetDefTaktsZone(newNumZn, maskT)
             saveSmsReleInZone(newNumZn, "", False, False, False)
-            Dim tabRelDev() As UInteger = GetRele(CType(newCode, String))
+            Dim tabRelDev() As UInteger = dataIO_DB.GetRele(CType(newCode, String))
             ' With both options checked, all three relay masks are emptied; otherwise only this
             ' zone's bit is removed from each.
             If (childSetting.cbResetZoneToRele.Checked AndAlso childExtraOnDevice.doubleRele.Checked) Then
@@ -186,7 +186,7 @@ Partial Public Class mainFormVS
                             ", Приборы.ТипРеле3 = " & tabRelDev(2) & ", Приборы.Реле1 = " & CType(tabRelDev(3), String) & _
                             ", Приборы.Реле2 = " & CType(tabRelDev(4), String) & ", Приборы.Реле3 = " & CType(tabRelDev(5), String) & _
                             " WHERE Приборы.КодПРИБОРА=" & newCode
-            reader = MakeQuery(query)
+            reader = dataIO_DB.MakeQuery(query)
 
 
         End If
@@ -257,7 +257,7 @@ Partial Public Class mainFormVS
         'Проверка правильности номера телефона СМС
         CellValue = tableAllDevices(4, tableAllDevices.CurrentRow.Index).Value
         If CellValue Is Nothing Then CellValue = ""
-        Dim recNumTelSMS As String = GetOnlyDigitInStr(CellValue)
+        Dim recNumTelSMS As String = dataIO_DB.GetOnlyDigitInStr(CellValue)
         ' "error" is the failure result of GetOnlyDigitInStr; no further checks or saves follow
         ' it.
         If recNumTelSMS = "error" Then Exit Sub
@@ -304,8 +304,8 @@ Partial Public Class mainFormVS
                 Dim cellOldIndex As Integer = tableAllDevices(0, tableAllDevices.CurrentRow.Index).Value
                 Dim NewName_ As Integer = tableAllDevices(1, tableAllDevices.CurrentRow.Index).Value
                 'Find Modification device and Subtype 
-                oldType = ConvTypeDeviceTextToDig(newModel, subtypeDev)
-                UpdateDeviceToDB(CType(cellOldIndex, UInteger), CType(NewName_, UInteger), CType(oldType, String), selectTypeDev, CellValue, recNumTelSMS, recNumTelCall)
+                oldType = dataIO_DB.ConvTypeDeviceTextToDig(newModel, subtypeDev)
+                dataIO_DB.UpdateDeviceToDB(CType(cellOldIndex, UInteger), CType(NewName_, UInteger), CType(oldType, String), selectTypeDev, CellValue, recNumTelSMS, recNumTelCall)
             End If
         End If  ' for if_Only_recNewModel_changed
         btnCancelDev.Enabled = False : btnOkDevice.Enabled = False
@@ -328,7 +328,7 @@ Partial Public Class mainFormVS
         ЗаписьКонфигурацииToolStripMenuItem.Enabled = True
         ' Called again only to get subtypeDev. Temperature control is offered only for subtypes 4
         ' to 6.
-        oldType = ConvTypeDeviceTextToDig(newModel, subtypeDev)
+        oldType = dataIO_DB.ConvTypeDeviceTextToDig(newModel, subtypeDev)
         If subtypeDev > 3 And subtypeDev < 7 Then
             КонтрольТемпературыToolStripMenuItem1.Enabled = True
         Else
@@ -383,7 +383,7 @@ Partial Public Class mainFormVS
         'Проверка правильности номера телефона СОУ
         If Not CheckDateSimAndLen(tableTel_GrpEvents(13, tableTel_GrpEvents.CurrentRow.Index).Value, "Абонент", splith, maxLenStr) Then Exit Sub
         strNum = tableTel_GrpEvents(2, tableTel_GrpEvents.CurrentRow.Index).Value
-        newNumTelCall = GetOnlyDigitInStr(strNum)
+        newNumTelCall = dataIO_DB.GetOnlyDigitInStr(strNum)
         If newNumTelCall = "error" Then Exit Sub
         'Проверка правильности номера телефона
         If Trim(strNum).Length > 0 Then
@@ -412,7 +412,7 @@ Partial Public Class mainFormVS
             Dim numDev, rec4 As Integer
             numDev = tableTel_GrpEvents(0, tableTel_GrpEvents.CurrentRow.Index).Value
             rec4 = tableTel_GrpEvents(1, tableTel_GrpEvents.CurrentRow.Index).Value
-            UpdateTelCallsToDB(numDev, rec4, strNum, newNumTelCall, groupT, prlngTCall, recAbonent, recZoneTCall)
+            dataIO_DB.UpdateTelCallsToDB(numDev, rec4, strNum, newNumTelCall, groupT, prlngTCall, recAbonent, recZoneTCall)
         End If
         tableTel_GrpEvents.ReadOnly = True
         EnabledOtherTableBtn(1, True)

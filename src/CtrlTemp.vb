@@ -1,0 +1,3 @@
+Public Class CtrlTemp
+    Inherits System.Windows.Forms.Form
+End Class

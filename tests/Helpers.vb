@@ -1,0 +1,106 @@
+Imports System.IO
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+
+' What every test shares: a fresh database, the program's main window as the program makes it,
+' the answers to its modal windows, and clicks as a user gives them.
+Public Module Helpers
+    Public ReadOnly TestsDir As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", ".."))
+    Public ReadOnly DbPath As String = Path.Combine(TestsDir, "DB_DOM", "ZalrariaDom.vdb")
+
+    ' The texts of the message boxes answered so far.
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly answers As New Queue(Of Func(Of Form, DialogResult))
+    Private WithEvents modalTimer As New Timer With {.Interval = 50}
+
+    ' Two devices of different types, each with ten phones, four divisions and eight zones.
+    Public Const TwoDevices As String =
+        "INSERT INTO Приборы (КодПрибора, ПорядковыйНомер, ТипПрибора, НомерПрибора, Телефон, ТелефонЦифры, Примечание) VALUES (1, 1, 2, '11', '+7 900 111', '7900111', 'Дача'), (2, 2, 108, '22', '+7 900 222', '7900222', 'Офис');" &
+        "WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i+1 FROM n WHERE i<10) INSERT INTO ТелефоныДозвона (КодПрибора, ПорядковыйНомер, Телефон) SELECT d, i, CASE WHEN i=1 THEN '+7 900 00' || d ELSE '-' END FROM n, (SELECT 1 AS d UNION SELECT 2);" &
+        "WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i+1 FROM n WHERE i<4) INSERT INTO Разделы (КодПрибора, ПорядковыйНомер, ТипРаздела, Наименование) SELECT d, i, CASE WHEN i=1 THEN 0 ELSE 4 END, 'Раздел ' || i FROM n, (SELECT 1 AS d UNION SELECT 2);" &
+        "WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i+1 FROM n WHERE i<8) INSERT INTO Зоны (КодПрибора, ПорядковыйНомер, ТипЗоны, Наименование) SELECT d, i, CASE WHEN i=1 THEN 0 WHEN i=2 THEN 2 ELSE 4 END, 'Зона ' || d || '.' || i FROM n, (SELECT 1 AS d UNION SELECT 2);"
+
+    ' A database made from the schema, with the rows the test needs.
+    Public Sub FreshDb(Optional ByVal rows As String = "")
+        Directory.CreateDirectory(Path.GetDirectoryName(DbPath))
+        If File.Exists(DbPath) Then File.Delete(DbPath)
+        Db(File.ReadAllText(Path.Combine(TestsDir, "..", "DB_DOM", "ZalrariaDom.sql")) & rows)
+    End Sub
+
+    ' Runs SQL on the test database; the first value of the result.
+    Public Function Db(ByVal sql As String) As Object
+        Using conn As New SqliteConnection("Data Source=" & DbPath)
+            conn.Open()
+            Using cmd As SqliteCommand = conn.CreateCommand()
+                cmd.CommandText = sql
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ' The main window as the program starts it: a new default instance, shown.
+    Public Function StartMain() As mainFormVS
+        If Global.VCPCGSM_2.My.MyProject.Forms.mainFormVS IsNot Nothing Then
+            Global.VCPCGSM_2.My.MyProject.Forms.mainFormVS.Dispose()
+            Global.VCPCGSM_2.My.MyProject.Forms.mainFormVS = Nothing
+        End If
+        Dim main As mainFormVS = Global.VCPCGSM_2.My.MyProject.Forms.mainFormVS
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    ' Answers the next modal window: act on it and give the result that closes it.
+    Public Sub Answer(ByVal act As Func(Of Form, DialogResult))
+        answers.Enqueue(act)
+        modalTimer.Start()
+    End Sub
+
+    Public Sub Answer(ByVal result As DialogResult)
+        Answer(Function(f) result)
+    End Sub
+
+    Private Sub modalTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles modalTimer.Tick
+        Dim modal As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If modal Is Nothing OrElse answers.Count = 0 Then Return
+        Dim text As FieldInfo = modal.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(modal)))
+        Dim result As DialogResult = answers.Dequeue()(modal)
+        If answers.Count = 0 Then modalTimer.Stop()
+        If result <> DialogResult.None Then modal.DialogResult = result
+    End Sub
+
+    ' A mouse press on a control, for the handlers that answer MouseDown.
+    Public Sub MouseDown(ByVal c As Control)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Click(ByVal item As ToolStripItem)
+        item.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Click(ByVal b As Button)
+        b.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ' A mouse click on a cell of a grid.
+    Public Sub SelectRow(ByVal grid As DataGridView, ByVal row As Integer, Optional ByVal column As Integer = 1)
+        Dim r As Drawing.Rectangle = grid.GetCellDisplayRectangle(column, row, False)
+        Dim args As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each handler As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {args})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Check(ByVal condition As Boolean, ByVal what As String)
+        If Not condition Then Throw New Exception("failed: " & what)
+    End Sub
+
+    Public Sub Equal(ByVal expected As Object, ByVal actual As Object, ByVal what As String)
+        If Not Object.Equals(CStr(expected), CStr(actual)) Then Throw New Exception("failed: " & what & ": expected <" & CStr(expected) & ">, got <" & CStr(actual) & ">")
+    End Sub
+End Module

@@ -1,0 +1,26 @@
+Imports System.Reflection
+
+' Runs every Public Sub named Test* of the test modules, each on its own, and prints the count.
+Public Module Runner
+    <STAThread()>
+    Public Sub Main()
+        Dim passed, failed As Integer
+        Dim only As String = Environment.GetEnvironmentVariable("TEST")
+        For Each t As Type In GetType(Runner).Assembly.GetTypes()
+            For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Static).Where(Function(x) x.Name.StartsWith("Test")).OrderBy(Function(x) x.MetadataToken)
+                If only <> "" AndAlso Not m.Name.Contains(only) Then Continue For
+                Messages.Clear()
+                Try
+                    m.Invoke(Nothing, Nothing)
+                    passed += 1
+                    Console.WriteLine("ok    " & t.Name & "." & m.Name)
+                Catch ex As TargetInvocationException
+                    failed += 1
+                    Console.WriteLine("FAIL  " & t.Name & "." & m.Name & ": " & ex.InnerException.ToString())
+                End Try
+            Next
+        Next
+        Console.WriteLine(passed & " passed, " & failed & " failed")
+        Environment.Exit(If(failed = 0, 0, 1))
+    End Sub
+End Module
