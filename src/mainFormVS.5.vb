@@ -532,6 +532,17 @@ Partial Public Class mainFormVS
         End If
 
     End Sub
+    Private Sub btnDelAllDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelAllDevice.Click
+
+        If MsgBox("ВНИМАНИЕ!  При удалении всех приборов записи о 'телефонах дозвона', 'разделы' и 'зоны' приборов также будут удалены из базы и восстановить их будет невозможно!     Продолжить удаление всех приборов?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Внимание!") = MsgBoxResult.Cancel Then Exit Sub
+        For i As Integer = tableAllDevices.RowCount - 1 To 0 Step -1
+            Call deleteDevice(True)
+        Next
+        Call ReSizeTable(True)
+        btnDelAllDevice.Enabled = False
+        КонтрольТемпературыToolStripMenuItem1.Enabled = False
+
+    End Sub
 #End Region
 
     Private Sub checkAndUpdate(ByVal isAddNewRows As Boolean)
@@ -622,7 +633,7 @@ Partial Public Class mainFormVS
 
     ' Mono raises RowEnter before the entered row is selected; the selection reaches the same code.
     Private Sub tableAllDevices_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tableAllDevices.SelectionChanged
-        tableAllDevices_RowEnter(sender, Nothing)
+        If Not Disposing Then tableAllDevices_RowEnter(sender, Nothing)
     End Sub
 
 #Region "Перемещение записей в таблице ТелВызовы"

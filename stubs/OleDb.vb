@@ -74,7 +74,7 @@ Namespace Global.System.Data.OleDb
                 Dim p As String = Regex.Replace(parts(i), "DELETE\s+\*\s+FROM", "DELETE FROM", RegexOptions.IgnoreCase)
                 p = Regex.Replace(p, "\w+", AddressOf ExactName)
                 If updated.Success Then
-                    p = Regex.Replace(p, "\b" & ExactName(updated.Groups(1)) & "\.", "")
+                    p = Regex.Replace(p, "\b" & Exact(updated.Groups(1).Value) & "\.", "")
                 End If
                 parts(i) = p
             Next
@@ -82,9 +82,13 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Function ExactName(ByVal word As Match) As String
-            Dim exact As String = Nothing
-            If names_.TryGetValue(word.Value.ToUpperInvariant(), exact) Then Return exact
-            Return word.Value
+            Return Exact(word.Value)
+        End Function
+
+        Private Function Exact(ByVal word As String) As String
+            Dim name As String = Nothing
+            If names_.TryGetValue(word.ToUpperInvariant(), name) Then Return name
+            Return word
         End Function
     End Class
 

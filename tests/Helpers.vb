@@ -11,7 +11,8 @@ Public Module Helpers
     ' The texts of the message boxes answered so far.
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly answers As New Queue(Of Func(Of Form, DialogResult))
-    Private WithEvents modalTimer As New Timer With {.Interval = 50}
+    Private WithEvents modalTimer As New Timer With {.Interval = 50, .Enabled = True}
+    Private unanswered As Integer
 
     ' Two devices of different types, each with ten phones, four divisions and eight zones.
     Public Const TwoDevices As String =
@@ -53,7 +54,6 @@ Public Module Helpers
     ' Answers the next modal window: act on it and give the result that closes it.
     Public Sub Answer(ByVal act As Func(Of Form, DialogResult))
         answers.Enqueue(act)
-        modalTimer.Start()
     End Sub
 
     Public Sub Answer(ByVal result As DialogResult)
@@ -62,11 +62,18 @@ Public Module Helpers
 
     Private Sub modalTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles modalTimer.Tick
         Dim modal As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If modal Is Nothing OrElse answers.Count = 0 Then Return
+        If modal Is Nothing Then Return
+        If answers.Count = 0 Then
+            ' A window no test expected is closed after five seconds, so that the run goes on.
+            unanswered += 1
+            If unanswered < 100 Then Return
+            answers.Enqueue(Function(f) DialogResult.Cancel)
+            Console.WriteLine("unexpected window: " & modal.Text)
+        End If
+        unanswered = 0
         Dim text As FieldInfo = modal.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(modal)))
         Dim result As DialogResult = answers.Dequeue()(modal)
-        If answers.Count = 0 Then modalTimer.Stop()
         If result <> DialogResult.None Then modal.DialogResult = result
     End Sub
 
