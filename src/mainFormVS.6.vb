@@ -365,6 +365,23 @@ Partial Public Class mainFormVS
 
 
     End Sub
+    ' ==================================================================================
+    Private Sub btnDelAllTelDev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelAllTelDev.Click
+        Dim groupNull(7) As Char
+        Dim i As Integer
+
+        If MsgBox("ВНИМАНИЕ!  При удалении всех записей, данные: 'номер телефона', 'группы событий' и признак 'продолжать дозвон' всех телефонов прибора будут удалены из базы и восстановить их будет невозможно!     Продолжить удаление записей?", vbQuestion + vbOKCancel, "Внимание!") = vbCancel Then
+            Exit Sub
+        End If
+        For i = 0 To 7
+            groupNull(i) = "-"c
+        Next
+        ' Every row is emptied as btnDelTelDev empties one, then the grid is read back.
+        For i = 0 To Me.tableTel_GrpEvents.RowCount - 1
+            Call dataIO_DB.UpdateTelCallsToDB(Me.tableTel_GrpEvents(0, i).Value, Me.tableTel_GrpEvents(1, i).Value, "-", "-", groupNull, False, " ", "0")
+        Next
+        Call selectTelCalls(CStr(Me.tableAllDevices(0, Me.tableAllDevices.CurrentRow.Index).Value))
+    End Sub
     ' ===================================================================================
     Private Function IsChangeTypeDev(ByVal numTailNewDev As UInt32, ByVal numTailOldDev As UInt32) As Boolean
         ' сюда входят номер хвоста старого прибора и нового

@@ -419,6 +419,24 @@ Partial Public Class mainFormVS
         changeStyleDGCombColmn(DataGridViewComboBoxDisplayStyle.Nothing, FlatStyle.Standard)
         isExitEditRowT = False
     End Sub
+    ' A mouse press on OK or Cancel of the phones raises MouseDown and then Click; Enter or Space
+    ' raises Click alone, which then does what the mouse does.
+    Private isMouseDownTel As Boolean
+    Private Sub btnOkCancelTelDev_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkTelDev.MouseDown, btnCancelTelDev.MouseDown
+        isMouseDownTel = True
+    End Sub
+    ' A press that ends the edit disables the button, and no Click follows it.
+    Private Sub btnChgTelDev_ClickReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChgTelDev.Click
+        isMouseDownTel = False
+    End Sub
+    Private Sub btnOkTelDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOkTelDev.Click
+        If Not isMouseDownTel Then btnOkTelDev_MouseDown(sender, Nothing)
+        isMouseDownTel = False
+    End Sub
+    Private Sub btnCancelTelDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelTelDev.Click
+        If Not isMouseDownTel Then btnCancelTelDev_MouseDown(sender, Nothing)
+        isMouseDownTel = False
+    End Sub
     Private Sub btnCancelDivsn_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnCancelDivsn.MouseDown
         btnCancelDivsn.Enabled = False : btnOkDivsn.Enabled = False
         btnNewChgDivsn.Enabled = True : btnDelDivsn.Enabled = True
