@@ -449,4 +449,22 @@ Partial Public Class mainFormVS
         EnabledOtherTableBtn(2, True)
         isExitEditRowS = False
     End Sub
+    Private Sub btnOkDivsn_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkDivsn.MouseDown
+        Dim splith(0) As String
+        splith(0) = "'"
+        Dim indDiv As Integer = tableDivisions.CurrentRow.Index
+        Dim codeDiv As UInteger = CUInt(tableDivisions(0, indDiv).Value)
+        Dim typeDiv As String = CStr(tableDivisions(2, indDiv).Value)
+        Dim nameDiv As String = CStr(tableDivisions(3, indDiv).Value)
+        If Not CheckDateSimAndLen(nameDiv, "Наименование", splith, maxLenStr) Then Exit Sub
+        btnCancelDivsn.Enabled = False : btnOkDivsn.Enabled = False
+        btnNewChgDivsn.Enabled = True : btnDelDivsn.Enabled = True
+        ' Zones of the division's old type leave it when its type changes.
+        If typeDiv <> recTablDivis(1) Then dataIO_DB.DelRelationDivAndZones(codeDiv)
+        dataIO_DB.UpdateDivisToDB(codeDiv, CUInt(Array.IndexOf(typesDivision, typeDiv)), nameDiv)
+        tableDivisions.ReadOnly = True
+        EnabledOtherTableBtn(2, True)
+        isExitEditRowS = False
+        updAftrChngDivOrZone(False, tableAllDevices.SelectedRows(0).Cells(0).Value, indDiv, tableZones.CurrentRow.Index)
+    End Sub
 End Class

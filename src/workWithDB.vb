@@ -182,7 +182,7 @@ Public Class workWithDB
         Dim res(11) As String
         For i As Integer = 0 To 11
             res(i) = r(0, i)
-            If i = 5 Or i = 6 Or i > 9 Then res(i) = CBool(CInt(r(0, i))).ToString
+            If i = 5 Or i = 6 Or i > 9 Then res(i) = CBool(r(0, i)).ToString
         Next
         Return res
     End Function
@@ -206,7 +206,7 @@ Public Class workWithDB
     Public Function GetAddParams1OfDev(ByVal code As Integer) As String()
         Dim r(,) As String = Rows(5, "SELECT ВходящийЗвонок <> 0, ПовторДозвона, Пароль, ПередачаМинут, USSD FROM Приборы WHERE КодПрибора = ?", code)
         If r(0, 0) Is Nothing Then Return Nothing
-        Return {CBool(CInt(r(0, 0))).ToString, r(0, 1), r(0, 2), r(0, 3), r(0, 4)}
+        Return {CBool(r(0, 0)).ToString, r(0, 1), r(0, 2), r(0, 3), r(0, 4)}
     End Function
 
     Public Sub UpdateDeviceAdditnlParms(ByVal code As Integer, ByVal ring As Boolean, ByVal repeats As Integer, ByVal pwd As String, ByVal minutes As Integer, ByVal ussd As String)
@@ -239,7 +239,7 @@ Public Class workWithDB
 
     ' Thermostabilization works through relay 2.
     Public Function IsTermostabilization(ByVal code As UInteger) As Boolean
-        Return CInt(Scalar("SELECT ДоступВыборТермостблзр FROM Приборы WHERE КодПрибора = ?", code)) <> 0
+        Return CBool(Scalar("SELECT ДоступВыборТермостблзр FROM Приборы WHERE КодПрибора = ?", code))
     End Function
 
     Public Function IsTermstabilEnbl(ByVal code As Integer) As Boolean
@@ -264,8 +264,8 @@ Public Class workWithDB
             "ПродолжатьДозвон <> 0, НомерЗоны, Абонент, НаПульт <> 0 FROM ТелефоныДозвона WHERE КодПрибора = ? ORDER BY ПорядковыйНомер", CInt(codeDev))
         If r(0, 0) IsNot Nothing Then
             For i As Integer = 0 To UBound(r, 1)
-                r(i, 10) = CBool(CInt(r(i, 10))).ToString
-                r(i, 13) = CBool(CInt(r(i, 13))).ToString
+                r(i, 10) = CBool(r(i, 10)).ToString
+                r(i, 13) = CBool(r(i, 13)).ToString
             Next
         End If
         Return r
@@ -395,7 +395,7 @@ Public Class workWithDB
         Dim r(,) As String = Rows(7, "SELECT " & String.Join(", ", taktsZone, 0, 7) & " FROM Зоны WHERE КодЗоны = ?", codeZone)
         Dim res(6) As Boolean
         For i As Integer = 0 To 6
-            res(i) = Val(r(0, i)) <> 0
+            res(i) = CBool(r(0, i))
         Next
         Return res
     End Function
@@ -408,7 +408,7 @@ Public Class workWithDB
     Public Function GetAddParamsZoneFire(ByVal codeZone As UInteger, ByRef pattern As Integer, ByRef is24h As Boolean, ByRef autoset As Boolean, ByRef tailBig As Boolean) As Integer
         Dim r(,) As String = Rows(4, "SELECT ШаблонПожЗоны, Т_Круглосуточно, Т_Автовзвод, Т_БольшойТокШлейфа FROM Зоны WHERE КодЗоны = ?", codeZone)
         If r(0, 0) Is Nothing Then Return 1
-        pattern = CInt(r(0, 0)) : is24h = CInt(r(0, 1)) <> 0 : autoset = CInt(r(0, 2)) <> 0 : tailBig = CInt(r(0, 3)) <> 0
+        pattern = CInt(r(0, 0)) : is24h = CBool(r(0, 1)) : autoset = CBool(r(0, 2)) : tailBig = CBool(r(0, 3))
         Return 0
     End Function
 
@@ -419,7 +419,7 @@ Public Class workWithDB
     Public Function GetAddParamsZoneTech(ByVal codeZone As UInteger, ByRef is24h As Boolean, ByRef failVTS As Boolean, ByRef fixActive As Boolean) As Integer
         Dim r(,) As String = Rows(3, "SELECT Т_Круглосуточно, Т_ОтказВТС, Т_ФиксацияАктивности FROM Зоны WHERE КодЗоны = ?", codeZone)
         If r(0, 0) Is Nothing Then Return 1
-        is24h = CInt(r(0, 0)) <> 0 : failVTS = CInt(r(0, 1)) <> 0 : fixActive = CInt(r(0, 2)) <> 0
+        is24h = CBool(r(0, 0)) : failVTS = CBool(r(0, 1)) : fixActive = CBool(r(0, 2))
         Return 0
     End Function
 
@@ -465,7 +465,7 @@ Public Class workWithDB
         Dim r(,) As String = Rows(names.Length, "SELECT " & String.Join(", ", columns) & " FROM Зоны WHERE КодЗоны = ?", codeZone)
         Dim res As String = ""
         For i As Integer = 0 To names.Length - 1
-            If Val(r(0, i)) <> 0 Then res &= names(i) & "; "
+            If CBool(r(0, i)) Then res &= names(i) & "; "
         Next
         Return res
     End Function

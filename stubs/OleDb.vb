@@ -142,7 +142,9 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(Prepared().ExecuteReader())
+            Using c As SqliteCommand = Prepared()
+                Return New OleDbDataReader(c.ExecuteReader())
+            End Using
         End Function
 
         Public Function ExecuteNonQuery() As Integer
@@ -161,44 +163,52 @@ Namespace Global.System.Data.OleDb
         End Sub
     End Class
 
+    ' The rows are read at once and the SQLite statement is finished, so that no open reader keeps
+    ' a lock on the file, as none does under Jet.
     Public Class OleDbDataReader
         Implements IDisposable
-        Private ReadOnly reader_ As SqliteDataReader
+        Private ReadOnly rows_ As New List(Of Object())
+        Private row_ As Integer = -1
 
         Friend Sub New(ByVal reader As SqliteDataReader)
-            reader_ = reader
+            Using reader
+                While reader.Read()
+                    Dim values(reader.FieldCount - 1) As Object
+                    reader.GetValues(values)
+                    rows_.Add(values)
+                End While
+            End Using
         End Sub
 
         Public Function Read() As Boolean
-            Return reader_.Read()
+            row_ += 1
+            Return row_ < rows_.Count
         End Function
 
         Public Function GetValue(ByVal i As Integer) As Object
-            Return reader_.GetValue(i)
+            Return rows_(row_)(i)
         End Function
 
         Public Function IsDBNull(ByVal i As Integer) As Boolean
-            Return reader_.IsDBNull(i)
+            Return TypeOf GetValue(i) Is DBNull
         End Function
 
         Public Function GetInt32(ByVal i As Integer) As Integer
-            Return Convert.ToInt32(reader_.GetValue(i))
+            Return Convert.ToInt32(GetValue(i))
         End Function
 
         Public Function GetBoolean(ByVal i As Integer) As Boolean
-            Return Convert.ToBoolean(reader_.GetValue(i))
+            Return Convert.ToBoolean(GetValue(i))
         End Function
 
         Public Function GetString(ByVal i As Integer) As String
-            Return Convert.ToString(reader_.GetValue(i))
+            Return Convert.ToString(GetValue(i))
         End Function
 
         Public Sub Close()
-            reader_.Close()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            reader_.Dispose()
         End Sub
     End Class
 

@@ -73,8 +73,12 @@ Public Module Helpers
         unanswered = 0
         Dim text As FieldInfo = modal.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(modal)))
-        Dim result As DialogResult = answers.Dequeue()(modal)
-        If result <> DialogResult.None Then modal.DialogResult = result
+        Dim act As Func(Of Form, DialogResult) = answers.Dequeue()
+        ' Acted on from the window's own loop, so that the timer answers the windows it opens.
+        modal.BeginInvoke(New Action(Sub()
+                                         Dim result As DialogResult = act(modal)
+                                         If result <> DialogResult.None And Not modal.IsDisposed Then modal.DialogResult = result
+                                     End Sub))
     End Sub
 
     ' A mouse press on a control, for the handlers that answer MouseDown.

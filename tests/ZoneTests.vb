@@ -1,0 +1,213 @@
+' J8-J11: divisions, zones, the zones' extra parameters and keys of the selected device.
+Public Module ZoneTests
+
+    Private Function StartOnDevice2() As mainFormVS
+        FreshDb(TwoDevices)
+        Dim main = StartMain()
+        SelectRow(main.tableAllDevices, 1)
+        Return main
+    End Function
+
+    Public Sub TestDivisionEditCancelAndDelete()
+        Dim main = StartOnDevice2()
+        SelectRow(main.tableDivisions, 1, 3)
+        Click(main.btnNewChgDivsn)
+        main.tableDivisions.EndEdit()
+        main.tableDivisions(2, 1).Value = "Пожарный"
+        main.tableDivisions(3, 1).Value = "Кухня"
+        MouseDown(main.btnOkDivsn)
+        Equal("2|Кухня", Db("SELECT ТипРаздела || '|' || Наименование FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "division stored")
+        Check(main.btnNewChgDivsn.Enabled And Not main.btnOkDivsn.Enabled, "edit mode left")
+        SelectRow(main.tableZones, 1)
+        Dim divisions = DirectCast(main.tableZones(5, 1), DataGridViewComboBoxCell).Items
+        Click(main.btnNewChgZone)
+        Check(DirectCast(main.tableZones(5, 1), DataGridViewComboBoxCell).Items.Contains("2"), "the fire zone may now join division 2")
+        MouseDown(main.btnCancelZone)
+        SelectRow(main.tableDivisions, 1, 3)
+        Click(main.btnNewChgDivsn)
+        main.tableDivisions.EndEdit()
+        main.tableDivisions(3, 1).Value = "Зал"
+        MouseDown(main.btnCancelDivsn)
+        Equal("Кухня", main.tableDivisions(3, 1).Value, "cancel restores the row")
+        Equal("Кухня", Db("SELECT Наименование FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "cancel stores nothing")
+        Db("UPDATE Зоны SET КодРаздела = (SELECT КодРаздела FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 1) WHERE КодПрибора = 2 AND ПорядковыйНомер = 1")
+        SelectRow(main.tableDivisions, 0, 3)
+        Answer(DialogResult.OK)
+        Click(main.btnDelDivsn)
+        Equal("4|0", Db("SELECT ТипРаздела || '|' || (SELECT count(*) FROM Зоны WHERE КодРаздела = Разделы.КодРаздела) FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 1"), "deleted division unused and unlinked")
+        Equal("Неиспользуемый", main.tableDivisions(2, 0).Value, "its row shows it")
+    End Sub
+
+    Public Sub TestDivisionNameWithApostropheRefused()
+        Dim main = StartOnDevice2()
+        SelectRow(main.tableDivisions, 1, 3)
+        Click(main.btnNewChgDivsn)
+        main.tableDivisions.EndEdit()
+        main.tableDivisions(3, 1).Value = "Кухня 'А'"
+        Answer(DialogResult.OK)
+        MouseDown(main.btnOkDivsn)
+        Equal("Раздел 2", Db("SELECT Наименование FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "nothing stored")
+        Check(Messages.Count = 1 AndAlso Messages(0).Contains("недопустимый символ"), "refused with a message")
+    End Sub
+
+    Public Sub TestZoneChangeStoredAndCancelled()
+        Dim main = StartOnDevice2()
+        Db("UPDATE Зоны SET Т_Автовзвод = 1 WHERE КодПрибора = 2 AND ПорядковыйНомер = 2")
+        SelectRow(main.tableZones, 1)
+        Click(main.btnNewChgZone)
+        main.tableZones.EndEdit()
+        main.tableZones(2, 1).Value = "Охранная"
+        main.tableZones(3, 1).Value = "Прихожая"
+        main.tableZones(5, 1).Value = "1"
+        MouseDown(main.btnOkZone)
+        Dim div1 = Db("SELECT КодРаздела FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 1")
+        Equal("0|Прихожая|" & div1 & "|0", Db("SELECT ТипЗоны || '|' || Наименование || '|' || КодРаздела || '|' || Т_Автовзвод FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "zone stored with default tactics")
+        Equal(2, Db("SELECT PART FROM Разделы WHERE КодРаздела = " & div1), "the division's mask holds zone 2")
+        Equal("Охранная", main.tableZones(2, 1).Value, "the row shows the type")
+        Equal("1", main.tableZones(5, 1).Value, "the row shows the division")
+        SelectRow(main.tableZones, 1)
+        Click(main.btnNewChgZone)
+        main.tableZones.EndEdit()
+        main.tableZones(3, 1).Value = "Чулан"
+        MouseDown(main.btnCancelZone)
+        Equal("Прихожая", main.tableZones(3, 1).Value, "cancel restores the row")
+        Equal("Прихожая", Db("SELECT Наименование FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "cancel stores nothing")
+    End Sub
+
+    Public Sub TestUnusedZoneHasNoDivision()
+        Dim main = StartOnDevice2()
+        Db("UPDATE Зоны SET КодРаздела = (SELECT КодРаздела FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 1) WHERE КодПрибора = 2 AND ПорядковыйНомер = 1")
+        SelectRow(main.tableAllDevices, 0) : SelectRow(main.tableAllDevices, 1)
+        SelectRow(main.tableZones, 0)
+        Click(main.btnNewChgZone)
+        main.tableZones.EndEdit()
+        main.tableZones(2, 0).Value = "Неиспользуемая"
+        Dim choices = DirectCast(main.tableZones(5, 0), DataGridViewComboBoxCell).Items
+        Check(choices.Count = 1 AndAlso CStr(choices(0)) = "-", "only '-' offered")
+        main.tableZones(5, 0).Value = "-"
+        MouseDown(main.btnOkZone)
+        Equal("4|0", Db("SELECT ТипЗоны || '|' || КодРаздела FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1"), "unused zone with no division")
+        Equal("-", main.tableZones(5, 0).Value, "the row shows no division")
+    End Sub
+
+    ' Opens the zone's extra dialog, lets act change it with Change and OK, and closes it.
+    Private Sub ExtraZone(ByVal main As mainFormVS, ByVal row As Integer, ByVal act As Action(Of Form))
+        SelectRow(main.tableZones, row)
+        Answer(Function(f)
+                   act(f)
+                   Return DialogResult.OK
+               End Function)
+        Click(main.btnExtraZone)
+    End Sub
+
+    Private Function Press(ByVal f As Form, ByVal name As String) As Button
+        Dim b = DirectCast(f.Controls.Find(name, True)(0), Button)
+        b.PerformClick()
+        Return b
+    End Function
+
+    Public Sub TestZoneExtraDialogsStoreAndReopen()
+        Dim main = StartOnDevice2()
+        Db("UPDATE Зоны SET ТипЗоны = 3 WHERE КодПрибора = 2 AND ПорядковыйНомер = 3")
+        SelectRow(main.tableAllDevices, 0) : SelectRow(main.tableAllDevices, 1)
+        ExtraZone(main, 0, Sub(f)
+                               Dim d = DirectCast(f, extParamAlarmZon)
+                               Press(d, "btnChange")
+                               d.licenseDelayInOut.Checked = True
+                               d.lowAlarm.Checked = True
+                               d.valueSMS.Text = "Вход"
+                               d.chbRele1.Checked = True
+                               Press(d, "btnOk")
+                           End Sub)
+        ExtraZone(main, 1, Sub(f)
+                               Dim d = DirectCast(f, extParmFireZon)
+                               Press(d, "btnChange")
+                               d.chb24hour.Checked = True
+                               d.valueSMS.Text = "Пожар"
+                               d.chbRele3.Checked = True
+                               Press(d, "btnOk")
+                           End Sub)
+        ExtraZone(main, 2, Sub(f)
+                               Dim d = DirectCast(f, extParmTechnZon)
+                               Press(d, "btnChange")
+                               d.chbFailVTS.Checked = True
+                               d.valueSMS.Text = "Вода"
+                               Press(d, "btnOk")
+                           End Sub)
+        Equal("1|1|Вход", Db("SELECT Т_ЗадержкаВходВыход || '|' || Т_ТихаяТревога || '|' || SMS FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1"), "alarm zone stored")
+        Equal("1|Пожар", Db("SELECT Т_Круглосуточно || '|' || SMS FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "fire zone stored")
+        Equal("1|Вода", Db("SELECT Т_ОтказВТС || '|' || SMS FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 3"), "technological zone stored")
+        Equal("1|0|2", Db("SELECT Реле1 || '|' || Реле2 || '|' || Реле3 FROM Приборы WHERE КодПрибора = 2"), "relays of the zones stored")
+        Equal("Пожар", main.tableZones(7, 1).Value, "the grid shows the SMS")
+        Dim shown As String = ""
+        ExtraZone(main, 0, Sub(f)
+                               Dim d = DirectCast(f, extParamAlarmZon)
+                               shown = d.licenseDelayInOut.Checked & "|" & d.lowAlarm.Checked & "|" & d.valueSMS.Text & "|" & d.chbRele1.Checked
+                               Press(d, "btnDefault")
+                               Press(d, "btnCancel")
+                           End Sub)
+        Equal("True|True|Вход|True", shown, "alarm zone reopened")
+        ExtraZone(main, 1, Sub(f)
+                               Dim d = DirectCast(f, extParmFireZon)
+                               shown = d.chb24hour.Checked & "|" & d.valueSMS.Text & "|" & d.chbRele3.Checked
+                           End Sub)
+        Equal("True|Пожар|True", shown, "fire zone reopened")
+        Equal("1|1|Вход", Db("SELECT Т_ЗадержкаВходВыход || '|' || Т_ТихаяТревога || '|' || SMS FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1"), "cancel stores nothing")
+    End Sub
+
+    ' The Keys form of the selected zone; act works in it before it is closed.
+    Private Sub KeysOfZone(ByVal main As mainFormVS, ByVal act As Action(Of VCPCGSM_2.Keys))
+        SelectRow(main.tableZones, 0)
+        Answer(Function(f)
+                   act(DirectCast(f, VCPCGSM_2.Keys))
+                   Return DialogResult.OK
+               End Function)
+        Click(main.btnKeysZone)
+    End Sub
+
+    Public Sub TestKeysAddChangeDelete()
+        Dim main = StartOnDevice2()
+        Dim zone = Db("SELECT КодЗоны FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1")
+        KeysOfZone(main, Sub(k)
+                             k.newKey.PerformClick()
+                             k.inputValueKey.PerformClick()
+                             Dim row = k.keysZone.RowCount - 1
+                             k.keysZone.EndEdit()
+                             k.keysZone(5, row).Value = "0123456789AB"
+                             k.keysZone(3, row).Value = "Иванов"
+                             MouseDown(k.okEditKey)
+                         End Sub)
+        Equal("1|0123456789AB|Иванов|0", Db("SELECT НомерКлючаВПриборе || '|' || ИД_КЛЮЧА || '|' || ФИО || '|' || ТипКлюча FROM Ключи WHERE КодЗоны = " & zone), "key added")
+        Equal("1,", main.tableZones(6, 0).Value, "the zone shows its key")
+        KeysOfZone(main, Sub(k)
+                             SelectRow(k.keysZone, 0, 3)
+                             k.changeKey.PerformClick()
+                             k.keysZone.EndEdit()
+                             k.keysZone(5, 0).Value = "0123456789AC"
+                             MouseDown(k.okEditKey)
+                         End Sub)
+        Equal("0123456789AC", Db("SELECT ИД_КЛЮЧА FROM Ключи WHERE КодЗоны = " & zone), "key changed")
+        KeysOfZone(main, Sub(k)
+                             SelectRow(k.keysZone, 0, 3)
+                             Answer(DialogResult.OK)
+                             k.btnDelKey.PerformClick()
+                         End Sub)
+        Equal(0, Db("SELECT count(*) FROM Ключи"), "key deleted")
+        Equal("-", main.tableZones(6, 0).Value, "the zone shows no key")
+    End Sub
+
+    Public Sub TestShortKeyRefused()
+        Dim main = StartOnDevice2()
+        KeysOfZone(main, Sub(k)
+                             k.newKey.PerformClick()
+                             k.inputValueKey.PerformClick()
+                             k.keysZone.EndEdit()
+                             k.keysZone(5, k.keysZone.RowCount - 1).Value = "0123"
+                             Answer(DialogResult.OK)
+                             MouseDown(k.okEditKey)
+                             MouseDown(k.cancelEditKey)
+                         End Sub)
+        Equal(0, Db("SELECT count(*) FROM Ключи"), "nothing stored")
+        Check(Messages.Count = 1 AndAlso Messages(0).Contains("ровно 12 символов"), "refused with okEditKey's message")
+    End Sub
+End Module
