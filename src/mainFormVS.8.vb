@@ -425,6 +425,39 @@ Partial Public Class mainFormVS
         End ' закрытие если н-но 
     End Sub
 
+    ' закрытие окна: сжатие базы данных при необходимости, как и при выходе
+    Private Sub mainFormVS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        checkLimSizeDB()
+    End Sub
+
+    ' копия базы данных
+    Private Sub КопияБДToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles КопияБДToolStripMenuItem.Click, ErertToolStripMenuItem.Click
+        copyDBWithNewName()
+    End Sub
+
+    ' настройки вида программы
+    Private Sub menuImagePro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles menuImagePro.Click, ВидПрограммыToolStripMenuItem.Click
+        Dim checks() As CheckBox = {childSetting.chbIsColmnParmtrs, childSetting.chbIsColmnNames, childSetting.cbAllTablesAlwaysVisible,
+                                    childSetting.cbAllTablesAlwaysVisibleHz, childSetting.cbResetZoneToRele}
+        Dim before() As Boolean = checks.Select(Function(c) c.Checked).ToArray()
+        If childSetting.ShowDialog(Me) = DialogResult.OK Then
+            ReSizeTableDivisionsAndZones()
+            If tableAllDevices.RowCount > 0 Then selectZones(False, CStr(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value), 0)
+        Else
+            For i As Integer = 0 To checks.Length - 1
+                checks(i).Checked = before(i)
+            Next
+        End If
+    End Sub
+
+    ' о программе
+    Private Sub ОПрограммеToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles ОПрограммеToolStripMenuItem.Click, ToolStripButton6.Click
+        MsgBox(My.Application.Info.Title & Chr(13) & "Версия " & My.Application.Info.Version.ToString, MsgBoxStyle.Information, "О программе")
+    End Sub
+
     '--------------подпрограммы выбора и разукрашивания тактик---------------------
     '---сброс цвета 
     Private Sub SetDefColotAllTaktik()

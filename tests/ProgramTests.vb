@@ -1,0 +1,78 @@
+Imports System.IO
+
+' J19-J22: settings, the database backup, exit and About.
+Public Module ProgramTests
+
+    Public Sub TestSettingsHideAndShowZoneColumn()
+        FreshDb(TwoDevices)
+        Dim main = StartMain()
+        Answer(Function(f)
+                   DirectCast(f, setting).chbIsColmnParmtrs.Checked = True
+                   DirectCast(f, setting).btnOkSetting.PerformClick()
+                   Return DialogResult.None
+               End Function)
+        Click(main.menuImagePro)
+        Check(main.tableZones.Columns(4).Visible, "parameters column shown")
+        Answer(Function(f)
+                   DirectCast(f, setting).chbIsColmnParmtrs.Checked = False
+                   Return DialogResult.Cancel
+               End Function)
+        Click(main.ВидПрограммыToolStripMenuItem)
+        Check(main.tableZones.Columns(4).Visible, "cancel changes nothing")
+        Answer(Function(f)
+                   DirectCast(f, setting).chbIsColmnParmtrs.Checked = False
+                   DirectCast(f, setting).btnOkSetting.PerformClick()
+                   Return DialogResult.None
+               End Function)
+        Click(main.ВидПрограммыToolStripMenuItem)
+        Check(Not main.tableZones.Columns(4).Visible, "parameters column hidden again")
+    End Sub
+
+    Public Sub TestDatabaseBackup()
+        FreshDb(TwoDevices)
+        For Each old In Directory.GetFiles(Path.GetDirectoryName(DbPath), "ZalrariaDom_*.vdb")
+            File.Delete(old)
+        Next
+        Dim main = StartMain()
+        Answer(DialogResult.OK)
+        Click(main.КопияБДToolStripMenuItem)
+        Dim copies = Directory.GetFiles(Path.GetDirectoryName(DbPath), "ZalrariaDom_*.vdb")
+        Equal(1, copies.Length, "one copy made")
+        Check(Messages(0).Contains(Path.GetFileName(copies(0))), "the message says where: " & Messages(0))
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & copies(0))
+            conn.Open()
+            Dim cmd = conn.CreateCommand()
+            cmd.CommandText = "SELECT group_concat(НомерПрибора) FROM Приборы"
+            Equal("11,22", cmd.ExecuteScalar(), "the copy holds the devices")
+        End Using
+    End Sub
+
+    Public Sub TestCloseCompactsOnlyAnOverLimitDatabase()
+        FreshDb(TwoDevices)
+        Dim main = StartMain()
+        Dim small As Long = New FileInfo(DbPath).Length
+        main.Close()
+        Application.DoEvents()
+        Equal(small, New FileInfo(DbPath).Length, "under the limit: left as is")
+        Db("CREATE TABLE Мусор (x BLOB); INSERT INTO Мусор VALUES (randomblob(1500000)); DROP TABLE Мусор;")
+        Check(New FileInfo(DbPath).Length > 1000000, "over the limit")
+        main = StartMain()
+        main.Close()
+        Application.DoEvents()
+        Check(New FileInfo(DbPath).Length < 1000000, "compacted")
+        Equal("11,22", Db("SELECT group_concat(НомерПрибора) FROM Приборы"), "devices intact")
+        Equal(20, Db("SELECT count(*) FROM ТелефоныДозвона"), "phones intact")
+    End Sub
+
+    Public Sub TestAboutNamesTheVersion()
+        FreshDb()
+        Dim main = StartMain()
+        Answer(DialogResult.OK)
+        Click(main.ОПрограммеToolStripMenuItem)
+        Answer(DialogResult.OK)
+        Click(main.ToolStripButton6)
+        Equal(2, Messages.Count, "both show the message")
+        ' My.Application.Info describes the program that runs: here, the tests.
+        Check(Messages(0).Contains("Версия " & Reflection.Assembly.GetEntryAssembly().GetName().Version.ToString()), "names the version: " & Messages(0))
+    End Sub
+End Module
