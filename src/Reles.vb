@@ -1094,6 +1094,6 @@ Public Class Reles
   ''' changes were saved.
   ''' </summary>
   Private Sub Reles_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-    ExtParamOnDevice.altLogicRele.Enabled = True
+    CType(Me.Owner, ExtParamOnDevice).altLogicRele.Enabled = True
   End Sub
 End Class

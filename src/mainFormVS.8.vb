@@ -452,6 +452,13 @@ Partial Public Class mainFormVS
         End If
     End Sub
 
+    ' контроль температуры (только для приборов, которым он доступен)
+    Private Sub КонтрольТемпературыToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles КонтрольТемпературыToolStripMenuItem1.Click, ToolStripButton5.Click
+        If Not КонтрольТемпературыToolStripMenuItem1.Enabled Then Exit Sub
+        childCtrlTempDevice.ShowDialog(Me)
+    End Sub
+
     ' о программе
     Private Sub ОПрограммеToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ОПрограммеToolStripMenuItem.Click, ToolStripButton6.Click

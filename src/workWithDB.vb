@@ -246,6 +246,26 @@ Public Class workWithDB
         Return IsTermostabilization(CUInt(code))
     End Function
 
+    ' The temperature columns, in this order.
+    Private Shared ReadOnly tempColumns() As String = {"ТемперМинЗона1", "ТемперМаксЗона1", "ТемперМинЗона2", "ТемперМаксЗона2", "ТемперМинЗона3", "ТемперМаксЗона3",
+        "ТемперТермстаблзатра", "ПривязкаТермстаблзКЗоне", "НагревОхлажд", "ДоступВыборТермостблзр", "ДоступВыборТермЗона1", "ДоступВыборТермЗона2", "ДоступВыборТермЗона3"}
+
+    ''' <summary>0..5 min and max of zones 1-3, 6 the thermostabilization temperature, 7 its zone, 8 heating (1) or cooling (0),
+    ''' 9 thermostabilization on, 10..12 zones 1-3 on.</summary>
+    Public Function GetTempParamsOfDev(ByVal code As UInteger) As Integer()
+        Dim r(,) As String = Rows(13, "SELECT " & String.Join(", ", tempColumns) & " FROM Приборы WHERE КодПрибора = ?", code)
+        Dim res(12) As Integer
+        For i As Integer = 0 To 12
+            res(i) = If(i < 8, CInt(Val(r(0, i))), If(CBool(r(0, i)), 1, 0))
+        Next
+        Return res
+    End Function
+
+    Public Sub UpdateTempParamsOfDev(ByVal code As UInteger, ByVal t() As Integer)
+        Exec("UPDATE Приборы SET " & String.Join(" = ?, ", tempColumns) & " = ? WHERE КодПрибора = ?",
+             t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7), t(8) <> 0, t(9) <> 0, t(10) <> 0, t(11) <> 0, t(12) <> 0, code)
+    End Sub
+
     ' Heat control (the heat-control tactic) is thermostabilization through relay 2.
     Public Sub UpdateManageHeat(ByVal code As UInteger, ByVal onOff As Boolean)
         Exec("UPDATE Приборы SET ДоступВыборТермостблзр = ? WHERE КодПрибора = ?", onOff, code)

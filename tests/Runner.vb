@@ -21,6 +21,12 @@ Public Module Runner
             Next
         Next
         Console.WriteLine(passed & " passed, " & failed & " failed")
-        Environment.Exit(If(failed = 0, 0, 1))
+        Console.Out.Flush()
+        ' Ends at once: Mono's finalizers of the dialogs that had an owner fail at shutdown.
+        _exit(If(failed = 0, 0, 1))
+    End Sub
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Sub _exit(ByVal status As Integer)
     End Sub
 End Module
