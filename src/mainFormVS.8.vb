@@ -478,6 +478,88 @@ Partial Public Class mainFormVS
     End Sub
 
 
+    '---выбор тактики: типы и разделы зон выбранного прибора по её названию
+    ' Тип каждой зоны по тактике (0 охранная, 1 точка доступа, 2 пожарная, 3 технологическая)
+    Private Function TaktikZoneTypes(ByVal numTaktik As Integer, ByVal countZone As Integer) As Integer()
+        Dim types(countZone - 1) As Integer
+        Select Case numTaktik
+            Case 1 : types(0) = techZone                                      ' управление теплом, контроль протечки
+            Case 2, 7 : types(0) = alarmPAZone                                ' минимальная, надежная охрана
+            Case 3 : types(0) = alarmPAZone : types(countZone - 1) = fireZone ' дача
+            Case 4, 5 : types(0) = alarmPAZone : types(1) = fireZone          ' для дома и офиса
+            Case 6 : For i As Integer = 0 To countZone - 1 : types(i) = fireZone : Next ' охрана от пожара
+        End Select
+        Return types
+    End Function
+
+    Private Sub ApplyTaktik(ByVal numTaktik As Integer, ByVal itemTaktik As ToolStripMenuItem)
+        If tableAllDevices.CurrentRow Is Nothing Then Exit Sub
+        ' доступность тактик для типа прибора
+        ВыборТактикиToolStripMenuItem_MouseDown(itemTaktik, Nothing)
+        If Not itemTaktik.Enabled Then Exit Sub
+        If MsgBox("ВНИМАНИЕ!  Тактика '" & itemTaktik.Text & "' заменит типы, разделы, SMS и реле зон прибора!     Продолжить?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Внимание!") = MsgBoxResult.Cancel Then Exit Sub
+
+        Dim codeDev As UInteger = CUInt(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value)
+        Dim types() As Integer = TaktikZoneTypes(numTaktik, tableZones.RowCount)
+        Dim maskT(8) As Boolean
+        For i As Integer = 0 To tableZones.RowCount - 1
+            ' охранные зоны - в раздел 1 (вариант 2: вторая половина - в раздел 2)
+            Dim numDiv As Integer = 0
+            If types(i) = alarmZone Or types(i) = alarmPAZone Then numDiv = If(numTaktik = 5 And i >= tableZones.RowCount \ 2, 2, 1)
+            Dim codeDiv As UInteger = 0
+            If numDiv > 0 Then
+                codeDiv = CUInt(tableDivisions(0, numDiv - 1).Value)
+                dataIO_DB.UpdateDivisToDB(codeDiv, typeDivAndZone(alarmZone), CStr(tableDivisions(3, numDiv - 1).Value))
+            End If
+            Dim codeZone As UInteger = CUInt(tableZones(0, i).Value)
+            If types(i) <> alarmZone And types(i) <> alarmPAZone Then dataIO_DB.DelKeysZone(codeZone)
+            dataIO_DB.UpdateZonesPrt1(codeZone, CUInt(types(i)), codeDiv, CStr(tableZones(3, i).Value))
+            dataIO_DB.SetDefTaktsZone(CInt(codeZone), maskT)
+            saveSmsReleInZone(codeZone, "", False, False, False)
+        Next
+        dataIO_DB.UpdatePartDivisions(codeDev)
+        dataIO_DB.ResetRelaysWithoutZones(codeDev)
+        If numTaktik = 1 Then ManageHeat(True)
+        updateAfterSelDevice(False, codeDev)
+        SetDefColotAllTaktik()
+        itemTaktik.BackColor = Color.LightGray
+    End Sub
+
+    Private Sub УправлениетепломToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles УправлениетепломToolStripMenuItem.Click, ToolStripMenuItem1.Click
+        ApplyTaktik(1, УправлениетепломToolStripMenuItem)
+    End Sub
+
+    Private Sub МинимальнаяВСПК2ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles МинимальнаяВСПК2ToolStripMenuItem.Click, ToolStripMenuItem2.Click
+        ApplyTaktik(2, МинимальнаяВСПК2ToolStripMenuItem)
+    End Sub
+
+    Private Sub ДачаToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles ДачаToolStripMenuItem.Click, ToolStripMenuItem3.Click
+        ApplyTaktik(3, ДачаToolStripMenuItem)
+    End Sub
+
+    Private Sub ДляДомаИОфисаВариант1ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles ДляДомаИОфисаВариант1ToolStripMenuItem.Click, ToolStripMenuItem4.Click
+        ApplyTaktik(4, ДляДомаИОфисаВариант1ToolStripMenuItem)
+    End Sub
+
+    Private Sub ДляДомаИОфисаВариант2ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles ДляДомаИОфисаВариант2ToolStripMenuItem.Click, ToolStripMenuItem5.Click
+        ApplyTaktik(5, ДляДомаИОфисаВариант2ToolStripMenuItem)
+    End Sub
+
+    Private Sub ОхранаОтПожараToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles ОхранаОтПожараToolStripMenuItem.Click, ToolStripMenuItem6.Click
+        ApplyTaktik(6, ОхранаОтПожараToolStripMenuItem)
+    End Sub
+
+    Private Sub НадежнаяОхранаToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles НадежнаяОхранаToolStripMenuItem.Click, ToolStripMenuItem7.Click
+        ApplyTaktik(7, НадежнаяОхранаToolStripMenuItem)
+    End Sub
+
     ' ------------Проверка наличия типа и выбор доступности такик
     Private Sub ВыборТактикиToolStripMenuItem_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ВыборТактикиToolStripMenuItem.MouseDown
         Dim mTypeDevice As Integer 'тип прибора

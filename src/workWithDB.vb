@@ -266,6 +266,16 @@ Public Class workWithDB
              t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7), t(8) <> 0, t(9) <> 0, t(10) <> 0, t(11) <> 0, t(12) <> 0, code)
     End Sub
 
+    ' A relay left with no zones takes its default type again, except a remote-controlled one,
+    ' and the double relays and the alternative logic are off, as a change of zone type leaves them.
+    Public Sub ResetRelaysWithoutZones(ByVal code As UInteger)
+        Exec("UPDATE Приборы SET Double = 0, AlternLogicRele = 0, " &
+             "ТипРеле1 = CASE WHEN Реле1 = 0 AND ТипРеле1 <> ? THEN ? ELSE ТипРеле1 END, " &
+             "ТипРеле2 = CASE WHEN Реле2 = 0 AND ТипРеле2 <> ? THEN ? ELSE ТипРеле2 END, " &
+             "ТипРеле3 = CASE WHEN Реле3 = 0 AND ТипРеле3 <> ? THEN ? ELSE ТипРеле3 END WHERE КодПрибора = ?",
+             constTRele_DIST, releDefault(0, 0), constTRele_DIST, releDefault(1, 0), constTRele_DIST, releDefault(2, 0), code)
+    End Sub
+
     ' Heat control (the heat-control tactic) is thermostabilization through relay 2.
     Public Sub UpdateManageHeat(ByVal code As UInteger, ByVal onOff As Boolean)
         Exec("UPDATE Приборы SET ДоступВыборТермостблзр = ? WHERE КодПрибора = ?", onOff, code)
@@ -341,6 +351,11 @@ Public Class workWithDB
 
     Public Sub DelRelationDivAndZones(ByVal codeDiv As UInteger)
         Exec("UPDATE Зоны SET КодРаздела = 0 WHERE КодРаздела = ?", codeDiv)
+    End Sub
+
+    ' Each division's mask: bit n for zone n+1 of the division.
+    Public Sub UpdatePartDivisions(ByVal codeDev As UInteger)
+        Exec("UPDATE Разделы SET PART = (SELECT COALESCE(SUM(1 << (ПорядковыйНомер - 1)), 0) FROM Зоны WHERE Зоны.КодРаздела = Разделы.КодРаздела) WHERE КодПрибора = ?", codeDev)
     End Sub
 
     Public Function GetNumbersDivForZone(ByVal sql As String) As UInteger()
@@ -515,6 +530,10 @@ Public Class workWithDB
         Next
         Return res
     End Function
+
+    Public Sub DelKeysZone(ByVal codeZone As UInteger)
+        Exec("DELETE FROM Ключи WHERE КодЗоны = ?", codeZone)
+    End Sub
 
     Public Function DelKey(ByVal codeKey As UInteger) As Integer
         Exec("DELETE FROM Ключи WHERE КодКлюча = ?", codeKey)
