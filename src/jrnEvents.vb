@@ -41,7 +41,7 @@ Public Class jrnEvents
 
     Private Sub ShowDateOnScreen()
         'Задаем имя файла
-        OpenFileDialog1.FileName = "LOG.txt"
+        OpenFileDialog1.FileName = "LOG.TXT"
         'Задаем расширение файла по умолчанию
         OpenFileDialog1.DefaultExt = "txt"
         'Определяем фильтр, чтобы выводились в Диалоге только файлы с расширением TXT

@@ -49,8 +49,9 @@ Partial Public Class mainFormVS
             ' readiness is checked first.
             If Drive_1.IsReady Then
                 ' The first ready drive whose label equals seekingLabel wins.
-                If Drive_1.VolumeLabel = seekingLabel Then
-                    Return Drive_
+                ' Under Mono a drive is a mount point named after the label, given without the separator.
+                If Drive_1.VolumeLabel = seekingLabel Or GetFileName(Drive_.TrimEnd(DirectorySeparatorChar)) = seekingLabel Then
+                    Return Drive_.TrimEnd(DirectorySeparatorChar) & DirectorySeparatorChar
                 End If
             End If
         Next

@@ -459,6 +459,18 @@ Partial Public Class mainFormVS
         childCtrlTempDevice.ShowDialog(Me)
     End Sub
 
+    ' журнал событий прибора
+    Private Sub ЖурналСобытийToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ЖурналСобытийToolStripMenuItem.Click
+        Dim childJrnEvents As New jrnEvents
+        childJrnEvents.ShowDialog(Me)
+    End Sub
+
+    ' установка часов реального времени прибора
+    Private Sub УстановкаЧасовРеальногоВремениПрибораToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles УстановкаЧасовРеальногоВремениПрибораToolStripMenuItem.Click, УстановкаЧасовРеальногоВремениПрибораToolStripMenuItem1.Click
+        SetWatchDevice()
+    End Sub
+
     ' о программе
     Private Sub ОПрограммеToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ОПрограммеToolStripMenuItem.Click, ToolStripButton6.Click

@@ -7,4 +7,9 @@ Public Class setting
         Me.Close()
     End Sub
 
+
+    Private Sub btnSetWatch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetWatch.Click
+        mainFormVS.SetWatchDevice()
+    End Sub
+
 End Class

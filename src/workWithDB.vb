@@ -517,6 +517,18 @@ Public Class workWithDB
     End Function
 #End Region
 
+#Region "Конфигурация"
+    ''' <summary>The columns of the device's records in table (Приборы, or one record a number in the others), (record, column).</summary>
+    Public Function GetRowsOfDev(ByVal table As String, ByVal codeDev As UInteger, ByVal columns() As String) As String(,)
+        Return Rows(columns.Length, "SELECT " & String.Join(", ", columns) & " FROM " & table & " WHERE КодПрибора = ?" & If(table = "Приборы", "", " ORDER BY ПорядковыйНомер"), codeDev)
+    End Function
+
+    ''' <summary>The device's keys: (key, 0) ИД_КЛЮЧА, (key, 1) the zone's number, (key, 2) ТипКлюча.</summary>
+    Public Function GetKeysOfDev(ByVal codeDev As UInteger) As String(,)
+        Return Rows(3, "SELECT Ключи.ИД_КЛЮЧА, Зоны.ПорядковыйНомер, Ключи.ТипКлюча FROM Ключи, Зоны WHERE Ключи.КодЗоны = Зоны.КодЗоны AND Зоны.КодПрибора = ? ORDER BY Ключи.НомерКлючаВПриборе", codeDev)
+    End Function
+#End Region
+
 #Region "Ключи"
     ''' <summary>(field, key): КодКлюча, НомерКлючаВСистеме, НомерКлючаВПриборе, ФИО, ТипКлюча, ИД_КЛЮЧА, ИД_КЛЮЧА_ПОРТАЛ.</summary>
     Public Function GetAllKeysZone(ByVal sql As String, ByVal codeZone As Integer) As String(,)

@@ -61,6 +61,8 @@ Public Module Helpers
     End Sub
 
     Private Sub modalTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles modalTimer.Tick
+        ' The wait for the panel closes by itself; the window that waits is answered after it.
+        If Application.OpenForms.OfType(Of WaitRestartDevice)().Any() Then Return
         Dim modal As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If modal Is Nothing Then Return
         If answers.Count = 0 Then
@@ -80,6 +82,18 @@ Public Module Helpers
                                          If result <> DialogResult.None And Not modal.IsDisposed Then modal.DialogResult = result
                                      End Sub))
     End Sub
+
+    ' The panel stand-in: started with a fresh journal, or stopped.
+    Public ReadOnly PanelDrive As String = "/media/ZALRARIA-GSM/"
+
+    Public Sub Panel(ByVal action As String)
+        Dim p = Diagnostics.Process.Start("bash", Path.Combine(TestsDir, "..", "stubs", "panel") & " " & action)
+        p.WaitForExit()
+    End Sub
+
+    Public Function PanelFile(ByVal name As String) As String
+        Return File.ReadAllText(PanelDrive & name, Text.Encoding.GetEncoding(1251))
+    End Function
 
     ' A mouse press on a control, for the handlers that answer MouseDown.
     Public Sub MouseDown(ByVal c As Control)
