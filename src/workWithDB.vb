@@ -523,6 +523,30 @@ Public Class workWithDB
         Return Rows(columns.Length, "SELECT " & String.Join(", ", columns) & " FROM " & table & " WHERE КодПрибора = ?" & If(table = "Приборы", "", " ORDER BY ПорядковыйНомер"), codeDev)
     End Function
 
+    ''' <summary>Stores values in columns of the device's record in table: in Приборы its only one, elsewhere the one of that number.</summary>
+    Public Sub UpdateRowOfDev(ByVal table As String, ByVal codeDev As UInteger, ByVal order As Integer, ByVal columns() As String, ByVal values() As Object)
+        If columns.Length = 0 Then Exit Sub
+        Dim args As New List(Of Object)(values)
+        args.Add(codeDev)
+        If table <> "Приборы" Then args.Add(order)
+        Exec("UPDATE " & table & " SET " & String.Join(" = ?, ", columns) & " = ? WHERE КодПрибора = ?" & If(table = "Приборы", "", " AND ПорядковыйНомер = ?"), args.ToArray())
+    End Sub
+
+    ''' <summary>The device's keys become these: (key, 0) ИД_КЛЮЧА, (key, 1) the zone's number, (key, 2) ТипКлюча.
+    ''' A key already stored keeps its owner; the others are removed.</summary>
+    Public Sub SetKeysOfDev(ByVal codeDev As UInteger, ByVal keys As List(Of String()))
+        Const zonesOfDev As String = "SELECT КодЗоны FROM Зоны WHERE КодПрибора = ?"
+        Dim ids As New List(Of Object)(keys.Select(Function(k) k(0)))
+        Exec("DELETE FROM Ключи WHERE КодЗоны IN (" & zonesOfDev & ") AND ИД_КЛЮЧА NOT IN (" & String.Join(", ", ids.Select(Function(k) "?")) & ")",
+             New Object() {codeDev}.Concat(ids).ToArray())
+        For n As Integer = 0 To keys.Count - 1
+            Dim zone As Object = Scalar("SELECT КодЗоны FROM Зоны WHERE КодПрибора = ? AND ПорядковыйНомер = ?", codeDev, CInt(keys(n)(1)))
+            If Exec("UPDATE Ключи SET КодЗоны = ?, ТипКлюча = ?, НомерКлючаВПриборе = ? WHERE ИД_КЛЮЧА = ? AND КодЗоны IN (" & zonesOfDev & ")", zone, CInt(keys(n)(2)), n + 1, keys(n)(0), codeDev) = 0 Then
+                Exec("INSERT INTO Ключи (НомерКлючаВСистеме, НомерКлючаВПриборе, ФИО, ТипКлюча, ИД_КЛЮЧА, ИД_КЛЮЧА_ПОРТАЛ, КодЗоны) VALUES (?, ?, '', ?, ?, '0', ?)", n + 1, n + 1, CInt(keys(n)(2)), keys(n)(0), zone)
+            End If
+        Next
+    End Sub
+
     ''' <summary>The device's keys: (key, 0) ИД_КЛЮЧА, (key, 1) the zone's number, (key, 2) ТипКлюча.</summary>
     Public Function GetKeysOfDev(ByVal codeDev As UInteger) As String(,)
         Return Rows(3, "SELECT Ключи.ИД_КЛЮЧА, Зоны.ПорядковыйНомер, Ключи.ТипКлюча FROM Ключи, Зоны WHERE Ключи.КодЗоны = Зоны.КодЗоны AND Зоны.КодПрибора = ? ORDER BY Ключи.НомерКлючаВПриборе", codeDev)
