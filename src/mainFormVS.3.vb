@@ -88,7 +88,7 @@ Partial Public Class mainFormVS
         ' load.
         tableZones.Rows(numRow).Cells(4).Value = ""
         Select Case typeZone
-            Case "Охранная", "Охранная - Точка Доступа"
+            Case "Охранная", "Охранная - Точка доступа"
                 Dim addParmValues As String
                 typeZoneN = 0
                 addParmValues = dataIO_DB.GetAddParmsZoneAlrmForScr(codeZone)

@@ -336,10 +336,14 @@ Public Class workWithDB
 #Region "Разделы"
     ''' <summary>(record, field): 0 code, 1 number, 2 type, 3 name.</summary>
     Public Function GetDivisions(ByVal codeDev As String) As String(,)
-        Dim r(,) As String = Rows(4, "SELECT КодРаздела, ПорядковыйНомер, ТипРаздела, Наименование FROM Разделы WHERE КодПрибора = ? ORDER BY ПорядковыйНомер", CInt(codeDev))
+        Return WithTypeText(Rows(4, "SELECT КодРаздела, ПорядковыйНомер, ТипРаздела, Наименование FROM Разделы WHERE КодПрибора = ? ORDER BY ПорядковыйНомер", CInt(codeDev)), typesDivision)
+    End Function
+
+    ' Field 2 of the records, a type code, as its text.
+    Private Function WithTypeText(ByVal r(,) As String, ByVal names() As String) As String(,)
         If r(0, 0) IsNot Nothing Then
             For i As Integer = 0 To UBound(r, 1)
-                r(i, 2) = typesDivision(CInt(r(i, 2)))
+                r(i, 2) = names(CInt(r(i, 2)))
             Next
         End If
         Return r
@@ -392,13 +396,7 @@ Public Class workWithDB
 #Region "Зоны"
     ''' <summary>(record, field): 0 code, 1 number, 2 type, 3 name, 7 SMS.</summary>
     Public Function GetZones1(ByVal codeDev As String) As String(,)
-        Dim r(,) As String = Rows(8, "SELECT КодЗоны, ПорядковыйНомер, ТипЗоны, Наименование, КодРаздела, '', '', SMS FROM Зоны WHERE КодПрибора = ? ORDER BY ПорядковыйНомер", CInt(codeDev))
-        If r(0, 0) IsNot Nothing Then
-            For i As Integer = 0 To UBound(r, 1)
-                r(i, 2) = typesZone(CInt(r(i, 2)))
-            Next
-        End If
-        Return r
+        Return WithTypeText(Rows(8, "SELECT КодЗоны, ПорядковыйНомер, ТипЗоны, Наименование, КодРаздела, '', '', SMS FROM Зоны WHERE КодПрибора = ? ORDER BY ПорядковыйНомер", CInt(codeDev)), typesZone)
     End Function
 
     Public Function GetNumDivForZone(ByVal codeZone As String) As String

@@ -4,7 +4,7 @@ Imports System.IO
 Public Module ProgramTests
 
     Public Sub TestSettingsHideAndShowZoneColumn()
-        FreshDb(TwoDevices)
+        FreshDb(TwoDevices & "UPDATE Зоны SET ТипЗоны = 1, Т_ЗадержкаВходВыход = 1, SMS = 'Вход' WHERE КодПрибора = 1 AND ПорядковыйНомер = 1;")
         Dim main = StartMain()
         Answer(Function(f)
                    DirectCast(f, setting).chbIsColmnParmtrs.Checked = True
@@ -13,6 +13,7 @@ Public Module ProgramTests
                End Function)
         Click(main.menuImagePro)
         Check(main.tableZones.Columns(4).Visible, "parameters column shown")
+        Equal("Задержка; SMS: Вход; ", main.tableZones(4, 0).Value, "the access point's parameters")
         Answer(Function(f)
                    DirectCast(f, setting).chbIsColmnParmtrs.Checked = False
                    Return DialogResult.Cancel
