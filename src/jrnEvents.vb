@@ -61,8 +61,8 @@ Public Class jrnEvents
                 Do
                     temporaryString = sr.ReadLine()
                     If temporaryString Is Nothing Then Exit Do
-                    ' Each line ends with a carriage return so the box keeps the line breaks.
-                    RichTextBox1.AppendText(temporaryString & Chr(13))
+                    ' Each line ends with a line break so the box keeps the lines apart.
+                    RichTextBox1.AppendText(temporaryString & vbCrLf)
                 Loop
             End Using
         Catch ex As Exception

@@ -56,17 +56,19 @@ Public Module PanelTests
             File.Delete(PanelDrive & "LOG.TXT")
             Dim main = StartMain()
             SelectRow(main.tableAllDevices, 1)
-            Dim first As String = "", refreshed As String = ""
+            Dim first As String = "", firstLines, refreshedLines As Integer
             Answer(Function(f)
                        Dim j = DirectCast(f, jrnEvents)
                        first = j.RichTextBox1.Text
+                       firstLines = j.RichTextBox1.Lines.Length
                        j.refreshJrnEvnt.PerformClick()
-                       refreshed = j.RichTextBox1.Text
+                       refreshedLines = j.RichTextBox1.Lines.Length
                        Return DialogResult.Cancel
                    End Function)
             Click(main.ЖурналСобытийToolStripMenuItem)
             Check(first.Contains("Прибор включен") And first.Contains("Запрошен журнал событий"), "the journal shows the panel's lines: " & first)
-            Equal(first.Split(ChrW(13)).Length + 1, refreshed.Split(ChrW(13)).Length, "refresh shows a new line")
+            Check(firstLines >= 2, "one line a record")
+            Equal(firstLines + 1, refreshedLines, "refresh shows a new line")
         Finally
             Panel("stop")
         End Try
