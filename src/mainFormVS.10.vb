@@ -60,11 +60,6 @@ Partial Public Class mainFormVS
         MsgBox("Конфигурация прибора прочитана: " & pathFile, MsgBoxStyle.Information, "")
     End Sub
 
-    ' Значение строки файла, если она есть
-    Private Function HasValue(ByVal section As Dictionary(Of String, String), ByVal key As String, ByRef value As String) As Boolean
-        Return section.TryGetValue(key, value)
-    End Function
-
     Private Function ConfNumber(ByVal value As String) As Long
         value = Trim(value)
         If value.StartsWith("0x") Then Return Convert.ToInt64(value.Substring(2), 16)
@@ -76,14 +71,14 @@ Partial Public Class mainFormVS
         Dim columns As New List(Of String), values As New List(Of Object)
         Dim fields() As String = {"PRIBOR", "НомерПрибора", "PAROL", "Пароль", "UPRAV", "ВходящийЗвонок", "POVTOR", "ПовторДозвона", "USSD", "USSD"}
         For i As Integer = 0 To fields.Length - 1 Step 2
-            If HasValue(gsm, fields(i), value) Then
+            If gsm.TryGetValue(fields(i), value) Then
                 columns.Add(fields(i + 1))
                 values.Add(If(fields(i) = "PRIBOR", CStr(ConfNumber(value)), If(fields(i) = "UPRAV", CObj(value = "1"), value)))
             End If
         Next
         ' U1-U3: "мин,макс" или пусто - зона выключена; U4: "зона,температура,нагрев" или пусто
         For i As Integer = 1 To 3
-            If HasValue(gsm, "U" & i, value) Then
+            If gsm.TryGetValue("U" & i, value) Then
                 columns.Add("ДоступВыборТермЗона" & i) : values.Add(value <> "")
                 If value <> "" Then
                     columns.Add("ТемперМинЗона" & i) : values.Add(ConfNumber(Split(value, ",")(0)))
@@ -91,7 +86,7 @@ Partial Public Class mainFormVS
                 End If
             End If
         Next
-        If HasValue(gsm, "U4", value) Then
+        If gsm.TryGetValue("U4", value) Then
             columns.Add("ДоступВыборТермостблзр") : values.Add(value <> "")
             If value <> "" Then
                 columns.AddRange({"ПривязкаТермстаблзКЗоне", "ТемперТермстаблзатра", "НагревОхлажд"})
@@ -103,7 +98,7 @@ Partial Public Class mainFormVS
         ' T0-T9: "*" или "номер,1г1,...,8г8,продолжать"; Z0-Z9 - зона телефона
         For i As Integer = 0 To 9
             columns.Clear() : values.Clear()
-            If HasValue(gsm, "T" & i, value) Then
+            If gsm.TryGetValue("T" & i, value) Then
                 Dim f() As String = Split(value, ",")
                 columns.AddRange({"Телефон", "ТелефонЦифры"})
                 If Trim(value) = "*" Or f.Length < 10 Then
@@ -120,7 +115,7 @@ Partial Public Class mainFormVS
                     columns.Add("ПродолжатьДозвон") : values.Add(f(9) = "1")
                 End If
             End If
-            If HasValue(gsm, "Z" & i, value) Then
+            If gsm.TryGetValue("Z" & i, value) Then
                 columns.Add("НомерЗоны") : values.Add(If(Trim(value) = "", "0", Trim(value)))
             End If
             dataIO_DB.UpdateRowOfDev("ТелефоныДозвона", codeDev, i + 1, columns.ToArray(), values.ToArray())
@@ -131,7 +126,7 @@ Partial Public Class mainFormVS
         Dim value As String = Nothing
         Dim columns As New List(Of String), values As New List(Of Object)
         For i As Integer = 1 To 3
-            If HasValue(pk, "RELAY" & i, value) Then
+            If pk.TryGetValue("RELAY" & i, value) Then
                 columns.AddRange({"ТипРеле" & i, "Реле" & i})
                 values.AddRange({ConfNumber(Split(value, ",")(0)), ConfNumber(Split(value, ",")(1))})
             End If
@@ -139,20 +134,20 @@ Partial Public Class mainFormVS
         Dim fields() As String = {"D1", "ВремяСвободногоДоступа", "D2", "ПаузаПостановки", "D3", "ПаузаТехнЗоны", "D4", "ПаузаПроверкиПожЗоны", "D5", "ВремяРеакцииЗоны",
                                   "E1", "УправлениеОповещением", "E2", "УправлениеИП", "DOUBLE", "Double", "LIVE", "LIVE"}
         For i As Integer = 0 To fields.Length - 1 Step 2
-            If HasValue(pk, fields(i), value) Then
+            If pk.TryGetValue(fields(i), value) Then
                 columns.Add(fields(i + 1)) : values.Add(ConfNumber(value))
             End If
         Next
         dataIO_DB.UpdateRowOfDev("Приборы", codeDev, 0, columns.ToArray(), values.ToArray())
 
         ' PART - маски разделов: зона в разделе, бит которого задан
-        Dim parts() As String = If(HasValue(pk, "PART", value), Split(value, ","), New String() {})
+        Dim parts() As String = If(pk.TryGetValue("PART", value), Split(value, ","), New String() {})
         Dim divisions(,) As String = dataIO_DB.GetRowsOfDev("Разделы", codeDev, {"КодРаздела"})
         For d As Integer = 0 To parts.Length - 1
             dataIO_DB.UpdateRowOfDev("Разделы", codeDev, d + 1, {"PART"}, {ConfNumber(parts(d))})
         Next
-        Dim types() As String = If(HasValue(pk, "TYPES", value), Split(value, ","), New String() {})
-        Dim modes() As String = If(HasValue(pk, "MODE", value), Split(value, ","), New String() {})
+        Dim types() As String = If(pk.TryGetValue("TYPES", value), Split(value, ","), New String() {})
+        Dim modes() As String = If(pk.TryGetValue("MODE", value), Split(value, ","), New String() {})
         Dim takts() As String = {"Т_ЗадержкаВходВыход", "Т_ОткрытаяДверь", "Т_ТревожнаяКнопка", "Т_ТихаяТревога", "Т_КонтрольОбрыва", "Т_Автовзвод", "Т_Круглосуточно", "Т_ОтказВТС", "Т_ФиксацияАктивности"}
         For z As Integer = 0 To 7
             columns.Clear() : values.Clear()
