@@ -14,9 +14,10 @@ Public Class CtrlTemp
         ' 0..5 min and max of zones 1-3, 6 thermostabilization, 7 its zone, 8 heating, 9 thermostabilization on, 10..12 zones 1-3 on
         Dim t() As Integer = dataIO_DB.GetTempParamsOfDev(codeDevice)
         Dim enabled() As CheckBox = {chbZone1, chbZone2, chbZone3}
+        Dim limits(,) As NumericUpDown = Zones()
         For i As Integer = 0 To 2
-            Zones()(i, 0).Value = t(2 * i)
-            Zones()(i, 1).Value = t(2 * i + 1)
+            limits(i, 0).Value = t(2 * i)
+            limits(i, 1).Value = t(2 * i + 1)
             enabled(i).Checked = t(10 + i) <> 0
         Next
         tempStab.Value = t(6)
@@ -28,13 +29,14 @@ Public Class CtrlTemp
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim t(12) As Integer
+        Dim limits(,) As NumericUpDown = Zones()
         For i As Integer = 0 To 2
-            If Zones()(i, 0).Value > Zones()(i, 1).Value Then
+            If limits(i, 0).Value > limits(i, 1).Value Then
                 MsgBox("Внимание! Минимальная температура зоны " & (i + 1) & " выше максимальной !", MsgBoxStyle.OkOnly, "")
                 Exit Sub
             End If
-            t(2 * i) = Zones()(i, 0).Value
-            t(2 * i + 1) = Zones()(i, 1).Value
+            t(2 * i) = limits(i, 0).Value
+            t(2 * i + 1) = limits(i, 1).Value
         Next
         t(6) = tempStab.Value
         t(7) = zoneStab.Value
