@@ -29,6 +29,13 @@ Public Class ExtParamOnDevice
     Private Sub btnReles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReles.Click
         Dim childReles As New Reles
         childReles.ShowDialog(Me)
+        ' реле дистанционного управления - как их записали в Reles
+        Dim db As New workWithDB(PrjConstants.connProviderConfig)
+        Dim rele() As UInteger = db.GetRele(CUInt(mainFormVS.tableAllDevices.CurrentRow.Cells(0).Value))
+        db.Close()
+        chbRele1.Checked = rele(0) = PrjConstants.constTRele_DIST
+        chbRele2.Checked = rele(1) = PrjConstants.constTRele_DIST
+        chbRele3.Checked = rele(2) = PrjConstants.constTRele_DIST
         PrjConstants.endBttnPrsExtForm = 1
     End Sub
 End Class

@@ -47,11 +47,6 @@ Public Class extParamAlarmZon
             MsgBox("ВНИМАНИЕ! В тексте поля SMS присутствует недопустимый символ (') !", MsgBoxStyle.Information)
             Exit Sub
         End If
-        ' Задержка, тревожная кнопка и автовзвод исключают друг друга, как и контроль обрыва с круглосуточной зоной.
-        If (CInt(licenseDelayInOut.Checked) + CInt(alarmButton.Checked) + CInt(autoset.Checked) < -1) Or (controlTailOff.Checked And chb24hour.Checked) Then
-            MsgBox("ВНИМАНИЕ!  Конфигурация по 'тактикам' (для охранной зоны) противоречива!", MsgBoxStyle.Critical, "Внимание!")
-            Exit Sub
-        End If
         PrjConstants.endBttnPrsExtForm = 2
         panelCtrlEnabled.Enabled = False
         btnChange.Enabled = True

@@ -403,7 +403,8 @@ Partial Public Class mainFormVS
 
     End Sub
 
-    Private Sub tableZones_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tableZones.CurrentCellChanged
+    ' Mono selects the row after CurrentCellChanged: its selection reaches the same code.
+    Private Sub tableZones_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tableZones.CurrentCellChanged, tableZones.SelectionChanged
 
         CalcTypeZone()
 
@@ -633,7 +634,50 @@ Partial Public Class mainFormVS
 
     ' Mono raises RowEnter before the entered row is selected; the selection reaches the same code.
     Private Sub tableAllDevices_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tableAllDevices.SelectionChanged
-        If Not Disposing Then tableAllDevices_RowEnter(sender, Nothing)
+        If Not Disposing And Not isCellPutBack Then tableAllDevices_RowEnter(sender, Nothing)
+    End Sub
+
+    ' .NET clears the own ReadOnly of a grid's columns and rows when the grid becomes read-only, and
+    ' ignores one set while it is; Mono keeps them. So each change of the grid's ReadOnly clears them.
+    Private Sub tables_ReadOnlyChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles tableAllDevices.ReadOnlyChanged, tableTel_GrpEvents.ReadOnlyChanged, tableDivisions.ReadOnlyChanged, tableZones.ReadOnlyChanged
+        Dim table As DataGridView = DirectCast(sender, DataGridView)
+        For Each column As DataGridViewColumn In table.Columns
+            column.ReadOnly = False
+        Next
+        For Each row As DataGridViewRow In table.Rows
+            row.ReadOnly = False
+        Next
+    End Sub
+
+    ' Mono raises no RowValidating, where .NET keeps the current cell in a row whose RowValidating
+    ' cancels: a current cell that leaves such a row is put back, with its selection, once the move
+    ' is over. The grid's Tag holds its last current cell.
+    Private isCellPutBack As Boolean
+    Private Sub tables_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles tableAllDevices.CurrentCellChanged, tableTel_GrpEvents.CurrentCellChanged, tableDivisions.CurrentCellChanged, tableZones.CurrentCellChanged
+        Dim table As DataGridView = DirectCast(sender, DataGridView), left As DataGridViewCell = TryCast(table.Tag, DataGridViewCell)
+        If isCellPutBack Then Exit Sub
+        If left IsNot Nothing AndAlso table.CurrentCell IsNot Nothing AndAlso left.DataGridView Is table AndAlso left.RowIndex <> table.CurrentCell.RowIndex Then
+            Dim args As New DataGridViewCellCancelEventArgs(left.ColumnIndex, left.RowIndex)
+            Select Case True
+                Case table Is tableAllDevices : tableAllDevices_RowValidating(table, args)
+                Case table Is tableTel_GrpEvents : tableTel_GrpEvents_RowValidating(table, args)
+                Case table Is tableDivisions : tableDivisions_RowValidating(table, args)
+                Case Else : tableZones_RowValidating(table, args)
+            End Select
+            If args.Cancel Then
+                isCellPutBack = True
+                BeginInvoke(New Action(Sub()
+                                           table.ClearSelection()
+                                           table.Rows(left.RowIndex).Selected = True
+                                           table.CurrentCell = left
+                                           isCellPutBack = False
+                                       End Sub))
+                Exit Sub
+            End If
+        End If
+        table.Tag = table.CurrentCell
     End Sub
 
 #Region "Перемещение записей в таблице ТелВызовы"

@@ -382,6 +382,11 @@ Partial Public Class mainFormVS
         Next
         Call selectTelCalls(CStr(Me.tableAllDevices(0, Me.tableAllDevices.CurrentRow.Index).Value))
     End Sub
+    ' Mono's check box cell draws only a Boolean, where .NET also shows the text "True" checked.
+    Private Sub tableTel_GrpEvents_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles tableTel_GrpEvents.CellValueChanged
+        Dim cell As DataGridViewCell = tableTel_GrpEvents(e.ColumnIndex, e.RowIndex)
+        If TypeOf cell Is DataGridViewCheckBoxCell AndAlso TypeOf cell.Value Is String Then cell.Value = CBool(cell.Value)
+    End Sub
     ' ===================================================================================
     Private Function IsChangeTypeDev(ByVal numTailNewDev As UInt32, ByVal numTailOldDev As UInt32) As Boolean
         ' сюда входят номер хвоста старого прибора и нового

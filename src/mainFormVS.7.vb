@@ -10,13 +10,11 @@ Partial Public Class mainFormVS
     Private Sub btnOkZone_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkZone.MouseDown
         Dim newCode As Object
         Dim newNumDivReset As Integer, OldCode As UInteger
-        Dim maskT(8) As Boolean
         Dim rel As UInteger
         Dim oldTypeZone As Integer
 
         Dim mass_() As UInteger
         newCode = tableAllDevices(0, tableAllDevices.CurrentRow.Index).Value
-        Dim mask() As UInteger
         'Preparation executed query
         Dim type_zone As String = 4
         Dim query As String = ""
@@ -27,15 +25,6 @@ Partial Public Class mainFormVS
         ' This row index, not a zone type, is the bit position used in the partition and relay
         ' masks; for example, row 3 gives 1 << 3 = 8.
         oldTypeZone = tableZones.CurrentRow.Index
-        ReDim mask(3)
-        Dim nmb_Up_PurSectn As Integer
-        nmb_Up_PurSectn = 4
-        Dim model As String = Trim(tableAllDevices(2, tableAllDevices.SelectedRows(0).Index).Value)
-
-
-        ' These models have two partitions, so only the first two PART masks are written back
-        ' later; all other models write four.
-        If model = "ВС-ПК2 GSM" Or model = "ВС-ПК2 GSM 2" Or model = "MIRAVIO – ДОМ  GSM – В2" Then nmb_Up_PurSectn = 2
         If Not btnNewChgZone.Enabled Then
             newNumDivReset = 0
             Dim indSel As Integer = 0
@@ -127,69 +116,94 @@ Partial Public Class mainFormVS
             If Mid(Trim(type_zone), 1, 8) = "Охранная" Then CalcTypeZone()
             updAftrChngDivOrZone(False, tableAllDevices.SelectedRows(0).Cells(0).Value, tableDivisions.CurrentRow.Index, indSel)
             isExitEditRowZ = False
-            ' PART masks are recalculated only when type or partition changed; a name-only edit
-            ' leaves them alone.
-            If recTabZones(0) <> type_zone Or CInt(recTabZones(2)) <> newNumDivReset Then
-                ' mask(i) is written back to the partition in tableDivisions row i, so this
-                ' ordering must match the grid's row order.
-                sim = "Select Разделы.PART FROM Разделы WHERE Разделы.КодПрибора = " & newCode & " ORDER BY Разделы.ПорядковыйНомер;"
-                reader = dataIO_DB.MakeQuery(sim)
-                Dim i_indx_mask As Integer = 0
-                Do While reader.Read
-                    mask(i_indx_mask) = reader.GetInt32(0)
-                    i_indx_mask += 1
-                Loop
-                If CInt(recTabZones(2)) > 0 Then
-                    ' And binds tighter than Or. The old partition loses this zone's bit when the
-                    ' type changed, unless it is only "Охранная" to "Охранная - Точка доступа", or
-                    ' when the partition changed.
-                    If recTabZones(0) <> type_zone And Not (recTabZones(0) = "Охранная" And type_zone = "Охранная - Точка доступа") Or CInt(recTabZones(2)) <> newNumDivReset Then mask(CInt(recTabZones(2)) - 1) = (mask(CInt(recTabZones(2)) - 1) And maxLenStr - (1 << oldTypeZone))
-                End If
-                ' The bit is set in the new partition only when the partition actually changed.
-                If newNumDivReset > 0 And Not (CInt(recTabZones(2)) = newNumDivReset) Then mask((newNumDivReset - 1)) = (mask((newNumDivReset - 1)) Or (1 << oldTypeZone))
-                For ind As Integer = 0 To nmb_Up_PurSectn - 1
-                    sim = "update Разделы Set Разделы.PART = " & CType(mask(ind), String) & "  where Разделы.Кодраздела = " & tableDivisions(0, ind).Value
-                    reader = dataIO_DB.MakeQuery(sim)
-                Next
-            End If
+            UpdatePartZone(newCode, oldTypeZone, recTabZones, type_zone, newNumDivReset)
         End If ' for if_NewChgZone_Enabled
         'Update data in tableParamTypeDev and Relay in the tableAllDevices if changed type zone
         If recTabZones(0) <> type_zone Then
             Dim newNumZn As Integer = CType(tableZones(0, tableZones.CurrentRow.Index).Value, Integer)
-            ' All nine tactic flags are cleared, so a zone whose type changed starts from default
-            ' tactics.
-            For ind_tkt As Integer = 0 To 8
-                maskT(ind_tkt) = False
-            Next
-            'Record takts and numdivision in table Zones
-            dataIO_DB.SetDefTaktsZone(newNumZn, maskT)
-            saveSmsReleInZone(newNumZn, "", False, False, False)
-            Dim tabRelDev() As UInteger = dataIO_DB.GetRele(CType(newCode, String))
-            ' With both options checked, all three relay masks are emptied; otherwise only this
-            ' zone's bit is removed from each.
-            If (childSetting.cbResetZoneToRele.Checked AndAlso childExtraOnDevice.doubleRele.Checked) Then
-                tabRelDev(3) = 0 : tabRelDev(4) = 0 : tabRelDev(5) = 0
-            Else
-                tabRelDev(3) = tabRelDev(3) And maxLenStr - (1 << oldTypeZone)
-                tabRelDev(4) = tabRelDev(4) And maxLenStr - (1 << oldTypeZone)
-                tabRelDev(5) = tabRelDev(5) And maxLenStr - (1 << oldTypeZone)
-            End If
-            For indRel = 0 To 2
-                ' A relay left with no zones reverts to its default type from releDefault, except
-                ' type 20, which is kept.
-                If tabRelDev(indRel + 3) = 0 And tabRelDev(indRel) <> 20 Then tabRelDev(indRel) = releDefault(indRel, 0)
-            Next
-            ' Every zone type change also clears the Double and AlternLogicRele flags of the
-            ' device.
-            query = " UPDATE Приборы SET Приборы.Double = false, Приборы.AlternLogicRele = false " & _
-                            " , Приборы.ТипРеле1 = " & tabRelDev(0) & ", Приборы.ТипРеле2 = " & tabRelDev(1) & _
-                            ", Приборы.ТипРеле3 = " & tabRelDev(2) & ", Приборы.Реле1 = " & CType(tabRelDev(3), String) & _
-                            ", Приборы.Реле2 = " & CType(tabRelDev(4), String) & ", Приборы.Реле3 = " & CType(tabRelDev(5), String) & _
-                            " WHERE Приборы.КодПРИБОРА=" & newCode
-            reader = dataIO_DB.MakeQuery(query)
-
-
+            ResetZoneOfNewType(newCode, newNumZn, oldTypeZone)
         End If
+    End Sub
+
+    ' Маски разделов прибора после смены типа или раздела зоны (бит - номер строки зоны oldTypeZone);
+    ' recTabZones - тип, имя и номер раздела зоны до смены, type_zone и newNumDivReset - после (0 - без раздела)
+    Private Sub UpdatePartZone(ByVal newCode As Object, ByVal oldTypeZone As Integer, ByVal recTabZones() As String, ByVal type_zone As String, ByVal newNumDivReset As Integer)
+        Dim sim As String
+        Dim reader As OleDbDataReader
+        Dim mask() As UInteger
+        ReDim mask(3)
+        Dim nmb_Up_PurSectn As Integer
+        nmb_Up_PurSectn = 4
+        Dim model As String = Trim(tableAllDevices(2, tableAllDevices.SelectedRows(0).Index).Value)
+
+
+        ' These models have two partitions, so only the first two PART masks are written back
+        ' later; all other models write four.
+        If model = "ВС-ПК2 GSM" Or model = "ВС-ПК2 GSM 2" Or model = "MIRAVIO – ДОМ  GSM – В2" Then nmb_Up_PurSectn = 2
+        ' PART masks are recalculated only when type or partition changed; a name-only edit
+        ' leaves them alone.
+        If recTabZones(0) <> type_zone Or CInt(recTabZones(2)) <> newNumDivReset Then
+            ' mask(i) is written back to the partition in tableDivisions row i, so this
+            ' ordering must match the grid's row order.
+            sim = "Select Разделы.PART FROM Разделы WHERE Разделы.КодПрибора = " & newCode & " ORDER BY Разделы.ПорядковыйНомер;"
+            reader = dataIO_DB.MakeQuery(sim)
+            Dim i_indx_mask As Integer = 0
+            Do While reader.Read
+                mask(i_indx_mask) = reader.GetInt32(0)
+                i_indx_mask += 1
+            Loop
+            If CInt(recTabZones(2)) > 0 Then
+                ' And binds tighter than Or. The old partition loses this zone's bit when the
+                ' type changed, unless it is only "Охранная" to "Охранная - Точка доступа", or
+                ' when the partition changed.
+                If recTabZones(0) <> type_zone And Not (recTabZones(0) = "Охранная" And type_zone = "Охранная - Точка доступа") Or CInt(recTabZones(2)) <> newNumDivReset Then mask(CInt(recTabZones(2)) - 1) = (mask(CInt(recTabZones(2)) - 1) And maxLenStr - (1 << oldTypeZone))
+            End If
+            ' The bit is set in the new partition only when the partition actually changed.
+            If newNumDivReset > 0 And Not (CInt(recTabZones(2)) = newNumDivReset) Then mask((newNumDivReset - 1)) = (mask((newNumDivReset - 1)) Or (1 << oldTypeZone))
+            For ind As Integer = 0 To nmb_Up_PurSectn - 1
+                sim = "update Разделы Set Разделы.PART = " & CType(mask(ind), String) & "  where Разделы.Кодраздела = " & tableDivisions(0, ind).Value
+                reader = dataIO_DB.MakeQuery(sim)
+            Next
+        End If
+    End Sub
+
+    ' Зона нового типа (newNumZn - код зоны, oldTypeZone - номер её строки): тактики по умолчанию,
+    ' без SMS и реле; реле прибора без зон - типа по умолчанию
+    Private Sub ResetZoneOfNewType(ByVal newCode As Object, ByVal newNumZn As Integer, ByVal oldTypeZone As Integer)
+        Dim maskT(8) As Boolean
+        Dim query As String
+        Dim reader As OleDbDataReader
+        ' All nine tactic flags are cleared, so a zone whose type changed starts from default
+        ' tactics.
+        For ind_tkt As Integer = 0 To 8
+            maskT(ind_tkt) = False
+        Next
+        'Record takts and numdivision in table Zones
+        dataIO_DB.SetDefTaktsZone(newNumZn, maskT)
+        saveSmsReleInZone(newNumZn, "", False, False, False)
+        Dim tabRelDev() As UInteger = dataIO_DB.GetRele(CType(newCode, String))
+        ' With both options checked, all three relay masks are emptied; otherwise only this
+        ' zone's bit is removed from each.
+        If (childSetting.cbResetZoneToRele.Checked AndAlso childExtraOnDevice.doubleRele.Checked) Then
+            tabRelDev(3) = 0 : tabRelDev(4) = 0 : tabRelDev(5) = 0
+        Else
+            tabRelDev(3) = tabRelDev(3) And maxLenStr - (1 << oldTypeZone)
+            tabRelDev(4) = tabRelDev(4) And maxLenStr - (1 << oldTypeZone)
+            tabRelDev(5) = tabRelDev(5) And maxLenStr - (1 << oldTypeZone)
+        End If
+        For indRel = 0 To 2
+            ' A relay left with no zones reverts to its default type from releDefault, except
+            ' type 20, which is kept.
+            If tabRelDev(indRel + 3) = 0 And tabRelDev(indRel) <> 20 Then tabRelDev(indRel) = releDefault(indRel, 0)
+        Next
+        ' Every zone type change also clears the Double and AlternLogicRele flags of the
+        ' device.
+        query = " UPDATE Приборы SET Приборы.Double = false, Приборы.AlternLogicRele = false " & _
+                        " , Приборы.ТипРеле1 = " & tabRelDev(0) & ", Приборы.ТипРеле2 = " & tabRelDev(1) & _
+                        ", Приборы.ТипРеле3 = " & tabRelDev(2) & ", Приборы.Реле1 = " & CType(tabRelDev(3), String) & _
+                        ", Приборы.Реле2 = " & CType(tabRelDev(4), String) & ", Приборы.Реле3 = " & CType(tabRelDev(5), String) & _
+                        " WHERE Приборы.КодПРИБОРА=" & newCode
+        reader = dataIO_DB.MakeQuery(query)
     End Sub
     Private Sub tableAllDevices_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles tableAllDevices.RowValidating
         ' While the device row is being edited (change button disabled), leaving the row is
@@ -425,8 +439,9 @@ Partial Public Class mainFormVS
     Private Sub btnOkCancelTelDev_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkTelDev.MouseDown, btnCancelTelDev.MouseDown
         isMouseDownTel = True
     End Sub
-    ' A press that ends the edit disables the button, and no Click follows it.
-    Private Sub btnChgTelDev_ClickReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChgTelDev.Click
+    ' A press that ends the edit disables the button, and one refused with a message loses its
+    ' Click: no Click follows it, and a key on OK or Cancel is the keyboard's own.
+    Private Sub btnChgTelDev_ClickReset(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChgTelDev.Click, btnOkTelDev.PreviewKeyDown, btnCancelTelDev.PreviewKeyDown
         isMouseDownTel = False
     End Sub
     Private Sub btnOkTelDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOkTelDev.Click

@@ -442,6 +442,8 @@ Partial Public Class mainFormVS
         Dim checks() As CheckBox = {childSetting.chbIsColmnParmtrs, childSetting.chbIsColmnNames, childSetting.cbAllTablesAlwaysVisible,
                                     childSetting.cbAllTablesAlwaysVisibleHz, childSetting.cbResetZoneToRele}
         Dim before() As Boolean = checks.Select(Function(c) c.Checked).ToArray()
+        ' .NET starts each ShowDialog with no result; Mono keeps the last OK
+        childSetting.DialogResult = DialogResult.None
         If childSetting.ShowDialog(Me) = DialogResult.OK Then
             ReSizeTableDivisionsAndZones()
             If tableAllDevices.RowCount > 0 Then selectZones(False, CStr(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value), 0)
@@ -513,7 +515,6 @@ Partial Public Class mainFormVS
 
         Dim codeDev As UInteger = CUInt(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value)
         Dim types() As Integer = TaktikZoneTypes(numTaktik, tableZones.RowCount)
-        Dim maskT(8) As Boolean
         For i As Integer = 0 To tableZones.RowCount - 1
             ' охранные зоны - в раздел 1 (вариант 2: вторая половина - в раздел 2)
             Dim numDiv As Integer = 0
@@ -526,11 +527,11 @@ Partial Public Class mainFormVS
             Dim codeZone As UInteger = CUInt(tableZones(0, i).Value)
             If types(i) <> alarmZone And types(i) <> alarmPAZone Then dataIO_DB.DelKeysZone(codeZone)
             dataIO_DB.UpdateZonesPrt1(codeZone, CUInt(types(i)), codeDiv, CStr(tableZones(3, i).Value))
-            dataIO_DB.SetDefTaktsZone(CInt(codeZone), maskT)
-            saveSmsReleInZone(codeZone, "", False, False, False)
+            ' разделы и реле - как при смене типа зоны кнопкой OK (таблица зон ещё прежняя)
+            Dim oldNumDiv As String = CStr(tableZones(5, i).Value)
+            UpdatePartZone(codeDev, i, {CStr(tableZones(2, i).Value), "", If(oldNumDiv = "-", "0", oldNumDiv)}, typesZone(types(i)), numDiv)
+            ResetZoneOfNewType(codeDev, CInt(codeZone), i)
         Next
-        dataIO_DB.UpdatePartDivisions(codeDev)
-        dataIO_DB.ResetRelaysWithoutZones(codeDev)
         If numTaktik = 1 Then ManageHeat(True)
         updateAfterSelDevice(False, codeDev)
         SetDefColotAllTaktik()

@@ -83,8 +83,17 @@ Partial Public Class mainFormVS
     Private Sub ReSizeTable(ByVal isResize As Boolean)
         If Not isResize Then Exit Sub
         For Each table As DataGridView In New DataGridView() {tableTel_GrpEvents, tableDivisions, tableZones}
-            If childSetting.cbAllTablesAlwaysVisibleHz.Checked Then
+            Dim frozen As Boolean = table.Columns.Cast(Of DataGridViewColumn)().Any(Function(c) c.Frozen)
+            If childSetting.cbAllTablesAlwaysVisibleHz.Checked And Not frozen Then
                 table.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+            ElseIf childSetting.cbAllTablesAlwaysVisibleHz.Checked Then
+                ' Fill is refused on a grid with frozen columns: its visible columns are scaled to the width
+                Dim cols = table.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).ToList()
+                Dim room As Integer = table.ClientSize.Width - If(table.RowHeadersVisible, table.RowHeadersWidth, 0) - 2
+                Dim total As Integer = cols.Sum(Function(c) c.Width)
+                For Each c As DataGridViewColumn In cols
+                    c.Width = Math.Max(c.MinimumWidth, c.Width * room \ total)
+                Next
             Else
                 table.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             End If

@@ -128,7 +128,7 @@ Public Class workWithDB
 
     Public Function InsertNewDeviceToDB1(ByVal num As UInteger, ByVal typeCode As Integer, ByVal name As String, ByVal phone As String, ByVal phoneDigits As String, ByVal note As String) As Integer
         Exec("INSERT INTO Приборы (ПорядковыйНомер, ТипПрибора, НомерПрибора, Телефон, ТелефонЦифры, Примечание) VALUES (?, ?, ?, ?, ?, ?)", num, typeCode, name, phone, phoneDigits, note)
-        Return CInt(Scalar("SELECT last_insert_rowid()"))
+        Return CInt(Scalar("SELECT @@IDENTITY"))
     End Function
 
     Public Sub InsertNewTelCalls(ByVal code As UInteger, ByVal isDouble As Boolean)
@@ -266,16 +266,6 @@ Public Class workWithDB
              t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7), t(8) <> 0, t(9) <> 0, t(10) <> 0, t(11) <> 0, t(12) <> 0, code)
     End Sub
 
-    ' A relay left with no zones takes its default type again, except a remote-controlled one,
-    ' and the double relays and the alternative logic are off, as a change of zone type leaves them.
-    Public Sub ResetRelaysWithoutZones(ByVal code As UInteger)
-        Exec("UPDATE Приборы SET Double = 0, AlternLogicRele = 0, " &
-             "ТипРеле1 = CASE WHEN Реле1 = 0 AND ТипРеле1 <> ? THEN ? ELSE ТипРеле1 END, " &
-             "ТипРеле2 = CASE WHEN Реле2 = 0 AND ТипРеле2 <> ? THEN ? ELSE ТипРеле2 END, " &
-             "ТипРеле3 = CASE WHEN Реле3 = 0 AND ТипРеле3 <> ? THEN ? ELSE ТипРеле3 END WHERE КодПрибора = ?",
-             constTRele_DIST, releDefault(0, 0), constTRele_DIST, releDefault(1, 0), constTRele_DIST, releDefault(2, 0), code)
-    End Sub
-
     ' Heat control (the heat-control tactic) is thermostabilization through relay 2.
     Public Sub UpdateManageHeat(ByVal code As UInteger, ByVal onOff As Boolean)
         Exec("UPDATE Приборы SET ДоступВыборТермостблзр = ? WHERE КодПрибора = ?", onOff, code)
@@ -355,11 +345,6 @@ Public Class workWithDB
 
     Public Sub DelRelationDivAndZones(ByVal codeDiv As UInteger)
         Exec("UPDATE Зоны SET КодРаздела = 0 WHERE КодРаздела = ?", codeDiv)
-    End Sub
-
-    ' Each division's mask: bit n for zone n+1 of the division.
-    Public Sub UpdatePartDivisions(ByVal codeDev As UInteger)
-        Exec("UPDATE Разделы SET PART = (SELECT COALESCE(SUM(1 << (ПорядковыйНомер - 1)), 0) FROM Зоны WHERE Зоны.КодРаздела = Разделы.КодРаздела) WHERE КодПрибора = ?", codeDev)
     End Sub
 
     Public Function GetNumbersDivForZone(ByVal sql As String) As UInteger()
@@ -469,16 +454,14 @@ Public Class workWithDB
 
     ''' <summary>Stores the SMS and puts the zone on the relays whose bit (1, 2, 4) is set, off the others.</summary>
     Public Sub UpdateAddParmsZone(ByVal codeZone As UInteger, ByVal sms As String, ByVal bits As Byte)
-        Dim bit As Integer = 1 << (CInt(Scalar("SELECT ПорядковыйНомер FROM Зоны WHERE КодЗоны = ?", codeZone)) - 1)
-        Exec("UPDATE Зоны SET SMS = ? WHERE КодЗоны = ?", sms, codeZone)
+        Dim zone(,) As String = Rows(2, "SELECT КодПрибора, ПорядковыйНомер FROM Зоны WHERE КодЗоны = ?", codeZone)
+        Dim bit As UInteger = 1UI << (CInt(zone(0, 1)) - 1)
+        Dim rele() As UInteger = GetRele(CUInt(zone(0, 0)))
         For i As Integer = 0 To 2
-            Dim col As String = "Реле" & (i + 1)
-            If (bits And (1 << i)) <> 0 Then
-                Exec("UPDATE Приборы SET " & col & " = (" & col & " | ?) WHERE КодПрибора = (SELECT КодПрибора FROM Зоны WHERE КодЗоны = ?)", bit, codeZone)
-            Else
-                Exec("UPDATE Приборы SET " & col & " = (" & col & " & ~?) WHERE КодПрибора = (SELECT КодПрибора FROM Зоны WHERE КодЗоны = ?)", bit, codeZone)
-            End If
+            rele(i + 3) = If((bits And (1 << i)) <> 0, rele(i + 3) Or bit, rele(i + 3) And Not bit)
         Next
+        Exec("UPDATE Зоны SET SMS = ? WHERE КодЗоны = ?", sms, codeZone)
+        Exec("UPDATE Приборы SET Реле1 = ?, Реле2 = ?, Реле3 = ? WHERE КодПрибора = ?", rele(3), rele(4), rele(5), CUInt(zone(0, 0)))
     End Sub
 
     Public Function GetAddParmsZoneAlrmForScr(ByVal codeZone As UInteger) As String
@@ -535,7 +518,7 @@ Public Class workWithDB
     Public Sub SetKeysOfDev(ByVal codeDev As UInteger, ByVal keys As List(Of String()))
         Const zonesOfDev As String = "SELECT КодЗоны FROM Зоны WHERE КодПрибора = ?"
         Dim ids As New List(Of Object)(keys.Select(Function(k) k(0)))
-        Exec("DELETE FROM Ключи WHERE КодЗоны IN (" & zonesOfDev & ") AND ИД_КЛЮЧА NOT IN (" & String.Join(", ", ids.Select(Function(k) "?")) & ")",
+        Exec("DELETE FROM Ключи WHERE КодЗоны IN (" & zonesOfDev & ")" & If(ids.Count = 0, "", " AND ИД_КЛЮЧА NOT IN (" & String.Join(", ", ids.Select(Function(k) "?")) & ")"),
              New Object() {codeDev}.Concat(ids).ToArray())
         For n As Integer = 0 To keys.Count - 1
             Dim zone As Object = Scalar("SELECT КодЗоны FROM Зоны WHERE КодПрибора = ? AND ПорядковыйНомер = ?", codeDev, CInt(keys(n)(1)))
@@ -569,9 +552,9 @@ Public Class workWithDB
         Exec("DELETE FROM Ключи WHERE КодЗоны = ?", codeZone)
     End Sub
 
+    ''' <summary>0 when the key was deleted.</summary>
     Public Function DelKey(ByVal codeKey As UInteger) As Integer
-        Exec("DELETE FROM Ключи WHERE КодКлюча = ?", codeKey)
-        Return 0
+        Return If(Exec("DELETE FROM Ключи WHERE КодКлюча = ?", codeKey) > 0, 0, 1)
     End Function
 #End Region
 

@@ -2,8 +2,8 @@
 ' engine (Mono's OleDb is not implemented). It is not the real provider: the work is handed to
 ' SQLite through Mono.Data.Sqlite. The file path comes from the connection string's Data Source,
 ' the Jet password is ignored, and only the Jet SQL that the program's own statements use and SQLite
-' lacks is translated: identifiers compared case-insensitively beyond ASCII, "DELETE * FROM", and
-' table-qualified columns in UPDATE ... SET. Parameters are positional ("?"), as in OLE DB.
+' lacks is translated: identifiers compared case-insensitively beyond ASCII, "DELETE * FROM",
+' @@IDENTITY, and table-qualified columns in UPDATE ... SET. Parameters are positional ("?"), as in OLE DB.
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
@@ -72,6 +72,7 @@ Namespace Global.System.Data.OleDb
             Dim updated As Match = Regex.Match(sql, "^\s*UPDATE\s+([\w]+)", RegexOptions.IgnoreCase)
             For i As Integer = 0 To parts.Length - 1 Step 2
                 Dim p As String = Regex.Replace(parts(i), "DELETE\s+\*\s+FROM", "DELETE FROM", RegexOptions.IgnoreCase)
+                p = Regex.Replace(p, "@@IDENTITY", "last_insert_rowid()", RegexOptions.IgnoreCase)
                 p = Regex.Replace(p, "\w+", AddressOf ExactName)
                 If updated.Success Then
                     p = Regex.Replace(p, "\b" & Exact(updated.Groups(1).Value) & "\.", "")

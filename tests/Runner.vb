@@ -5,10 +5,8 @@ Public Module Runner
     <STAThread()>
     Public Sub Main()
         Dim passed, failed As Integer
-        Dim only As String = Environment.GetEnvironmentVariable("TEST")
         For Each t As Type In GetType(Runner).Assembly.GetTypes()
             For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Static).Where(Function(x) x.Name.StartsWith("Test")).OrderBy(Function(x) x.MetadataToken)
-                If only <> "" AndAlso Not m.Name.Contains(only) Then Continue For
                 Messages.Clear()
                 Try
                     m.Invoke(Nothing, Nothing)
