@@ -89,7 +89,8 @@ Partial Public Class mainFormVS
             ElseIf childSetting.cbAllTablesAlwaysVisibleHz.Checked Then
                 ' Fill is refused on a grid with frozen columns: its visible columns are scaled to the width
                 Dim cols = table.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).ToList()
-                Dim room As Integer = table.ClientSize.Width - If(table.RowHeadersVisible, table.RowHeadersWidth, 0) - 2
+                Dim room As Integer = table.ClientSize.Width - If(table.RowHeadersVisible, table.RowHeadersWidth, 0) - 2 -
+                    If(table.Controls.OfType(Of VScrollBar)().Any(Function(s) s.Visible), SystemInformation.VerticalScrollBarWidth, 0)
                 Dim total As Integer = cols.Sum(Function(c) c.Width)
                 For Each c As DataGridViewColumn In cols
                     c.Width = Math.Max(c.MinimumWidth, c.Width * room \ total)

@@ -47,16 +47,17 @@ Public Module DeviceExtraTests
                               Dim reles = DirectCast(r, Reles)
                               reles.btnChange.PerformClick()
                               Tick(reles.cbZone2OnRele2)
+                              Tick(reles.distCtrlRele1)
                               reles.btnOk.PerformClick()
                               relay2 = reles.lbTypeRele2.Text
                               Return DialogResult.OK
                           End Function)
                    d.btnReles.PerformClick()
-                   d.btnCancel.PerformClick()
+                   d.btnOk.PerformClick()
                    Return DialogResult.None
                End Function)
         Click(main.btnExtraDevices)
-        Equal("2|1", Db("SELECT Реле2 || '|' || ТипРеле2 FROM Приборы WHERE КодПрибора = 2"), "zone 2 (fire) on relay 2, which becomes a fire relay")
+        Equal("2|1|20", Db("SELECT Реле2 || '|' || ТипРеле2 || '|' || ТипРеле1 FROM Приборы WHERE КодПрибора = 2"), "zone 2 (fire) on relay 2, which becomes a fire relay, and relay 1 remote, kept by Записать")
         Dim shown As Boolean
         Answer(Function(f)
                    Answer(Function(r)

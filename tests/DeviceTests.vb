@@ -5,11 +5,10 @@ Public Module DeviceTests
     Private Sub NewDeviceRow(ByVal main As mainFormVS, ByVal type As String, ByVal number As String, ByVal phone As String, ByVal note As String)
         Click(main.newDevice)
         Dim row As Integer = main.tableAllDevices.RowCount - 1
-        main.tableAllDevices.EndEdit()
-        main.tableAllDevices(2, row).Value = type
-        main.tableAllDevices(3, row).Value = number
-        main.tableAllDevices(4, row).Value = phone
-        main.tableAllDevices(5, row).Value = note
+        EditCell(main.tableAllDevices, 2, row, type)
+        EditCell(main.tableAllDevices, 3, row, number)
+        EditCell(main.tableAllDevices, 4, row, phone)
+        EditCell(main.tableAllDevices, 5, row, note)
     End Sub
 
     Public Sub TestAddDevice()
@@ -54,19 +53,33 @@ Public Module DeviceTests
     Public Sub TestChangeAndCancelDevice()
         FreshDb(TwoDevices)
         Dim main = StartMain()
-        SelectRow(main.tableAllDevices, 1)
         Click(main.btnChgDevice)
-        main.tableAllDevices.EndEdit()
-        main.tableAllDevices(3, 1).Value = "23"
-        main.tableAllDevices(5, 1).Value = "Офис 2"
+        EditCell(main.tableAllDevices, 3, 0, "13")
+        EditCell(main.tableAllDevices, 5, 0, "Дача 2")
         MouseDown(main.btnOkDevice)
-        Equal("23|Офис 2", Db("SELECT НомерПрибора || '|' || Примечание FROM Приборы WHERE КодПрибора = 2"), "change stored")
+        Equal("13|Дача 2", Db("SELECT НомерПрибора || '|' || Примечание FROM Приборы WHERE КодПрибора = 1"), "change stored")
         Click(main.btnChgDevice)
-        main.tableAllDevices.EndEdit()
-        main.tableAllDevices(3, 1).Value = "99"
+        EditCell(main.tableAllDevices, 3, 0, "99")
         MouseDown(main.btnCancelDev)
-        Equal("23", main.tableAllDevices(3, 1).Value, "cancel restores the row")
-        Equal("23", Db("SELECT НомерПрибора FROM Приборы WHERE КодПрибора = 2"), "cancel stores nothing")
+        Equal("13", main.tableAllDevices(3, 0).Value, "cancel restores the row")
+        Equal("13", Db("SELECT НомерПрибора FROM Приборы WHERE КодПрибора = 1"), "cancel stores nothing")
+        Click(main.newDevice)
+        EditCell(main.tableAllDevices, 2, 2, PrjConstants.typesDevice(3))
+        MouseDown(main.btnCancelDev)
+    End Sub
+
+    Public Sub TestOtherRowClickedDuringChange()
+        FreshDb(TwoDevices)
+        Dim main = StartMain()
+        Click(main.btnChgDevice)
+        EditCell(main.tableAllDevices, 5, 0, "Баня")
+        SelectRow(main.tableAllDevices, 1, 5)
+        Equal(0, main.tableAllDevices.CurrentRow.Index, "the edited row stays current")
+        MouseDown(main.btnCancelDev)
+        Equal("Дача|Офис", main.tableAllDevices(5, 0).Value & "|" & main.tableAllDevices(5, 1).Value, "each row keeps its own values")
+        Click(main.btnChgDevice)
+        MouseDown(main.btnOkDevice)
+        Equal("Дача,Офис", Db("SELECT group_concat(Примечание) FROM Приборы"), "and so does the database")
     End Sub
 
     Public Sub TestDeleteOneAndAllDevices()

@@ -95,8 +95,9 @@ Public Module Helpers
         Return File.ReadAllText(PanelDrive & name, Text.Encoding.GetEncoding(1251))
     End Function
 
-    ' A mouse press on a control, for the handlers that answer MouseDown.
+    ' A mouse press on a control, for the handlers that answer MouseDown: it takes the focus first.
     Public Sub MouseDown(ByVal c As Control)
+        c.Focus()
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
         Application.DoEvents()
     End Sub
@@ -118,6 +119,25 @@ Public Module Helpers
         For Each handler As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
             GetType(DataGridView).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {args})
         Next
+        Application.DoEvents()
+    End Sub
+
+    ' A cell edited as the user edits it: made current, in editing (as entering it opens it) or opened
+    ' for editing (a locked cell is neither), and given the value.
+    Public Sub EditCell(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer, ByVal value As Object)
+        grid.EndEdit()
+        grid.CurrentCell = grid(column, row)
+        Application.DoEvents()
+        Check(grid.IsCurrentCellInEditMode OrElse grid.BeginEdit(True), grid.Name & " cell (" & column & ", " & row & ") can be edited")
+        grid.EndEdit()
+        grid(column, row).Value = value
+    End Sub
+
+    ' A key pressed on the focused control, through the same steps as the window's message loop.
+    Public Sub PressKey(ByVal c As Control, ByVal key As System.Windows.Forms.Keys)
+        c.Focus()
+        Dim m As Message = Message.Create(c.Handle, &H100, New IntPtr(CInt(key)), IntPtr.Zero)
+        c.PreProcessControlMessage(m)
         Application.DoEvents()
     End Sub
 

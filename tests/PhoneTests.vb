@@ -9,13 +9,12 @@ Public Module PhoneTests
     Private Sub EditPhone(ByVal main As mainFormVS, ByVal row As Integer, ByVal number As String, ByVal abonent As String)
         SelectRow(main.tableTel_GrpEvents, row, 2)
         Click(main.btnChgTelDev)
-        main.tableTel_GrpEvents.EndEdit()
-        main.tableTel_GrpEvents(2, row).Value = number
-        main.tableTel_GrpEvents(3, row).Value = "S"
-        main.tableTel_GrpEvents(4, row).Value = "V"
-        main.tableTel_GrpEvents(11, row).Value = True
-        main.tableTel_GrpEvents(12, row).Value = "2"
-        main.tableTel_GrpEvents(13, row).Value = abonent
+        EditCell(main.tableTel_GrpEvents, 2, row, number)
+        EditCell(main.tableTel_GrpEvents, 3, row, "S")
+        EditCell(main.tableTel_GrpEvents, 4, row, "V")
+        EditCell(main.tableTel_GrpEvents, 11, row, True)
+        EditCell(main.tableTel_GrpEvents, 12, row, "2")
+        EditCell(main.tableTel_GrpEvents, 13, row, abonent)
     End Sub
 
     Public Sub TestEditPhoneByMouseAndKeyboardAndCancel()
@@ -27,6 +26,8 @@ Public Module PhoneTests
         Equal("+7 900 555-66-77|SV|1|Мама|2", Phone(1), "stored by mouse")
         Equal("+7 900 555-66-77", main.tableTel_GrpEvents(2, 1).Value, "the row shows it")
         Check(main.btnChgTelDev.Enabled And Not main.btnOkTelDev.Enabled, "edit mode left")
+        SelectRow(main.tableAllDevices, 1) : SelectRow(main.tableAllDevices, 0)
+        Check(main.tableTel_GrpEvents(11, 1).FormattedValue.Equals(True), "read back, its delivery box shows checked")
         EditPhone(main, 2, "8 800 100", "Папа")
         Click(main.btnOkTelDev)
         Equal("8 800 100|SV|1|Папа|2", Phone(2), "stored by keyboard")
@@ -45,6 +46,9 @@ Public Module PhoneTests
         Equal("-|--|0||0", Phone(1), "nothing stored")
         Check(Messages.Count = 1 AndAlso Messages(0).Contains("только цифры"), "refused with a message")
         Check(main.btnOkTelDev.Enabled, "still editing")
+        EditCell(main.tableTel_GrpEvents, 2, 1, "8 800 100")
+        PressKey(main.btnOkTelDev, System.Windows.Forms.Keys.Enter)
+        Equal("8 800 100|SV|1|Мама|2", Phone(1), "then Enter on OK stores it")
     End Sub
 
     Public Sub TestDeleteOneAndAllPhones()

@@ -16,10 +16,11 @@ Public Module ProgramTests
         Equal("Задержка; SMS: Вход; ", main.tableZones(4, 0).Value, "the access point's parameters")
         Answer(Function(f)
                    DirectCast(f, setting).chbIsColmnParmtrs.Checked = False
-                   Return DialogResult.Cancel
+                   f.Close()
+                   Return DialogResult.None
                End Function)
         Click(main.ВидПрограммыToolStripMenuItem)
-        Check(main.tableZones.Columns(4).Visible, "cancel changes nothing")
+        Check(main.tableZones.Columns(4).Visible, "closed by its close box after an OK: nothing changes")
         Answer(Function(f)
                    DirectCast(f, setting).chbIsColmnParmtrs.Checked = False
                    DirectCast(f, setting).btnOkSetting.PerformClick()
@@ -27,6 +28,21 @@ Public Module ProgramTests
                End Function)
         Click(main.ВидПрограммыToolStripMenuItem)
         Check(Not main.tableZones.Columns(4).Visible, "parameters column hidden again")
+    End Sub
+
+    Public Sub TestTablesFitTheWidth()
+        FreshDb(TwoDevices)
+        Dim main = StartMain()
+        Answer(Function(f)
+                   DirectCast(f, setting).cbAllTablesAlwaysVisibleHz.Checked = True
+                   DirectCast(f, setting).btnOkSetting.PerformClick()
+                   Return DialogResult.None
+               End Function)
+        Click(main.menuImagePro)
+        For Each table In {main.tableTel_GrpEvents, main.tableDivisions, main.tableZones}
+            Dim width = table.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Sum(Function(c) c.Width)
+            Check(width <= table.ClientSize.Width And width > table.ClientSize.Width * 3 \ 4, table.Name & " fits the width: " & width & " of " & table.ClientSize.Width)
+        Next
     End Sub
 
     Public Sub TestDatabaseBackup()

@@ -12,9 +12,8 @@ Public Module ZoneTests
         Dim main = StartOnDevice2()
         SelectRow(main.tableDivisions, 1, 3)
         Click(main.btnNewChgDivsn)
-        main.tableDivisions.EndEdit()
-        main.tableDivisions(2, 1).Value = "Пожарный"
-        main.tableDivisions(3, 1).Value = "Кухня"
+        EditCell(main.tableDivisions, 2, 1, "Пожарный")
+        EditCell(main.tableDivisions, 3, 1, "Кухня")
         MouseDown(main.btnOkDivsn)
         Equal("2|Кухня", Db("SELECT ТипРаздела || '|' || Наименование FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "division stored")
         Check(main.btnNewChgDivsn.Enabled And Not main.btnOkDivsn.Enabled, "edit mode left")
@@ -25,8 +24,7 @@ Public Module ZoneTests
         MouseDown(main.btnCancelZone)
         SelectRow(main.tableDivisions, 1, 3)
         Click(main.btnNewChgDivsn)
-        main.tableDivisions.EndEdit()
-        main.tableDivisions(3, 1).Value = "Зал"
+        EditCell(main.tableDivisions, 3, 1, "Зал")
         MouseDown(main.btnCancelDivsn)
         Equal("Кухня", main.tableDivisions(3, 1).Value, "cancel restores the row")
         Equal("Кухня", Db("SELECT Наименование FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "cancel stores nothing")
@@ -42,8 +40,7 @@ Public Module ZoneTests
         Dim main = StartOnDevice2()
         SelectRow(main.tableDivisions, 1, 3)
         Click(main.btnNewChgDivsn)
-        main.tableDivisions.EndEdit()
-        main.tableDivisions(3, 1).Value = "Кухня 'А'"
+        EditCell(main.tableDivisions, 3, 1, "Кухня 'А'")
         Answer(DialogResult.OK)
         MouseDown(main.btnOkDivsn)
         Equal("Раздел 2", Db("SELECT Наименование FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "nothing stored")
@@ -55,10 +52,9 @@ Public Module ZoneTests
         Db("UPDATE Зоны SET Т_Автовзвод = 1 WHERE КодПрибора = 2 AND ПорядковыйНомер = 2")
         SelectRow(main.tableZones, 1)
         Click(main.btnNewChgZone)
-        main.tableZones.EndEdit()
-        main.tableZones(2, 1).Value = "Охранная"
-        main.tableZones(3, 1).Value = "Прихожая"
-        main.tableZones(5, 1).Value = "1"
+        EditCell(main.tableZones, 2, 1, "Охранная")
+        EditCell(main.tableZones, 3, 1, "Прихожая")
+        EditCell(main.tableZones, 5, 1, "1")
         MouseDown(main.btnOkZone)
         Dim div1 = Db("SELECT КодРаздела FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 1")
         Equal("0|Прихожая|" & div1 & "|0", Db("SELECT ТипЗоны || '|' || Наименование || '|' || КодРаздела || '|' || Т_Автовзвод FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "zone stored with default tactics")
@@ -67,8 +63,7 @@ Public Module ZoneTests
         Equal("1", main.tableZones(5, 1).Value, "the row shows the division")
         SelectRow(main.tableZones, 1)
         Click(main.btnNewChgZone)
-        main.tableZones.EndEdit()
-        main.tableZones(3, 1).Value = "Чулан"
+        EditCell(main.tableZones, 3, 1, "Чулан")
         MouseDown(main.btnCancelZone)
         Equal("Прихожая", main.tableZones(3, 1).Value, "cancel restores the row")
         Equal("Прихожая", Db("SELECT Наименование FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 2"), "cancel stores nothing")
@@ -80,11 +75,10 @@ Public Module ZoneTests
         SelectRow(main.tableAllDevices, 0) : SelectRow(main.tableAllDevices, 1)
         SelectRow(main.tableZones, 0)
         Click(main.btnNewChgZone)
-        main.tableZones.EndEdit()
-        main.tableZones(2, 0).Value = "Неиспользуемая"
+        EditCell(main.tableZones, 2, 0, "Неиспользуемая")
         Dim choices = DirectCast(main.tableZones(5, 0), DataGridViewComboBoxCell).Items
         Check(choices.Count = 1 AndAlso CStr(choices(0)) = "-", "only '-' offered")
-        main.tableZones(5, 0).Value = "-"
+        EditCell(main.tableZones, 5, 0, "-")
         MouseDown(main.btnOkZone)
         Equal("4|0", Db("SELECT ТипЗоны || '|' || КодРаздела FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1"), "unused zone with no division")
         Equal("-", main.tableZones(5, 0).Value, "the row shows no division")
@@ -155,8 +149,9 @@ Public Module ZoneTests
         Equal("1|1|Вход", Db("SELECT Т_ЗадержкаВходВыход || '|' || Т_ТихаяТревога || '|' || SMS FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1"), "cancel stores nothing")
     End Sub
 
-    ' The Keys form of the selected zone; act works in it before it is closed.
+    ' The Keys form of the alarm zone 1, clicked after the unused zone 3; act works in it before it is closed.
     Private Sub KeysOfZone(ByVal main As mainFormVS, ByVal act As Action(Of VCPCGSM_2.Keys))
+        SelectRow(main.tableZones, 2)
         SelectRow(main.tableZones, 0)
         Answer(Function(f)
                    act(DirectCast(f, VCPCGSM_2.Keys))
