@@ -495,6 +495,9 @@ Public Class Keys
                    & codeZoneS.ToString() & ", " & codeSectionS.ToString() & ", " & codeAffizedS.ToString() & ");"
 
             dataIO_DB.ExecuteQuery(ssss)
+            ' код нового ключа - для его изменения и удаления в этом окне
+            Dim newCode As OleDb.OleDbDataReader = dataIO_DB.MakeQuery("SELECT @@IDENTITY")
+            If newCode.Read() Then keysZone.Item(0, nTS).Value = newCode.GetInt32(0)
 
             changeKey.Enabled = True
             btnDelKey.Enabled = True

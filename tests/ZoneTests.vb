@@ -167,18 +167,17 @@ Public Module ZoneTests
                              k.newKey.PerformClick()
                              k.inputValueKey.PerformClick()
                              Dim row = k.keysZone.RowCount - 1
-                             k.keysZone.EndEdit()
-                             k.keysZone(5, row).Value = "0123456789AB"
-                             k.keysZone(3, row).Value = "Иванов"
+                             EditCell(k.keysZone, 5, row, "0123456789AB")
+                             EditCell(k.keysZone, 3, row, "Иванов")
                              MouseDown(k.okEditKey)
+                             Equal(Db("SELECT КодКлюча FROM Ключи"), k.keysZone(0, row).Value, "the new key's row holds its code")
                          End Sub)
         Equal("1|0123456789AB|Иванов|0", Db("SELECT НомерКлючаВПриборе || '|' || ИД_КЛЮЧА || '|' || ФИО || '|' || ТипКлюча FROM Ключи WHERE КодЗоны = " & zone), "key added")
         Equal("1,", main.tableZones(6, 0).Value, "the zone shows its key")
         KeysOfZone(main, Sub(k)
                              SelectRow(k.keysZone, 0, 3)
                              k.changeKey.PerformClick()
-                             k.keysZone.EndEdit()
-                             k.keysZone(5, 0).Value = "0123456789AC"
+                             EditCell(k.keysZone, 5, 0, "0123456789AC")
                              MouseDown(k.okEditKey)
                          End Sub)
         Equal("0123456789AC", Db("SELECT ИД_КЛЮЧА FROM Ключи WHERE КодЗоны = " & zone), "key changed")
@@ -196,8 +195,7 @@ Public Module ZoneTests
         KeysOfZone(main, Sub(k)
                              k.newKey.PerformClick()
                              k.inputValueKey.PerformClick()
-                             k.keysZone.EndEdit()
-                             k.keysZone(5, k.keysZone.RowCount - 1).Value = "0123"
+                             EditCell(k.keysZone, 5, k.keysZone.RowCount - 1, "0123")
                              Answer(DialogResult.OK)
                              MouseDown(k.okEditKey)
                              MouseDown(k.cancelEditKey)
