@@ -190,6 +190,26 @@ Public Module ZoneTests
         Equal("-", main.tableZones(6, 0).Value, "the zone shows no key")
     End Sub
 
+    Public Sub TestOtherKeyClickedDuringChange()
+        Dim main = StartOnDevice2()
+        Dim zone = Db("SELECT КодЗоны FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1")
+        Db("INSERT INTO Ключи (НомерКлючаВСистеме, НомерКлючаВПриборе, ФИО, ИД_КЛЮЧА, КодЗоны) VALUES (1, 1, 'Иванов', '0123456789AB', " & zone & "), (2, 2, 'Петров', '0123456789CD', " & zone & ")")
+        KeysOfZone(main, Sub(k)
+                             SelectRow(k.keysZone, 0, 3)
+                             k.changeKey.PerformClick()
+                             EditCell(k.keysZone, 3, 0, "Сидоров")
+                             SelectRow(k.keysZone, 1, 3)
+                             Equal(0, k.keysZone.CurrentRow.Index, "the edited key stays current")
+                             MouseDown(k.cancelEditKey)
+                             Equal("Иванов 0123456789AB|Петров 0123456789CD", k.keysZone(3, 0).Value & " " & k.keysZone(5, 0).Value & "|" & k.keysZone(3, 1).Value & " " & k.keysZone(5, 1).Value, "each row keeps its own key")
+                             k.changeKey.PerformClick()
+                             EditCell(k.keysZone, 3, 0, "Сидоров")
+                             SelectRow(k.keysZone, 1, 3)
+                             MouseDown(k.okEditKey)
+                         End Sub)
+        Equal("Сидоров,Петров", Db("SELECT group_concat(ФИО) FROM Ключи"), "the change stored on the edited key alone")
+    End Sub
+
     Public Sub TestShortKeyRefused()
         Dim main = StartOnDevice2()
         KeysOfZone(main, Sub(k)
