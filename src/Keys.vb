@@ -538,24 +538,9 @@ Public Class Keys
 
     End Sub
 
-    ' Mono raises no RowValidating, where .NET keeps the current cell in a row whose RowValidating
-    ' cancels: a current cell that leaves such a row is put back, with its selection, once the move
-    ' is over. The grid's Tag holds its last current cell.
+    ' The grid keeps an edited key's row as .NET does (PrjConstants.KeepRowOnCancel).
     Private Sub keysZone_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles keysZone.CurrentCellChanged
-        Dim left As DataGridViewCell = TryCast(keysZone.Tag, DataGridViewCell)
-        If left IsNot Nothing AndAlso keysZone.CurrentCell IsNot Nothing AndAlso left.DataGridView Is keysZone AndAlso left.RowIndex <> keysZone.CurrentCell.RowIndex Then
-            Dim args As New DataGridViewCellCancelEventArgs(left.ColumnIndex, left.RowIndex)
-            keysZone_RowValidating(keysZone, args)
-            If args.Cancel Then
-                BeginInvoke(New Action(Sub()
-                                           keysZone.ClearSelection()
-                                           keysZone.Rows(left.RowIndex).Selected = True
-                                           keysZone.CurrentCell = left
-                                       End Sub))
-                Exit Sub
-            End If
-        End If
-        keysZone.Tag = keysZone.CurrentCell
+        KeepRowOnCancel(keysZone, AddressOf keysZone_RowValidating)
     End Sub
 
     Private Sub inputCodePortal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles inputCodePortal.Click

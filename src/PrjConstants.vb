@@ -52,4 +52,29 @@ Public Module PrjConstants
     ' alarm zone. The zone code is the parameter.
     Public Const sSelKeysZone As String = "SELECT КодКлюча, НомерКлючаВСистеме, НомерКлючаВПриборе, ФИО, ТипКлюча, ИД_КЛЮЧА, ИД_КЛЮЧА_ПОРТАЛ FROM Ключи WHERE КодЗоны = ? ORDER BY ТипКлюча, НомерКлючаВСистеме"
     Public Const sSelAlarmKeysZone As String = "SELECT КодКлюча, НомерКлючаВСистеме, НомерКлючаВПриборе, ФИО, ТипКлюча, ИД_КЛЮЧА, ИД_КЛЮЧА_ПОРТАЛ FROM Ключи WHERE КодЗоны = ? AND ТипКлюча = 0 ORDER BY НомерКлючаВСистеме"
+
+    ' Mono raises no RowValidating, where .NET keeps the current cell in a row whose RowValidating
+    ' cancels: a current cell that leaves such a row is put back, with its selection, once the move
+    ' is over. Called by a grid's CurrentCellChanged with its RowValidating handler; the grid's Tag
+    ' holds its last current cell; tableCellPutBack, the grid whose cell is being put back.
+    Public tableCellPutBack As DataGridView
+    Public Sub KeepRowOnCancel(ByVal table As DataGridView, ByVal rowValidating As Action(Of Object, DataGridViewCellCancelEventArgs))
+        Dim left As DataGridViewCell = TryCast(table.Tag, DataGridViewCell)
+        If tableCellPutBack Is table Then Exit Sub
+        If left IsNot Nothing AndAlso table.CurrentCell IsNot Nothing AndAlso left.DataGridView Is table AndAlso left.RowIndex <> table.CurrentCell.RowIndex Then
+            Dim args As New DataGridViewCellCancelEventArgs(left.ColumnIndex, left.RowIndex)
+            rowValidating(table, args)
+            If args.Cancel Then
+                tableCellPutBack = table
+                table.BeginInvoke(New Action(Sub()
+                                                 table.ClearSelection()
+                                                 table.Rows(left.RowIndex).Selected = True
+                                                 table.CurrentCell = left
+                                                 tableCellPutBack = Nothing
+                                             End Sub))
+                Exit Sub
+            End If
+        End If
+        table.Tag = table.CurrentCell
+    End Sub
 End Module

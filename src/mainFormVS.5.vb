@@ -634,7 +634,7 @@ Partial Public Class mainFormVS
 
     ' Mono raises RowEnter before the entered row is selected; the selection reaches the same code.
     Private Sub tableAllDevices_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tableAllDevices.SelectionChanged
-        If Not Disposing And Not isCellPutBack Then tableAllDevices_RowEnter(sender, Nothing)
+        If Not Disposing And tableCellPutBack IsNot tableAllDevices Then tableAllDevices_RowEnter(sender, Nothing)
     End Sub
 
     ' .NET clears the own ReadOnly of a grid's columns and rows when the grid becomes read-only, and
@@ -650,34 +650,15 @@ Partial Public Class mainFormVS
         Next
     End Sub
 
-    ' Mono raises no RowValidating, where .NET keeps the current cell in a row whose RowValidating
-    ' cancels: a current cell that leaves such a row is put back, with its selection, once the move
-    ' is over. The grid's Tag holds its last current cell.
-    Private isCellPutBack As Boolean
+    ' The four grids keep an edited row as .NET does (PrjConstants.KeepRowOnCancel).
     Private Sub tables_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles tableAllDevices.CurrentCellChanged, tableTel_GrpEvents.CurrentCellChanged, tableDivisions.CurrentCellChanged, tableZones.CurrentCellChanged
-        Dim table As DataGridView = DirectCast(sender, DataGridView), left As DataGridViewCell = TryCast(table.Tag, DataGridViewCell)
-        If isCellPutBack Then Exit Sub
-        If left IsNot Nothing AndAlso table.CurrentCell IsNot Nothing AndAlso left.DataGridView Is table AndAlso left.RowIndex <> table.CurrentCell.RowIndex Then
-            Dim args As New DataGridViewCellCancelEventArgs(left.ColumnIndex, left.RowIndex)
-            Select Case True
-                Case table Is tableAllDevices : tableAllDevices_RowValidating(table, args)
-                Case table Is tableTel_GrpEvents : tableTel_GrpEvents_RowValidating(table, args)
-                Case table Is tableDivisions : tableDivisions_RowValidating(table, args)
-                Case Else : tableZones_RowValidating(table, args)
-            End Select
-            If args.Cancel Then
-                isCellPutBack = True
-                BeginInvoke(New Action(Sub()
-                                           table.ClearSelection()
-                                           table.Rows(left.RowIndex).Selected = True
-                                           table.CurrentCell = left
-                                           isCellPutBack = False
-                                       End Sub))
-                Exit Sub
-            End If
-        End If
-        table.Tag = table.CurrentCell
+        Select Case True
+            Case sender Is tableAllDevices : KeepRowOnCancel(tableAllDevices, AddressOf tableAllDevices_RowValidating)
+            Case sender Is tableTel_GrpEvents : KeepRowOnCancel(tableTel_GrpEvents, AddressOf tableTel_GrpEvents_RowValidating)
+            Case sender Is tableDivisions : KeepRowOnCancel(tableDivisions, AddressOf tableDivisions_RowValidating)
+            Case Else : KeepRowOnCancel(tableZones, AddressOf tableZones_RowValidating)
+        End Select
     End Sub
 
 #Region "Перемещение записей в таблице ТелВызовы"
