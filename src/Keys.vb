@@ -67,7 +67,7 @@ Public Class Keys
             changeKey.Enabled = False
             btnDelKey.Enabled = False
         Else
-            If Not (keysZone.Rows(0).Cells(6).Value = "0" Or keysZone.Rows(0).Cells(6).Value = "") Then
+            If keysZone.Rows(0).Visible AndAlso Not (keysZone.Rows(0).Cells(6).Value = "0" Or keysZone.Rows(0).Cells(6).Value = "") Then
                 idKeyCodePortal.Text = keysZone.Rows(0).Cells(6).Value
                 idKeyCodePortal.Visible = True
                 lbIdKeyCodePortal.Visible = True
@@ -221,9 +221,9 @@ Public Class Keys
         ret = dataIO_DB.DelKey(nListCod)
         If ret = 0 Then
             keysZone.Rows.Remove(keysZone.CurrentRow)
+            maxOrdNumRowOnScreen -= 1
+            maxNumInDev -= 1
         End If
-        maxOrdNumRowOnScreen -= 1
-        maxNumInDev -= 1
 
         If maxOrdNumRowOnScreen = 0 Then
             changeKey.Enabled = False
@@ -248,6 +248,7 @@ Public Class Keys
 
         If grpTypeKey.Visible Then grpTypeKey.Enabled = False
         attribPressInputOrCodePortal = pressChange
+        isPressBtnInput = True
     End Sub
 
     Private Sub newKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles newKey.Click
@@ -388,6 +389,7 @@ Public Class Keys
 
 
         End If
+        rr.Close()
 
         If Not inputValueKey.Visible And recTablKeys(1) = keysZone.Item(5, keysZone.CurrentRow.Index).Value Then
             koundRecorS = 1
@@ -498,6 +500,7 @@ Public Class Keys
             ' код нового ключа - для его изменения и удаления в этом окне
             Dim newCode As OleDb.OleDbDataReader = dataIO_DB.MakeQuery("SELECT @@IDENTITY")
             If newCode.Read() Then keysZone.Item(0, nTS).Value = newCode.GetInt32(0)
+            newCode.Close()
 
             changeKey.Enabled = True
             btnDelKey.Enabled = True

@@ -538,11 +538,11 @@ Public Class Reles
         Case constTRele_DIST
           typeZoneColor = Color.Olive
           typeZoneStr = " Дистанционное"
-          ' Assigning Checked raises no Click, so distCtrlRele2Old and distCtrlRele3Old keep their
-          ' initial False.
+          ' Assigning Checked raises no Click, so distCtrlRele2Old and distCtrlRele3Old are set to
+          ' the checked box here.
           If indRele = 0 Then : Me.distCtrlRele1.Checked = True
-          ElseIf indRele = 1 Then : Me.distCtrlRele2.Checked = True
-          Else : Me.distCtrlRele3.Checked = True
+          ElseIf indRele = 1 Then : Me.distCtrlRele2.Checked = True : Me.distCtrlRele2Old = True
+          Else : Me.distCtrlRele3.Checked = True : Me.distCtrlRele3Old = True
           End If
         Case constTRele_AltLogic
           typeZoneColor = Color.YellowGreen
@@ -728,9 +728,10 @@ Public Class Reles
   End Sub 'SetEnabledZoneOnRele
   Private Sub btnDefaultReleAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefaultReleAll.Click
     Me.DefaultRele1()
-    Me.DefaultRele2()
-    ' Relay 3 is left alone in access-point mode, matching its disabled default button.
-    If Not PrjConstants.checkPointAccess Then Me.DefaultRele3()
+    ' Relays 2 and 3 are left alone under alternative logic, and relay 3 in access-point mode,
+    ' matching their disabled default buttons.
+    If Not PrjConstants.isAltLogicRele Then Me.DefaultRele2()
+    If Not PrjConstants.checkPointAccess And Not PrjConstants.isAltLogicRele Then Me.DefaultRele3()
   End Sub
   Private Sub DefaultRele1()
     Me.typesRele(0) = Me.defaultTypesRele(0)
@@ -942,6 +943,12 @@ Public Class Reles
     Me.btnOk.Enabled = True
     Me.panelCtrlEnabled.Enabled = True
     Me.panelCtrlDistEnabled.Enabled = True
+    ' Which zone boxes are selectable, for btnCancel_Click; read once their panel is enabled.
+    For numRele As Integer = 0 To 2
+      For numMaskNZon As Integer = 0 To 7
+        Me.enabledZoneOnReleCopy(numRele, numMaskNZon) = Me.panelCtrlEnabled.Controls.Find("cbZone" & (numMaskNZon + 1) & "OnRele" & (numRele + 1), True)(0).Enabled
+      Next numMaskNZon
+    Next numRele
     ' These overrides must follow the blanket enabling above. Alternative logic locks relays 2 and
     ' 3; thermostabilisation locks relay 2 and the reset-all button, which would reset relay 2.
     If PrjConstants.isAltLogicRele Then
@@ -964,18 +971,22 @@ Public Class Reles
     For numRele As Integer = 0 To 2
       For numMaskNZon As Integer = 0 To 7
         Me.typesZonesOnRele(numRele, numMaskNZon) = Me.typeSaveZonesOnRele(numRele, numMaskNZon)
+        Me.enabledZoneOnRele(numRele, numMaskNZon) = Me.enabledZoneOnReleCopy(numRele, numMaskNZon)
       Next numMaskNZon
     Next numRele
     For indRele As Integer = 0 To 2
       Me.typesRele(indRele) = Me.typesSaveNameRele(indRele)
     Next indRele
     ' Assigning Checked raises no Click, so the labels are redrawn explicitly by the
-    ' RefreshTypeRele calls below.
+    ' RefreshTypeRele calls below, and the toggle flags follow the restored boxes.
     Me.distCtrlRele1.Checked = Me.typesSaveRele(0)
     Me.distCtrlRele2.Checked = Me.typesSaveRele(1)
     Me.distCtrlRele3.Checked = Me.typesSaveRele(2)
+    Me.distCtrlRele2Old = Me.typesSaveRele(1)
+    Me.distCtrlRele3Old = Me.typesSaveRele(2)
     For indRele As Integer = 0 To 2
       Me.RefreshZoneOnReleToScreen(indRele)
+      Me.ShowEnabledZoneOnRele(indRele)
     Next indRele
     RefreshTypeRele1()
     RefreshTypeRele2()
@@ -992,7 +1003,7 @@ Public Class Reles
 
   ''' <summary>
   ''' Matches the trimmed label text exactly and returns 999 for anything unlisted, including "?"
-  ''' and "Точка доступа". Every label text that should be saved must appear here.
+  ''' and "Точка доступа"; ReadTypeReleOnScr then keeps the relay's type.
   ''' </summary>
   Private Function ConvReleTypeSTRToDig(ByVal typeRele As String) As UInt32
     ConvReleTypeSTRToDig = 999
@@ -1021,8 +1032,9 @@ Public Class Reles
         Case 1 : setMaska = Trim(Me.lbTypeRele2.Text)
         Case 2 : setMaska = Trim(Me.lbTypeRele3.Text)
       End Select
-      ' Mid(s, 1) returns the whole string.
-      arrRele(indRele) = ConvReleTypeSTRToDig(Mid(setMaska, 1))
+      ' Mid(s, 1) returns the whole string. A label with no type of its own keeps the relay's type.
+      Dim typeOnScr As UInt32 = ConvReleTypeSTRToDig(Mid(setMaska, 1))
+      If typeOnScr <> 999 Then arrRele(indRele) = typeOnScr
     Next indRele
   End Sub
 
@@ -1045,7 +1057,7 @@ Public Class Reles
 
     ' Relay types are read back from the label texts, not from typesRele, because the
     ' remote-control handlers change only the labels. Label wording that ConvReleTypeSTRToDig does
-    ' not list is saved as 999.
+    ' not list keeps the relay's type.
     ReadTypeReleOnScr(Me.typesRele)
     ' The masks are rebuilt from typesZonesOnRele, so they are zeroed before the bits are added.
     Me.typesRele(3) = 0

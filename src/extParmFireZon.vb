@@ -53,19 +53,19 @@ Public Class extParmFireZon
         ' Upper bound 0 gives one element.
         Dim simPhone(0) As String
         Dim i As Integer
-        ' Codes: 0 Change, 1 Cancel, 2 Apply, 3 Defaults. Code 2 and view mode are set before the
-        ' check, so they hold whether or not the SMS text passes.
-        PrjConstants.endBttnPrsExtForm = 2
-        panelCtrlEnabled.Enabled = False
-        btnChange.Enabled = True
-        btnCancel.Enabled = False
-        btnOk.Enabled = False
+        ' Codes: 0 Change, 1 Cancel, 2 Apply, 3 Defaults. Code 2 and view mode are set only after
+        ' the SMS text passes, so a refused text can be corrected or cancelled.
         'недопустимые символы
         simPhone(0) = "'"
         'Проверка поля "SMS"
         If CheckDateSimAndLen(valueSMS.Text, "SMS", simPhone) = False Then
             Exit Sub
         End If
+        PrjConstants.endBttnPrsExtForm = 2
+        panelCtrlEnabled.Enabled = False
+        btnChange.Enabled = True
+        btnCancel.Enabled = False
+        btnOk.Enabled = False
     End Sub
 
     Private Sub btnCancelExtraDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click

@@ -60,18 +60,19 @@ Public Class extParmTechnZon
 
     Private Sub btnOkTelDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim sim1(0) As String
-        ' Code 2 is set before the check below, so it stays 2 even when the text is rejected.
+
+        sim1(0) = "'"
+
+        ' делаем проверку установленных параметров
+        ' Code 2 is set only after the check, so a rejected text stays open for correction.
+        If CheckDateSimAndLen(valueSMS.Text, "SMS", sim1) = False Then Exit Sub
+
         endBttnPrsExtForm = 2
       
         panelCtrlEnabled.Enabled = False
         btnChange.Enabled = True
         btnCancel.Enabled = False
         btnOk.Enabled = False
-
-        sim1(0) = "'"
-
-        ' делаем проверку установленных параметров
-        If CheckDateSimAndLen(valueSMS.Text, "SMS", sim1) = False Then Exit Sub
 
     End Sub
 

@@ -87,6 +87,7 @@ Public Class jrnEvents
         ObjFrmWaitRestartDevice.Label2.Text = "Выполняется чтение журнала событий прибора."
         ObjFrmWaitRestartDevice.Label3.Text = "Не отключайте прибор от компьютера!"
         ObjFrmWaitRestartDevice.ShowDialog()
+        ObjFrmWaitRestartDevice.Dispose()
 
         'после успешного прочтения - перевыводим данные на экран
         ShowDateOnScreen()

@@ -131,13 +131,12 @@ Partial Public Class mainFormVS
         path__ = Replace(My.Application.Info.DirectoryPath, "/", "\")           '******** путь к директории программы
         var_ = InStrRev(path__, "\")
         ' Drops the last three folders from the program directory, so "C:\Prog\App\bin\Debug"
-        ' becomes "C:\Prog". The path needs at least three backslashes, or InStrRev returns 0 and
-        ' Mid gets a negative length and throws.
-        path__ = Mid(path__, 1, var_ - 1)
+        ' becomes "C:\Prog". A path with fewer folders stops at its root ("C:\App" becomes "C:").
+        If var_ > 0 Then path__ = Mid(path__, 1, var_ - 1)
         var_ = InStrRev(path__, "\")
-        path__ = Mid(path__, 1, var_ - 1)
+        If var_ > 0 Then path__ = Mid(path__, 1, var_ - 1)
         var_ = InStrRev(path__, "\")
-        path__ = Mid(path__, 1, var_ - 1)
+        If var_ > 0 Then path__ = Mid(path__, 1, var_ - 1)
 
         ' The database and its temporary copy sit side by side in DB_DOM under that trimmed
         ' folder.

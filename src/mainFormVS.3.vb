@@ -278,7 +278,7 @@ Partial Public Class mainFormVS
                 Else
                     numRowCurr = tableDivisions.CurrentRow.Index
                 End If
-                CreateListTypesDivision(numRowCurr, typesDivision)
+                CreateListTypesDivision(t, typesDivision)
 
 
                 ' A blank or missing division type shows as typesDivision(4).
@@ -292,17 +292,17 @@ Partial Public Class mainFormVS
 
 
             Next t
-            ' A 2-zone device keeps only two division rows; rows left from a larger device are
-            ' dropped.
-            If tDev = 2 Then
-                For t = tableDivisions.RowCount - 1 To 2 Step -1
+            ' A 2-zone device keeps only two division rows, and a type with no zones none; rows
+            ' left from a larger device are dropped.
+            If tDev < 4 Then
+                For t = tableDivisions.RowCount - 1 To y Step -1
                     tableDivisions.Rows.Remove(tableDivisions.Rows(t))
                 Next t
             End If
         Else
             Return False
         End If
-        tableDivisions.CurrentCell = tableDivisions(1, 0)
+        If tableDivisions.RowCount > 0 Then tableDivisions.CurrentCell = tableDivisions(1, 0)
         Return True
     End Function
 
@@ -338,6 +338,7 @@ Partial Public Class mainFormVS
                 tableZones(0, j).Value = res(j, 0)
                 tableZones(1, j).Value = (j + 1)
                 If (res(j, 2) = "Охранная - Точка доступа") Then
+                    ReDim typesZone(0)
                     typesZone(0) = PrjConstants.typesZone(1)
                 Else
                     ReDim typesZone(3)
@@ -382,9 +383,10 @@ Partial Public Class mainFormVS
             If s = 6 Then End
             Return False
         End If
-        tableZones.CurrentCell = tableZones(2, numZoneRowCurr)
+        ' A type with no zones (see CountTailDevice) leaves no row to select.
+        If tableZones.RowCount > 0 Then tableZones.CurrentCell = tableZones(2, numZoneRowCurr)
         ' The global access-point flag is taken from the first zone row only.
-        If tableZones(2, 0).Value = "Охранная - Точка доступа" Then
+        If tableZones.RowCount > 0 AndAlso tableZones(2, 0).Value = "Охранная - Точка доступа" Then
             PrjConstants.checkPointAccess = True
         Else
             PrjConstants.checkPointAccess = False

@@ -467,6 +467,7 @@ Partial Public Class mainFormVS
                         ' locked.
                         If amountZonCheckPointAccess > 1 Then childExtraZoneAL.panelForEnabledT24h.Enabled = False
                     End If
+                    rders.Close()
 
                 End If
                 arrDigParams = dataIO_DB.GetAddParamsZoneAlarm(codeZone)
@@ -527,6 +528,8 @@ Partial Public Class mainFormVS
 
                     chgData = True
 
+                    ' A zone with no stored alarm parameters gets them from the dialog.
+                    If arrDigParams Is Nothing Then ReDim arrDigParams(6)
                     arrDigParams(0) = childExtraZoneAL.licenseDelayInOut.Checked
                     arrDigParams(1) = Not childExtraZoneAL.pauseOnExit.Checked
                     arrDigParams(2) = childExtraZoneAL.alarmButton.Checked
@@ -612,6 +615,7 @@ Partial Public Class mainFormVS
                         If amountZonCheckPointAccess > 1 Then childExtraZoneFr.chb24hour.Enabled = False
 
                     End If
+                    rders.Close()
 
                 End If
 
@@ -680,6 +684,7 @@ Partial Public Class mainFormVS
                         If amountZonCheckPointAccess > 1 Then childExtraZoneT.chb24hour.Enabled = False
 
                     End If
+                    rders.Close()
                 End If
                 'Заполнение полей отображения
                 childExtraZoneT.ShowDialog()

@@ -59,11 +59,11 @@ Partial Public Class mainFormVS
 
         tableAllDevices.ReadOnly = False
         ' Number and type are locked. Only speed, phone and link can be changed on an existing
-        ' device.
+        ' device, so editing starts in the first of them.
         tableAllDevices.Columns(1).ReadOnly = True
         tableAllDevices.Columns(2).ReadOnly = True
 
-        tableAllDevices.CurrentCell = tableAllDevices.Item(2, tableAllDevices.CurrentRow.Index)
+        tableAllDevices.CurrentCell = tableAllDevices.Item(3, tableAllDevices.CurrentRow.Index)
         tableAllDevices.BeginEdit(True)
 
     End Sub
@@ -482,9 +482,10 @@ Partial Public Class mainFormVS
             'Удаляем записи в таблице Приборы (удаление сопровождаем удалением связанных записей в таблицах Зоны, Разделы, Таблица Номеров телефонов
             resultSQLFunction = dataIO_DB.DelKeysDev(CStr(numDevDel))
 
-            If tableZones.RowCount = 0 Then Exit Sub
-            oldNumName = CStr(tableZones.Rows(tableZones.SelectedRows(0).Index).Cells(2).Value)
-            oldNumName = Mid(Trim(oldNumName), 1, 3)
+            If tableZones.RowCount > 0 Then
+                oldNumName = CStr(tableZones.Rows(tableZones.SelectedRows(0).Index).Cells(2).Value)
+                oldNumName = Mid(Trim(oldNumName), 1, 3)
+            End If
 
 
             resultSQLFunction = dataIO_DB.DelZonesDev(CStr(numDevDel))

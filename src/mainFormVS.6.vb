@@ -146,7 +146,7 @@ Partial Public Class mainFormVS
         ' value.
         If numTypeDev > 3 And numTypeDev < 7 Then
             extraParamDeviceForm.grpTransmission2.Enabled = True
-            extraParamDeviceForm.valueTransMints.Value = CDec(addParams(3))
+            If addParams IsNot Nothing Then extraParamDeviceForm.valueTransMints.Value = CDec(addParams(3))
         Else
             extraParamDeviceForm.grpTransmission2.Enabled = False
         End If
@@ -445,7 +445,7 @@ Partial Public Class mainFormVS
         If Me.btnNewChgZone.Enabled = False And Me.SplitVtlDivisionZones.Panel2.Enabled = True Then
             ' редактируется таблица зона - не таблицы приборов, контактов, групп. и пр.
 
-            If Me.tableDivisions.CurrentRow Is Nothing Then
+            If Me.tableZones.CurrentRow Is Nothing Then
                 nTZoneInTable = 0
             Else
                 nTZoneInTable = Me.tableZones.CurrentRow.Index

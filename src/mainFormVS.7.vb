@@ -222,9 +222,14 @@ Partial Public Class mainFormVS
 
 
     ''' <summary>
-    ''' Returns False at the first string from sim found in text and shows which one it was.
+    ''' Returns False at the first string from sim found in text and shows which one it was, or when
+    ''' the text is longer than maxLength.
     ''' </summary>
     Private Function CheckDateSimAndLen(ByVal text As String, ByVal nameField As String, ByVal sim() As String, ByVal maxLength As Integer) As Boolean
+        If Len(text) > maxLength Then
+            MsgBox("ВНИМАНИЕ! Длина текста поля " & nameField & " не может превышать " & CType(maxLength, String) & " символов !", MsgBoxStyle.Information, Nothing)
+            Return False
+        End If
         For ind As Integer = 0 To sim.Length - 1
             If InStr(text, sim(ind)) <> 0 Then
                 MsgBox("ВНИМАНИЕ! В тексте поля " & nameField & " присутствует недопустимый символ (" & sim(ind) & ") !", MsgBoxStyle.Information, Nothing)

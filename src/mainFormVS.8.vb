@@ -46,7 +46,8 @@ Partial Public Class mainFormVS
         'для нового прибора (>3 < 7)
         namePathToFileConfD = SaveFileDialog1.InitialDirectory & SaveFileDialog1.FileName ' путь к файлу
         ' Panel types 4 to 6 need a CFG folder on the panel. LOAD.TXT is created there, and an
-        ' existing file is emptied, before any writing.
+        ' existing file on the panel is emptied, before any writing; without the panel the file is
+        ' kept until the user has chosen to save.
         If (numOrderTypeDevice > 3) And (numOrderTypeDevice < 7) Then
             'Проверяем на наличие директории
             If (Directory.Exists(SaveFileDialog1.InitialDirectory)) = False Then
@@ -55,7 +56,7 @@ Partial Public Class mainFormVS
             End If
             If File.Exists(namePathToFileConfD) = False Then
                 File.Create(namePathToFileConfD).Dispose()
-            Else 'сохраняем текущее название на диске и перезаписываем файл
+            ElseIf tStr <> "" Then 'сохраняем текущее название на диске и перезаписываем файл
                 File.Create(namePathToFileConfD).Dispose()
             End If
         Else
@@ -234,7 +235,8 @@ Partial Public Class mainFormVS
         For i = 0 To 2
             sw.Write("RELAY" & (i + 1).ToString + "=")
             ' With the normal relay logic and relay 2 set to function 11, relay 2 is written as 0
-            ' and relay 3's function 11 is written as 10. Relay 1 is always written as stored.
+            ' and relay 3's function 11 is written as 10; any other function of relay 3 is written as
+            ' stored. Relay 1 is always written as stored.
             If (isAltLogicRele = False) And (configDateDevice.sectionPK.RELAY(1, 0) = 11) Then 'гаснет при условии отсутствии перемычки
                 Select Case i
                     Case 1
@@ -246,6 +248,8 @@ Partial Public Class mainFormVS
                     Case 2
                         If (configDateDevice.sectionPK.RELAY(i, 0) = 11) Then
                             sw.Write("10,") 'меняем местами 10-ПРОГРЕВ и 11-ОХРАНА(ср.описание прибора)
+                        Else
+                            sw.Write(configDateDevice.sectionPK.RELAY(i, 0) & ",")
                         End If
                     Case Else
                         sw.Write(configDateDevice.sectionPK.RELAY(i, 0) & ",")

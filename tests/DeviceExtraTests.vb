@@ -71,6 +71,39 @@ Public Module DeviceExtraTests
         Check(shown, "Reles shows the stored relay")
     End Sub
 
+    ' Reles under alternative logic and with zone 1 an access point: Cancel gives back the zones it
+    ' narrowed, resetting all leaves the locked relays, and the access point's relay keeps its type.
+    Public Sub TestRelesKeepsWhatItLocks()
+        FreshDb(TwoDevices & "UPDATE Приборы SET Реле2 = 1 WHERE КодПрибора = 2; UPDATE Зоны SET ТипЗоны = 1 WHERE КодПрибора = 2 AND ПорядковыйНомер = 1;")
+        Dim main = StartMain()
+        SelectRow(main.tableAllDevices, 1)
+        Answer(Function(f)
+                   DirectCast(f, ExtParamOnDevice).altLogicRele.Checked = True
+                   DirectCast(f, ExtParamOnDevice).btnOk.PerformClick()
+                   Return DialogResult.None
+               End Function)
+        Click(main.btnExtraDevices)
+        Dim afterCancel As Boolean
+        Answer(Function(f)
+                   Answer(Function(r)
+                              Dim reles = DirectCast(r, Reles)
+                              reles.btnChange.PerformClick()
+                              Tick(reles.cbZone2OnRele1)
+                              reles.btnCancel.PerformClick()
+                              reles.btnChange.PerformClick()
+                              afterCancel = reles.cbZone1OnRele1.Enabled
+                              reles.btnDefaultReleAll.PerformClick()
+                              reles.btnOk.PerformClick()
+                              Return DialogResult.OK
+                          End Function)
+                   DirectCast(f, ExtParamOnDevice).btnReles.PerformClick()
+                   Return DialogResult.Cancel
+               End Function)
+        Click(main.btnExtraDevices)
+        Check(afterCancel, "zone 1 may join relay 1 again after Cancel")
+        Equal("1|10", Db("SELECT Реле2 || '|' || ТипРеле3 FROM Приборы WHERE КодПрибора = 2"), "relay 2 keeps zone 1, relay 3 its type")
+    End Sub
+
     Public Sub TestTemperatureControlFromMenuAndToolbar()
         FreshDb(TwoDevices)
         Dim main = StartMain()

@@ -82,6 +82,18 @@ Public Module DeviceTests
         Equal("Дача,Офис", Db("SELECT group_concat(Примечание) FROM Приборы"), "and so does the database")
     End Sub
 
+    ' A device whose stored type is in no list has no zone or division rows to show, and is deleted whole.
+    Public Sub TestDeviceOfUnlistedTypeSelectedAndDeleted()
+        FreshDb(TwoDevices & "UPDATE Приборы SET ТипПрибора = 7 WHERE КодПрибора = 2;")
+        Dim main = StartMain()
+        SelectRow(main.tableAllDevices, 1)
+        Equal("0|0", main.tableDivisions.RowCount & "|" & main.tableZones.RowCount, "no rows, not even the other device's divisions")
+        Answer(DialogResult.OK)
+        Click(main.btnDelDevice)
+        Equal("0|0|0|0", Db("SELECT (SELECT count(*) FROM Приборы WHERE КодПрибора = 2) || '|' || (SELECT count(*) FROM Зоны WHERE КодПрибора = 2) || '|' || (SELECT count(*) FROM Разделы WHERE КодПрибора = 2) || '|' || (SELECT count(*) FROM ТелефоныДозвона WHERE КодПрибора = 2)"), "device 2 removed with its records")
+        Equal(1, main.tableAllDevices.RowCount, "its row removed")
+    End Sub
+
     Public Sub TestDeleteOneAndAllDevices()
         FreshDb(TwoDevices)
         Dim main = StartMain()

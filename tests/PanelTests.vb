@@ -5,7 +5,7 @@ Public Module PanelTests
 
     ' Device 2, of a newer type, with values of its own in every section.
     Private Const Device2 As String =
-        "UPDATE Приборы SET Пароль = '4321', ВходящийЗвонок = 1, ПовторДозвона = 4, USSD = '*100#', ДоступВыборТермЗона1 = 1, ТемперМинЗона1 = -5, ТемперМаксЗона1 = 35, Реле1 = 2, ТипРеле1 = 1 WHERE КодПрибора = 2;" &
+        "UPDATE Приборы SET Пароль = '4321', ВходящийЗвонок = 1, ПовторДозвона = 4, USSD = '*100#', ДоступВыборТермЗона1 = 1, ТемперМинЗона1 = -5, ТемперМаксЗона1 = 35, Реле1 = 2, ТипРеле1 = 1, ТипРеле2 = 11 WHERE КодПрибора = 2;" &
         "UPDATE ТелефоныДозвона SET Телефон = '+7 (900) 123-45-67', Группа1 = 'S', Группа8 = 'S', ПродолжатьДозвон = 1, НомерЗоны = '3' WHERE КодПрибора = 2 AND ПорядковыйНомер = 2;" &
         "UPDATE Зоны SET SMS = 'Кухня', Т_Круглосуточно = 1, КодРаздела = (SELECT КодРаздела FROM Разделы WHERE КодПрибора = 2 AND ПорядковыйНомер = 1) WHERE КодПрибора = 2 AND ПорядковыйНомер = 1;" &
         "UPDATE Разделы SET PART = 1 WHERE КодПрибора = 2 AND ПорядковыйНомер = 1;" &
@@ -24,7 +24,7 @@ Public Module PanelTests
             Dim conf = PanelFile("CFG/SAVE.TXT")
             For Each line In {"* SUBTYPE=8", "PRIBOR=22", "PAROL=4321", "UPRAV=1", "POVTOR=4", "USSD=*100#", "T0=7900002,1-,2-,3-,4-,5-,6-,7-,8-,0",
                               "T1=79001234567,1S,2-,3-,4-,5-,6-,7-,8S,1", "T2=*", "U1=-5,35", "U2=", "Z1=3", "Z0=", "TYPES=6,2,4,4,4,4,4,4",
-                              "MODE=0x0,0x0,0x0,0x0,0x0,0x0,0x1,0x0,0x0", "PART=0x1,0x0,0x0,0x0", "RELAY1=1,0x2", "RELAY3=10,0x0", "TM0=0x0123456789AB010", "ZN1=Кухня"}
+                              "MODE=0x0,0x0,0x0,0x0,0x0,0x0,0x1,0x0,0x0", "PART=0x1,0x0,0x0,0x0", "RELAY1=1,0x2", "RELAY2=0,0x0", "RELAY3=10,0x0", "TM0=0x0123456789AB010", "ZN1=Кухня"}
                 Check(conf.Contains(line & Environment.NewLine), "LOAD.TXT holds " & line & ":" & vbLf & conf)
             Next
             Check(PanelFile("LOG.TXT").Contains("Выполнено конфигурирование прибора"), "the panel's journal tells of it")
@@ -47,6 +47,12 @@ Public Module PanelTests
         Check(Messages(0).Contains("Не обнаружено подключение прибора"), "configuration: " & Messages(0))
         Check(Messages(1).Contains("Прибор не подключён"), "clock: " & Messages(1))
         Check(Not File.Exists(Path.Combine(TestsDir, "LOAD.TXT")) And Not Directory.Exists(PanelDrive), "nothing written")
+        File.WriteAllText(Path.Combine(TestsDir, "LOAD.TXT"), "saved before")
+        Answer(DialogResult.Yes)
+        Answer(DialogResult.Cancel)
+        Click(main.ЗаписьПараметровToolStripMenuItem)
+        Equal("saved before", File.ReadAllText(Path.Combine(TestsDir, "LOAD.TXT")), "a file kept when its saving is cancelled")
+        File.Delete(Path.Combine(TestsDir, "LOAD.TXT"))
     End Sub
 
     Public Sub TestJournalShowsThePanelLinesAndRefreshes()

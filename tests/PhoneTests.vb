@@ -84,7 +84,7 @@ Public Module PhoneTests
     End Sub
 
     Public Sub TestPhoneExtraParametersStoredAndReopened()
-        FreshDb(TwoDevices)
+        FreshDb(TwoDevices & "UPDATE Приборы SET ВходящийЗвонок = NULL WHERE КодПрибора = 2;")
         Dim main = StartMain()
         SelectRow(main.tableAllDevices, 1)
         Answer(Function(f)

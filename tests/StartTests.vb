@@ -20,6 +20,18 @@ Public Module StartTests
         Equal("Зона 2.1", main.tableZones(3, 0).Value, "zone name of the second device")
     End Sub
 
+    ' Installed fewer than three folders below the root, the program looks for its database at the
+    ' root and, finding none, stays on its message about it.
+    Public Sub TestStartFromAShallowFolder()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "VCPCGSM2.Start")
+        IO.Directory.CreateDirectory(dir)
+        IO.File.Copy(GetType(mainFormVS).Assembly.Location, IO.Path.Combine(dir, "VCPCGSM2.exe"), True)
+        Dim p = Diagnostics.Process.Start("mono", IO.Path.Combine(dir, "VCPCGSM2.exe"))
+        Dim ended As Boolean = p.WaitForExit(8000)
+        If Not ended Then p.Kill()
+        Check(Not ended, "the program stays up, on its message")
+    End Sub
+
     Public Sub TestStartWithoutDevicesDisablesEditing()
         FreshDb()
         Dim main = StartMain()

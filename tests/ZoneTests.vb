@@ -47,6 +47,28 @@ Public Module ZoneTests
         Check(Messages.Count = 1 AndAlso Messages(0).Contains("недопустимый символ"), "refused with a message")
     End Sub
 
+    ' An access-point division or zone is offered its own type alone, whichever row it is in.
+    Public Sub TestAccessPointRowsOfferOnlyTheirType()
+        FreshDb(TwoDevices & "UPDATE Разделы SET ТипРаздела = 1 WHERE КодПрибора = 2 AND ПорядковыйНомер = 1; UPDATE Зоны SET ТипЗоны = 1 WHERE КодПрибора = 2 AND ПорядковыйНомер = 3;")
+        Dim main = StartMain()
+        SelectRow(main.tableAllDevices, 1)
+        Dim types = Function(grid As DataGridView, row As Integer) String.Join(",", DirectCast(grid(2, row), DataGridViewComboBoxCell).Items.Cast(Of Object)())
+        Equal(PrjConstants.typesDivision(1), types(main.tableDivisions, 0), "the access-point division")
+        Equal("Охранный,Пожарный,Технологический,Неиспользуемый", types(main.tableDivisions, 1), "the division after it")
+        Equal(PrjConstants.typesZone(1), types(main.tableZones, 2), "the access-point zone after two others")
+    End Sub
+
+    Public Sub TestZoneSmsLongerThan15Refused()
+        Dim main = StartOnDevice2()
+        SelectRow(main.tableZones, 0)
+        Click(main.btnNewChgZone)
+        EditCell(main.tableZones, 7, 0, "1234567890ABCDEF")
+        Answer(DialogResult.OK)
+        MouseDown(main.btnOkZone)
+        Equal("", Db("SELECT SMS FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1"), "nothing stored")
+        Check(Messages.Count = 1 AndAlso Messages(0).Contains("не может превышать 15"), "refused with a message")
+    End Sub
+
     Public Sub TestZoneChangeStoredAndCancelled()
         Dim main = StartOnDevice2()
         Db("UPDATE Зоны SET Т_Автовзвод = 1 WHERE КодПрибора = 2 AND ПорядковыйНомер = 2")
@@ -149,6 +171,27 @@ Public Module ZoneTests
         Equal("1|1|Вход", Db("SELECT Т_ЗадержкаВходВыход || '|' || Т_ТихаяТревога || '|' || SMS FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1"), "cancel stores nothing")
     End Sub
 
+    ' The fire and the technological zone's dialogs refuse an SMS with an apostrophe and stay in editing,
+    ' so that it can be mended or cancelled.
+    Public Sub TestZoneExtraSmsWithApostropheRefused()
+        Dim main = StartOnDevice2()
+        Db("UPDATE Зоны SET ТипЗоны = 3 WHERE КодПрибора = 2 AND ПорядковыйНомер = 3")
+        SelectRow(main.tableAllDevices, 0) : SelectRow(main.tableAllDevices, 1)
+        Dim editing As String = ""
+        For Each row In {1, 2}
+            ExtraZone(main, row, Sub(f)
+                                     Press(f, "btnChange")
+                                     DirectCast(f.Controls.Find("valueSMS", True)(0), TextBox).Text = "Кухня 'А'"
+                                     Answer(DialogResult.OK)
+                                     editing &= Press(f, "btnOk").Enabled & "|"
+                                     Press(f, "btnCancel")
+                                 End Sub)
+        Next
+        Equal("True|True|", editing, "both dialogs stay in editing")
+        Equal("|", Db("SELECT group_concat(SMS, '|') FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер IN (2, 3)"), "nothing stored")
+        Check(Messages.Count = 2 AndAlso Messages.All(Function(m) m.Contains("недопустимый символ (')")), "refused with a message")
+    End Sub
+
     ' The Keys form of the alarm zone 1, clicked after the unused zone 3; act works in it before it is closed.
     Private Sub KeysOfZone(ByVal main As mainFormVS, ByVal act As Action(Of VCPCGSM_2.Keys))
         SelectRow(main.tableZones, 2)
@@ -208,6 +251,24 @@ Public Module ZoneTests
                              MouseDown(k.okEditKey)
                          End Sub)
         Equal("Сидоров,Петров", Db("SELECT group_concat(ФИО) FROM Ключи"), "the change stored on the edited key alone")
+    End Sub
+
+    ' A key added by its portal code leaves the next change of an ordinary key to take hex letters.
+    Public Sub TestOrdinaryKeyChangedAfterPortalKey()
+        Dim main = StartOnDevice2()
+        Dim zone = Db("SELECT КодЗоны FROM Зоны WHERE КодПрибора = 2 AND ПорядковыйНомер = 1")
+        Db("INSERT INTO Ключи (НомерКлючаВСистеме, НомерКлючаВПриборе, ФИО, ИД_КЛЮЧА, КодЗоны) VALUES (1, 1, 'Иванов', '0123456789AB', " & zone & ")")
+        KeysOfZone(main, Sub(k)
+                             k.newKey.PerformClick()
+                             k.inputCodePortal.PerformClick()
+                             EditCell(k.keysZone, 5, k.keysZone.RowCount - 1, "12345")
+                             MouseDown(k.okEditKey)
+                             SelectRow(k.keysZone, 0, 3)
+                             k.changeKey.PerformClick()
+                             EditCell(k.keysZone, 5, 0, "ABCDEF012345")
+                             MouseDown(k.okEditKey)
+                         End Sub)
+        Equal("ABCDEF012345 0|12345 2143f5ffff01", Db("SELECT group_concat(ИД_КЛЮЧА || ' ' || ИД_КЛЮЧА_ПОРТАЛ, '|') FROM Ключи"), "the ordinary key changed as typed, the portal key kept")
     End Sub
 
     Public Sub TestShortKeyRefused()
