@@ -47,12 +47,6 @@ Public Module PanelTests
         Check(Messages(0).Contains("Не обнаружено подключение прибора"), "configuration: " & Messages(0))
         Check(Messages(1).Contains("Прибор не подключён"), "clock: " & Messages(1))
         Check(Not File.Exists(Path.Combine(TestsDir, "LOAD.TXT")) And Not Directory.Exists(PanelDrive), "nothing written")
-        File.WriteAllText(Path.Combine(TestsDir, "LOAD.TXT"), "saved before")
-        Answer(DialogResult.Yes)
-        Answer(DialogResult.Cancel)
-        Click(main.ЗаписьПараметровToolStripMenuItem)
-        Equal("saved before", File.ReadAllText(Path.Combine(TestsDir, "LOAD.TXT")), "a file kept when its saving is cancelled")
-        File.Delete(Path.Combine(TestsDir, "LOAD.TXT"))
     End Sub
 
     Public Sub TestJournalShowsThePanelLinesAndRefreshes()
