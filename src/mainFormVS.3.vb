@@ -272,12 +272,6 @@ Partial Public Class mainFormVS
                     typesDivision(2) = PrjConstants.typesDivision(3)
                     typesDivision(3) = PrjConstants.typesDivision(4)
                 End If
-                Dim numRowCurr As Integer = 0
-                If tableDivisions.CurrentRow Is Nothing Then
-                    numRowCurr = 0
-                Else
-                    numRowCurr = tableDivisions.CurrentRow.Index
-                End If
                 CreateListTypesDivision(t, typesDivision)
 
 
