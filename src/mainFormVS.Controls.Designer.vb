@@ -47,4 +47,54 @@ Partial Class mainFormVS
     Friend WithEvents KeysZone As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton3 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ВидПрограммыToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents УстановкаЧасовРеальногоВремениПрибораToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ЗаписьПараметровToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ЧтениеПараметровToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton4 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton2 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolTipNum1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnOkZone As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents DfgdfgToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ErertToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents btnNewChgDivsn As System.Windows.Forms.Button
+    Friend WithEvents btnCancelDivsn As System.Windows.Forms.Button
+    Friend WithEvents Group2 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents commentDivisions As System.Windows.Forms.Label
+    Friend WithEvents Group3 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents btnOkDevice As System.Windows.Forms.Button
+    Friend WithEvents Group4 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents number As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnChgDevice As System.Windows.Forms.Button
+    Friend WithEvents numberTel As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Group5 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Group1 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents btnDelAllDevice As System.Windows.Forms.Button
+    Friend WithEvents Group6 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents newDevice As System.Windows.Forms.Button
+    Friend WithEvents ProlongationTelCall As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents btnExtraDevices As System.Windows.Forms.Button
+    Friend WithEvents Group7 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents lbDevices As System.Windows.Forms.Label
+    Friend WithEvents Group8 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents codeTelCall As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnDelDevice As System.Windows.Forms.Button
+    Friend WithEvents tableTel_GrpEvents As System.Windows.Forms.DataGridView
+    Friend WithEvents numZone As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents abonent As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents onPult As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents SplitHztDevZone As System.Windows.Forms.SplitContainer
 End Class
