@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class WaitRestartDevice
 
     Private pathToFile As String = ""

@@ -1,7 +1,3 @@
-Imports System.IO.Ports
-
-Imports System.IO
-
 Public Class jrnEvents
     'локальная переменная для хранения пути до устройства
     Dim pathToFile As String = ""

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports JRO
-
 Partial Public Class mainFormVS
 
 #Region "Структуры"
@@ -126,7 +123,7 @@ Partial Public Class mainFormVS
         Dim connCopy As String = Replace(PrjConstants.connProviderConfig, pathToDBS, pathToCopyDBS)
         dataIO_DB.Close()
         If File.Exists(pathToCopyDBS) Then File.Delete(pathToCopyDBS)
-        Dim engine As New JetEngine()
+        Dim engine As New JRO.JetEngine()
         engine.CompactDatabase(PrjConstants.connProviderConfig, connCopy)
         File.Delete(pathToDBS)
         File.Move(pathToCopyDBS, pathToDBS)

@@ -1,7 +1,3 @@
-Imports System.Data
-Imports System.Data.OleDb
-Imports VB = Microsoft.VisualBasic
-Imports JRO
 '------------------------------------------------------------
 Partial Public Class mainFormVS
     Inherits System.Windows.Forms.Form

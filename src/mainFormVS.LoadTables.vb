@@ -1,6 +1,3 @@
-Imports System.IO
-Imports JRO
-
 Partial Public Class mainFormVS
     Inherits System.Windows.Forms.Form
 

@@ -1,8 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Drawing.Color
-Imports System.Runtime.InteropServices
-Imports System.ComponentModel
-Imports System.IO.Ports
 
 Partial Public Class mainFormVS
     Inherits System.Windows.Forms.Form

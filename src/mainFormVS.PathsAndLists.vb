@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.IO.Path
 Imports VCPCGSM_2.PrjConstants
 

@@ -1,13 +1,3 @@
-Imports System.Windows.Forms
-Imports Microsoft.Win32.Registry
-Imports System.IO.MemoryStream
-Imports System.IO.FileStream
-Imports Microsoft.VisualBasic
-Imports System.Math
-Imports System.Threading.Timer
-Imports System.Net.Dns
-
-
 Partial Public Class mainFormVS
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,3 @@
-Imports System.IO
 Partial Public Class mainFormVS
 
 #Region "Вызов средств конфигурирования прибора ver5"

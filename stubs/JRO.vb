@@ -1,9 +1,6 @@
 ' STAND-IN: JRO (Jet Replication Objects), the COM library whose JetEngine compacts a Jet
 ' database. There is no COM here, so this compacts the SQLite file of the database stand-in for
 ' real: VACUUM INTO writes a compacted copy of the source database to the destination file.
-Imports System.Data.OleDb
-Imports System.Text.RegularExpressions
-Imports Mono.Data.Sqlite
 
 Namespace Global.JRO
 
@@ -11,7 +8,7 @@ Namespace Global.JRO
 
         Public Sub CompactDatabase(ByVal SourceConnection As String, ByVal Destconnection As String)
             Dim target As String = Regex.Match(Destconnection, "Data Source\s*=\s*([^;]+)", RegexOptions.IgnoreCase).Groups(1).Value.Trim().Replace("\", "/")
-            Dim source As New OleDbConnection(SourceConnection)
+            Dim source As New OleDb.OleDbConnection(SourceConnection)
             source.Open()
             Try
                 Using c As SqliteCommand = source.Sqlite.CreateCommand()

@@ -4,8 +4,6 @@
 ' the Jet password is ignored, and only the Jet SQL that the program's own statements use and SQLite
 ' lacks is translated: identifiers compared case-insensitively beyond ASCII, "DELETE * FROM",
 ' @@IDENTITY, and table-qualified columns in UPDATE ... SET. Parameters are positional ("?"), as in OLE DB.
-Imports System.Text.RegularExpressions
-Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
 

@@ -1,6 +1,4 @@
-Imports System.Reflection
-
-' J12-J13: the device's extra parameters, its relays and temperature control.
+' The device's extra parameters, its relays and temperature control.
 Public Module DeviceExtraTests
 
     ' A click on a check box of a dialog, as the user gives it.

@@ -1,4 +1,4 @@
-' J2-J4: devices added, changed, cancelled and deleted from the main window.
+' Devices added, changed, cancelled and deleted from the main window.
 Public Module DeviceTests
 
     ' New, the row filled in as the user fills it, then the input as given.

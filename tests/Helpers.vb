@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports Mono.Data.Sqlite
-
 ' What every test shares: a fresh database, the program's main window as the program makes it,
 ' the answers to its modal windows, and clicks as a user gives them.
 Public Module Helpers

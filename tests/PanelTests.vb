@@ -1,6 +1,4 @@
-Imports System.IO
-
-' J15, J17, J18: the configuration, the journal and the clock, written to the panel stand-in.
+' The configuration, the journal and the clock, written to the panel stand-in.
 Public Module PanelTests
 
     ' Device 2, of a newer type, with values of its own in every section.

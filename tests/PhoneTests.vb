@@ -1,4 +1,4 @@
-' J5-J7: the dial-out phones of the selected device.
+' The dial-out phones of the selected device.
 Public Module PhoneTests
 
     Private Function Phone(ByVal row As Integer) As String

@@ -1,6 +1,4 @@
-Imports System.IO
-
-' J19-J22: settings, the database backup, exit and About.
+' Settings, the database backup, exit and About.
 Public Module ProgramTests
 
     Public Sub TestSettingsHideAndShowZoneColumn()

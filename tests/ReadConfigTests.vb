@@ -1,6 +1,4 @@
-Imports System.IO
-
-' J16: the configuration read from the panel, or from a file, into the selected device.
+' The configuration read from the panel, or from a file, into the selected device.
 Public Module ReadConfigTests
 
     Private Function Device2() As String

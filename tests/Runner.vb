@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' Runs every Public Sub named Test* of the test modules, each on its own, and prints the count.
 Public Module Runner
     <STAThread()>

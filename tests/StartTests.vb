@@ -1,4 +1,4 @@
-' J1: the program starts and its main window lists the devices of its database.
+' The program starts and its main window lists the devices of its database.
 Public Module StartTests
 
     Public Sub TestStartListsDevicesAndSwitchingReloadsTables()

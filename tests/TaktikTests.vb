@@ -1,4 +1,4 @@
-' J14: the tactics from the menu and from their toolbar twins.
+' The tactics from the menu and from their toolbar twins.
 Public Module TaktikTests
 
     Private Function ZoneTypes(ByVal device As Integer) As String

@@ -1,4 +1,4 @@
-' J8-J11: divisions, zones, the zones' extra parameters and keys of the selected device.
+' Divisions, zones, the zones' extra parameters and keys of the selected device.
 Public Module ZoneTests
 
     Private Function StartOnDevice2() As mainFormVS
