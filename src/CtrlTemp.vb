@@ -46,7 +46,7 @@ Public Class CtrlTemp
         t(11) = If(chbZone2.Checked, 1, 0)
         t(12) = If(chbZone3.Checked, 1, 0)
         dataIO_DB.UpdateTempParamsOfDev(codeDevice, t)
-        PrjConstants.endBttnPrsExtForm = 2
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok
         Me.Close()
     End Sub
 

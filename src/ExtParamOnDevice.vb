@@ -8,7 +8,7 @@ Public Class ExtParamOnDevice
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        PrjConstants.endBttnPrsExtForm = 2
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok
         If grpPointAccess.Enabled And modePointAccess.Enabled Then PrjConstants.checkPointAccess = modePointAccess.Checked
         PrjConstants.isAltLogicRele = altLogicRele.Checked
         Me.Close()

@@ -37,7 +37,7 @@ Public Class Keys
     Public Sub Keys_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i, j As Integer
 
-        PrjConstants.endBttnPrsExtForm = 0
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ch
         isPressReadKey = False
         isPressInput = False
         isPressNewKey = False
@@ -401,7 +401,7 @@ Public Class Keys
             Exit Sub
         End If
 
-        PrjConstants.endBttnPrsExtForm = 2
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok
 
         codeKeyS = Trim(keysZone.Item(5, keysZone.CurrentRow.Index).Value)
 

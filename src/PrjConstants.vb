@@ -40,7 +40,7 @@ Public Module PrjConstants
 
     Public checkPointAccess As Boolean
     Public isAltLogicRele As Boolean
-    Public isDoubluReleAccess As Boolean
+    Public isDoubleReleAccess As Boolean
     Public codeZonePublic As Integer
     Public numZoneForExtrPar As Integer
     Public passwordDeviceInDB As String

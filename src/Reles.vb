@@ -891,7 +891,7 @@ Public Class Reles
     Me.ChangeDistCtrlRele(0)
     Me.clearMaskaNumN(0)
   End Sub
-  Private Sub distCtrlRele2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles distCtrlRele2.Click
+  Private Sub distCtrlRele2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles distCtrlRele2.Click
     ' The forced uncheck happens before the zone boxes are cleared and disabled, so those steps
     ' see the final state.
     If Me.distCtrlRele2Old Then Me.distCtrlRele2.Checked = False

@@ -47,7 +47,7 @@ Public Class extParamAlarmZon
             MsgBox("ВНИМАНИЕ! В тексте поля SMS присутствует недопустимый символ (') !", MsgBoxStyle.Information)
             Exit Sub
         End If
-        PrjConstants.endBttnPrsExtForm = 2
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok
         panelCtrlEnabled.Enabled = False
         btnChange.Enabled = True
         btnCancel.Enabled = False
@@ -65,7 +65,7 @@ Public Class extParamAlarmZon
 
     'Изменить значения
     Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
-        PrjConstants.endBttnPrsExtForm = 0
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ch
         SaveParamBeforeEdit()
         btnChange.Enabled = False
         btnCancel.Enabled = True

@@ -49,10 +49,9 @@ Public Class extParmFireZon
         'При всех правильных вводных, возвращаем истину
         Return True
     End Function
-    Private Sub btnOkTelDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         ' Upper bound 0 gives one element.
         Dim simPhone(0) As String
-        Dim i As Integer
         ' Codes: 0 Change, 1 Cancel, 2 Apply, 3 Defaults. Code 2 and view mode are set only after
         ' the SMS text passes, so a refused text can be corrected or cancelled.
         'недопустимые символы
@@ -61,14 +60,14 @@ Public Class extParmFireZon
         If CheckDateSimAndLen(valueSMS.Text, "SMS", simPhone) = False Then
             Exit Sub
         End If
-        PrjConstants.endBttnPrsExtForm = 2
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok
         panelCtrlEnabled.Enabled = False
         btnChange.Enabled = True
         btnCancel.Enabled = False
         btnOk.Enabled = False
     End Sub
 
-    Private Sub btnCancelExtraDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         PrjConstants.endBttnPrsExtForm = 1
         'Восстановить контролы
         RestoreParamBeforeEdit()
@@ -79,8 +78,8 @@ Public Class extParmFireZon
     End Sub
 
     'Изменить значения доп. устройств
-    Private Sub btnCanhge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
-        PrjConstants.endBttnPrsExtForm = 0
+    Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ch
         SaveParamBeforeEdit()
         btnChange.Enabled = False
         btnCancel.Enabled = True

@@ -29,7 +29,7 @@ Public Class extParmTechnZon
 
     End Sub
 
-    Private Sub btnCancelExtraDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         ' Code 1 means Cancel. The other buttons set 0 for Change, 2 for Apply and 3 for Defaults.
         endBttnPrsExtForm = 1
@@ -58,7 +58,7 @@ Public Class extParmTechnZon
         Return True
     End Function
 
-    Private Sub btnOkTelDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim sim1(0) As String
 
         sim1(0) = "'"
@@ -67,7 +67,7 @@ Public Class extParmTechnZon
         ' Code 2 is set only after the check, so a rejected text stays open for correction.
         If CheckDateSimAndLen(valueSMS.Text, "SMS", sim1) = False Then Exit Sub
 
-        endBttnPrsExtForm = 2
+        endBttnPrsExtForm = constEBttnPrsExtForm_Ok
       
         panelCtrlEnabled.Enabled = False
         btnChange.Enabled = True
@@ -76,8 +76,8 @@ Public Class extParmTechnZon
 
     End Sub
 
-    Private Sub btnChgTelDev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
-        endBttnPrsExtForm = 0
+    Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
+        endBttnPrsExtForm = constEBttnPrsExtForm_Ch
 
         ' This must run before the panel is enabled, so Cancel has the pre-edit values to put
         ' back.

@@ -2,8 +2,8 @@ Public Class extraParmTelCallDev
     'Дополнительные параметры прибора: дозвон, пароль, USSD, номера пульта
 
     Private Sub extraParmTelCallDev_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' mainFormVS.typeMassage: 1 - only one station number can be linked, 2 - none.
-        Select Case mainFormVS.typeMassage
+        ' mainFormVS.typeMessage: 1 - only one station number can be linked, 2 - none.
+        Select Case mainFormVS.typeMessage
             Case 1
                 messageWarning.Text = "Свободна только одна строка таблицы телефонов дозвона: можно задать один номер пульта."
             Case 2
@@ -20,7 +20,7 @@ Public Class extraParmTelCallDev
             MsgBox("Внимание! Пароль и его повтор не совпадают !", MsgBoxStyle.OkOnly, "")
             Exit Sub
         End If
-        PrjConstants.endBttnPrsExtForm = 2
+        PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok
         Me.Close()
     End Sub
 

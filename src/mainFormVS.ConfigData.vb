@@ -65,14 +65,14 @@ Partial Public Class mainFormVS
         Public textSms As String
     End Structure
 
-    Public Structure typeConfigDateDevice
+    Public Structure typeConfigDataDevice
         Public sectionGSM As typeSectionGSM
         Public sectionPK As typeSectionPK
         Public sectionKey() As typeSectionKey
         Public sectionConfNameZone() As typeSectionConfNameZone
     End Structure
 
-    Private configDateDevice As typeConfigDateDevice
+    Private configDataDevice As typeConfigDataDevice
 #End Region
 
 #Region "Размеры таблиц"
@@ -183,9 +183,9 @@ Partial Public Class mainFormVS
         Return CStr(typeZone)
     End Function
 
-    Private Sub CreateStructConfigDateDevice(ByRef cfg As typeConfigDateDevice)
+    Private Sub CreateStructConfigDataDevice(ByRef cfg As typeConfigDataDevice)
         Dim isNew As Boolean = numOrderTypeDevice > 3 And numOrderTypeDevice < 7
-        cfg = New typeConfigDateDevice
+        cfg = New typeConfigDataDevice
         ReDim cfg.sectionGSM.TEL(9, 9)
         ReDim cfg.sectionGSM.z0_9(9)
         ReDim cfg.sectionPK.TYPES(7)
@@ -213,7 +213,7 @@ Partial Public Class mainFormVS
         Dim dev(,) As String = dataIO_DB.GetRowsOfDev("Приборы", code, {"НомерПрибора", "Пароль", "ВходящийЗвонок", "ПовторДозвона", "USSD"})
         Dim tel(,) As String = dataIO_DB.GetAllRecTablTelCalls(CStr(code))
         If dev(0, 0) Is Nothing Or tel(0, 0) Is Nothing Then Return False
-        With configDateDevice.sectionGSM
+        With configDataDevice.sectionGSM
             .PRIBOR = CInt(Val(dev(0, 0)))
             .PAROL = dev(0, 1)
             .UPRAV = If(CBool(dev(0, 2)), 1, 0)
@@ -252,7 +252,7 @@ Partial Public Class mainFormVS
             "ВремяСвободногоДоступа", "ПаузаПостановки", "ПаузаТехнЗоны", "ПаузаПроверкиПожЗоны", "ВремяРеакцииЗоны", "УправлениеОповещением", "УправлениеИП",
             "Double", "LIVE", "AlternLogicRele"})
         If zones(0, 0) Is Nothing Or dev(0, 0) Is Nothing Then Return False
-        With configDateDevice.sectionPK
+        With configDataDevice.sectionPK
             For i As Integer = 0 To Math.Min(7, UBound(zones, 1))
                 arrCodeZone(i) = CUInt(zones(i, 0))
                 .TYPES(i) = CInt(zones(i, 1))
@@ -281,11 +281,11 @@ Partial Public Class mainFormVS
     Private Function ReadKeyFromDB(ByVal code As UInteger) As Boolean
         Dim keys(,) As String = dataIO_DB.GetKeysOfDev(code)
         If keys(0, 0) Is Nothing Then Return True
-        ReDim configDateDevice.sectionKey(UBound(keys, 1))
+        ReDim configDataDevice.sectionKey(UBound(keys, 1))
         For i As Integer = 0 To UBound(keys, 1)
-            configDateDevice.sectionKey(i).keyID = keys(i, 0)
-            configDateDevice.sectionKey(i).tailOfKey = CInt(keys(i, 1))
-            configDateDevice.sectionKey(i).keyLock = CInt(keys(i, 2))
+            configDataDevice.sectionKey(i).keyID = keys(i, 0)
+            configDataDevice.sectionKey(i).tailOfKey = CInt(keys(i, 1))
+            configDataDevice.sectionKey(i).keyLock = CInt(keys(i, 2))
         Next
         Return True
     End Function
@@ -294,9 +294,9 @@ Partial Public Class mainFormVS
     Private Function ReadConfNameZoneFromDB(ByVal code As UInteger) As Boolean
         Dim zones(,) As String = dataIO_DB.GetRowsOfDev("Зоны", code, {"SMS"})
         Dim countZone As Integer = CountTailDevice(CStr(tableAllDevices.Item(2, tableAllDevices.CurrentRow.Index).Value))
-        ReDim configDateDevice.sectionConfNameZone(Math.Min(countZone, UBound(zones, 1) + 1) - 1)
-        For i As Integer = 0 To configDateDevice.sectionConfNameZone.Length - 1
-            configDateDevice.sectionConfNameZone(i).textSms = CStr(zones(i, 0))
+        ReDim configDataDevice.sectionConfNameZone(Math.Min(countZone, UBound(zones, 1) + 1) - 1)
+        For i As Integer = 0 To configDataDevice.sectionConfNameZone.Length - 1
+            configDataDevice.sectionConfNameZone(i).textSms = CStr(zones(i, 0))
         Next
         Return True
     End Function

@@ -113,8 +113,8 @@ Partial Class mainFormVS
         Me.ToolTipNum1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.btnOkZone = New System.Windows.Forms.Button()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
-        Me.DfgdfgToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ErertToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ВыходToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.КопияБДToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton()
@@ -794,24 +794,24 @@ Partial Class mainFormVS
         '
         Me.OpenFileDialog1.FileName = "OpenFileDialog1"
         '
-        'DfgdfgToolStripMenuItem
+        'ВыходToolStripMenuItem1
         '
-        Me.DfgdfgToolStripMenuItem.Name = "DfgdfgToolStripMenuItem"
-        Me.DfgdfgToolStripMenuItem.Size = New System.Drawing.Size(227, 22)
-        Me.DfgdfgToolStripMenuItem.Text = "Выход"
+        Me.ВыходToolStripMenuItem1.Name = "ВыходToolStripMenuItem1"
+        Me.ВыходToolStripMenuItem1.Size = New System.Drawing.Size(227, 22)
+        Me.ВыходToolStripMenuItem1.Text = "Выход"
         '
-        'ErertToolStripMenuItem
+        'КопияБДToolStripMenuItem1
         '
-        Me.ErertToolStripMenuItem.Name = "ErertToolStripMenuItem"
-        Me.ErertToolStripMenuItem.Size = New System.Drawing.Size(227, 22)
-        Me.ErertToolStripMenuItem.Text = "Копия (резервирование) БД"
-        Me.ErertToolStripMenuItem.Visible = False
+        Me.КопияБДToolStripMenuItem1.Name = "КопияБДToolStripMenuItem1"
+        Me.КопияБДToolStripMenuItem1.Size = New System.Drawing.Size(227, 22)
+        Me.КопияБДToolStripMenuItem1.Text = "Копия (резервирование) БД"
+        Me.КопияБДToolStripMenuItem1.Visible = False
         '
         'ToolStripDropDownButton1
         '
         Me.ToolStripDropDownButton1.BackColor = System.Drawing.SystemColors.HighlightText
         Me.ToolStripDropDownButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ErertToolStripMenuItem, Me.DfgdfgToolStripMenuItem})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.КопияБДToolStripMenuItem1, Me.ВыходToolStripMenuItem1})
         Me.ToolStripDropDownButton1.Image = CType(resources.GetObject("ToolStripDropDownButton1.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripDropDownButton1.Name = "ToolStripDropDownButton1"

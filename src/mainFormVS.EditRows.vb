@@ -115,7 +115,7 @@ Partial Public Class mainFormVS
         End If
 
         'Номер прибора, тип контроллера, скорость передачи, номер телефон, коммуникация
-        newNum = dataIO_DB.InsertNewDeviceToDB1(CUInt(numNewDevice), typeDevNum, speedProt, phoneDevice, dataIO_DB.GetOnlyDigitInStr(phoneDevice), commDevice) 'Возвращаем номер созданного прибора
+        newNum = dataIO_DB.InsertNewDeviceToDB(CUInt(numNewDevice), typeDevNum, speedProt, phoneDevice, dataIO_DB.GetOnlyDigitInStr(phoneDevice), commDevice) 'Возвращаем номер созданного прибора
         ' Column 0 receives the key even when it is 0. A zero key creates no child records, and 0
         ' is returned to the caller.
         tableAllDevices.Item(0, tableAllDevices.Rows.Count - 1).Value = newNum

@@ -133,7 +133,7 @@ Partial Public Class mainFormVS
 
         ' If this returns Nothing, the dialog still opens with the form's current values, and OK
         ' still saves them.
-        arrDigParams = dataIO_DB.GetAddParams2OfDev(devCode)
+        arrDigParams = dataIO_DB.GetAddParamsOfDev(devCode)
 
         'Заполнение полей форм расширенных свойств выбранного прибора
         If Not arrDigParams Is Nothing Then
@@ -183,17 +183,17 @@ Partial Public Class mainFormVS
             'По умолчанию настройки в форме устанавливаем так, как в ПК8
             childExtraOnDevice.doubleRele.Enabled = False
             'заносим в глобальную
-            PrjConstants.isDoubluReleAccess = False
+            PrjConstants.isDoubleReleAccess = False
 
             '2/ проверим, является ли данный прибор П-мета или Шн , кот не поддерживает двойные реле
-            If (dataIO_DB.IsDoubleRele() And Not dataIO_DB.IsTermstabilEnbl(devCode)) Then
+            If (dataIO_DB.IsDoubleRele() And Not dataIO_DB.IsTermostabilization(devCode)) Then
 
                 childExtraOnDevice.doubleRele.Enabled = True
                 'заносим в глобальную
-                PrjConstants.isDoubluReleAccess = True
+                PrjConstants.isDoubleReleAccess = True
 
                 ' This branch and the Else branch read elements 10 and 11, so the array returned
-                ' by GetAddParams2OfDev must hold at least 12 values here. fillArrFromForme only
+                ' by GetAddParamsOfDev must hold at least 12 values here. fillArrFromForme only
                 ' writes indexes 0 to 9.
                 childExtraOnDevice.doubleRele.Checked = arrDigParams(10)
 
@@ -249,13 +249,13 @@ Partial Public Class mainFormVS
         ' return value.
         childExtraOnDevice.ShowDialog(Me)
 
-        If PrjConstants.endBttnPrsExtForm = 2 Then
+        If PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok Then
 
             ' форма закрыта, и мы щелкнули кнопку "ОК"
             arrDigParams = fillArrFromForme(childExtraOnDevice)
 
             'Обновление Доп параметров прибора:
-            dataIO_DB.UpdateAddParms1Device(devCode, arrDigParams)
+            dataIO_DB.UpdateAddParamsOfDev(devCode, arrDigParams)
             ' Пересоздаем (обновляем) список типов зон в зависимости от флага
             Dim addTypeZone(0) As String
 
@@ -302,7 +302,7 @@ Partial Public Class mainFormVS
                 ' isPointDoctp is still 0 at this point. Row 0 is written with its code, its
                 ' numeric type from ConvTypeZoneTextToDig, and its name, and only when the flag
                 ' changed.
-                dataIO_DB.UpdateZonesPrt1(tableZones.Item(0, 0).Value, dataIO_DB.ConvTypeZoneTextToDig(tableZones.Item(2, 0).Value), isPointDoctp, tableZones.Item(3, 0).Value)
+                dataIO_DB.UpdateZoneToDB(tableZones.Item(0, 0).Value, dataIO_DB.ConvTypeZoneTextToDig(tableZones.Item(2, 0).Value), isPointDoctp, tableZones.Item(3, 0).Value)
             End If
 
         End If
@@ -518,7 +518,7 @@ Partial Public Class mainFormVS
 
                 childExtraZoneAL.ShowDialog()
 
-                If PrjConstants.endBttnPrsExtForm = 2 Then
+                If PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok Then
                     ' This runs before the new values are saved.
                     selectZones(False, CStr(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value), tableZones.CurrentRow.Index)
 
@@ -617,7 +617,7 @@ Partial Public Class mainFormVS
 
                 childExtraZoneFr.ShowDialog()
 
-                If PrjConstants.endBttnPrsExtForm = 2 Then
+                If PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok Then
 
                     chgData = True
 
@@ -685,7 +685,7 @@ Partial Public Class mainFormVS
                 'Заполнение полей отображения
                 childExtraZoneT.ShowDialog()
 
-                If PrjConstants.endBttnPrsExtForm = 2 Then
+                If PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok Then
 
                     chgData = True 'если форма закрыта и выбрана кнопка ОК - то проводим сохранение
                     T24hour = childExtraZoneT.chb24hour.Checked

@@ -316,7 +316,7 @@ Partial Public Class mainFormVS
             End If
         End If
 
-        Dim res(,) As String = dataIO_DB.GetZones1(codeDev)
+        Dim res(,) As String = dataIO_DB.GetZones(codeDev)
         If res(0, 0) IsNot Nothing Then
             ' One zone row is loaded per zone of the device type (see CountTailDevice), so the
             ' result must hold at least that many records.

@@ -103,7 +103,7 @@ Partial Public Class mainFormVS
                 End If
                 ' rel is the partition's code, or 0 when the zone has no partition.
                 If newNumDivReset > 0 Then rel = tableDivisions(0, newNumDivReset - 1).Value
-                dataIO_DB.UpdateZonesPrt1(NewName, OldCode, rel, Name)
+                dataIO_DB.UpdateZoneToDB(NewName, OldCode, rel, Name)
                 If tableZones.Columns(4).Visible Then OutAddValuesInFieldParamtrs(indSel, tableZones.Rows(indSel).Cells(2).Value, tableZones.Rows(indSel).Cells(0).Value)
             End If
             tableZones.ReadOnly = True

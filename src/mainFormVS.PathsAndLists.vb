@@ -20,11 +20,11 @@ Partial Public Class mainFormVS
         ' arrParam(0) holds the GSM section version and arrParam(4) the PC section version, so the
         ' array needs at least five bytes. The first mismatch is returned at once; an empty string
         ' means both versions match.
-        If configDateDevice.sectionGSM.headGSM.sver <> arrParam(0) Then
+        If configDataDevice.sectionGSM.headGSM.sver <> arrParam(0) Then
             result = "Несовпадение версии программы секции GSM."
             Return result
         End If
-        If configDateDevice.sectionPK.headPK.SVER <> arrParam(4) Then
+        If configDataDevice.sectionPK.headPK.SVER <> arrParam(4) Then
             result = "Несовпадение версии программы секции ПК."
             Return result
         End If

@@ -117,7 +117,7 @@ Partial Public Class mainFormVS
         Dim i_tailTelCalls As Integer
 
         numDevice = Me.tableAllDevices(0, nTDevSelect).Value
-        addParams = dataIO_DB.GetAddParams1OfDev(numDevice)
+        addParams = dataIO_DB.GetTelCallParamsOfDev(numDevice)
         If addParams IsNot Nothing Then
             extraParamDeviceForm.yesInputRing.Checked = CBool(addParams(0))
             ' Round-trips through CInt so the text shows a plain number, for example "03" becomes
@@ -167,7 +167,7 @@ Partial Public Class mainFormVS
 
         ' 0 means no problem to report. It is set to 1 when only one station number can be linked
         ' and to 2 when none can.
-        typeMassage = 0
+        typeMessage = 0
 
         If numTypeDev > 3 And numTypeDev < 7 Then
             ' работаем  только  приборами серии Mitavik2
@@ -197,14 +197,14 @@ Partial Public Class mainFormVS
                 If numPhoneOfPult = 0 Then
                     ' Разоравались с подключением пультов к таблице "ТелВызовы" - все номера телефонов заняты
                     ' таблица не будет увеличиваться в количестве строк  (новые номера )
-                    typeMassage = 2
+                    typeMessage = 2
                     extraParamDeviceForm.Panel1.Visible = False  ' прячем все элременты - "телефон 1, телефон2, галка "TeldeTor-50 GSM
 
                 ElseIf numPhoneOfPult = 1 Then
                     ' осталось подключить 1-й номер для пульта
                     ' при этом второй номер задать нельзя - прячем его из окна редактирования доп параметров
                     extraParamDeviceForm.telForPult2.Visible = False
-                    typeMassage = 1
+                    typeMessage = 1
 
                 End If
 
@@ -226,13 +226,13 @@ Partial Public Class mainFormVS
         ' for a press of "Записать" (2).
         PrjConstants.endBttnPrsExtForm = -1
         extraParamDeviceForm.ShowDialog()
-        If PrjConstants.endBttnPrsExtForm = 2 Then  '  только при нажатии кнопки "Записать"
+        If PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok Then  '  только при нажатии кнопки "Записать"
             isNumPhoneApartLinkOldDev = extraParamDeviceForm.yesInputRing.Checked
             repeatRing = CInt(extraParamDeviceForm.valueRepeatRings.Text)
             passwd = extraParamDeviceForm.valueRepeatPasswd.Text
             ussdDeviceField = extraParamDeviceForm.uSSD.Text
             transMints = extraParamDeviceForm.valueTransMints.Value
-            Call dataIO_DB.UpdateDeviceAdditnlParms(numDevice, isNumPhoneApartLinkOldDev, repeatRing, passwd, transMints, ussdDeviceField)
+            Call dataIO_DB.UpdateTelCallParamsOfDev(numDevice, isNumPhoneApartLinkOldDev, repeatRing, passwd, transMints, ussdDeviceField)
             ' пишем в базу максимальное количество попыток и пауз  в случае пропадания связи с прибором
             strTelphon1 = extraParamDeviceForm.telForPult1.Text
             strTelphon2 = extraParamDeviceForm.telForPult2.Text
@@ -574,10 +574,10 @@ Partial Public Class mainFormVS
         '   наложение в массив PART(0-3) масок из запрса <Зоны>   -  Ключи : 
         ' --Begin Назначение для шлейфов с ключами доброволец маски из PART c маскированием-
 
-        If (configDateDevice.sectionPK.PART(0) Or _
-             configDateDevice.sectionPK.PART(1) Or _
-             configDateDevice.sectionPK.PART(2) Or _
-             configDateDevice.sectionPK.PART(3)) <> 0 Then
+        If (configDataDevice.sectionPK.PART(0) Or _
+             configDataDevice.sectionPK.PART(1) Or _
+             configDataDevice.sectionPK.PART(2) Or _
+             configDataDevice.sectionPK.PART(3)) <> 0 Then
             ' изменение шлейфов со значениями PART вместо нулевых
             ' 1. Задание массива масок
             numBitKey = 0UI
@@ -591,10 +591,10 @@ Partial Public Class mainFormVS
                     ' every zone sharing that part gets type 6 as well. For example, PART(0) =
                     ' &H0C and a key on zone 3 sets zones 3 and 4. Otherwise only the zone's own
                     ' bit is added.
-                    If (configDateDevice.sectionPK.PART(iTyZone) And numBitKey) <> 0 Then
+                    If (configDataDevice.sectionPK.PART(iTyZone) And numBitKey) <> 0 Then
 
                         tempMaskZones = tempMaskZones Or _
-                         configDateDevice.sectionPK.PART(iTyZone)
+                         configDataDevice.sectionPK.PART(iTyZone)
                     Else
 
                         tempMaskZones = tempMaskZones Or _
@@ -616,7 +616,7 @@ Partial Public Class mainFormVS
         For iTyZone = 0 To 7
             ' Only bits 0 to 7 are looked at, so only zones 1 to 8 can be switched to type 6 here.
             If (tempMaskZones And (1 << iTyZone)) <> 0 Then
-                configDateDevice.sectionPK.TYPES(iTyZone) = 6
+                configDataDevice.sectionPK.TYPES(iTyZone) = 6
 
             End If
         Next

@@ -27,7 +27,7 @@ Partial Public Class mainFormVS
         Next
 
         Dim codeDev As UInteger = CUInt(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value)
-        CreateStructConfigDateDevice(configDateDevice)
+        CreateStructConfigDataDevice(configDataDevice)
         Dim arrParam(7) As Byte
         Dim heads() As String = {"* SVER", "* SREV", "* HVER", "* HREV"}
         For i As Integer = 0 To 7

@@ -9,7 +9,7 @@ Partial Public Class mainFormVS
     ' код=111-при выходе из процедуры по нажатию кнопки отмена, 0 - в иных случаях
     '============================================================================
     Private Function WriteConfigDToFile(ByVal ArrCodeZone() As UInt32, ByVal codeDevice As UInt32) As Integer
-        ' Builds the panel configuration text from configDateDevice, which the caller must fill
+        ' Builds the panel configuration text from configDataDevice, which the caller must fill
         ' first. Sections are written in a fixed order: GSM, thermo and Z zones (new panels only),
         ' PK, keys, zone names.
         Dim namePathToFileConfD As String = "" ' путь к файлу конфигурации
@@ -86,48 +86,48 @@ Partial Public Class mainFormVS
         sw = New StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.GetEncoding(1251))
         '-----запись секции GSM прибора
         sw.WriteLine("**** Конфигурация GSM модуля ****")
-        sw.WriteLine("* TYPE=" & configDateDevice.sectionGSM.headGSM.type)
-        sw.WriteLine("* SUBTYPE=" & configDateDevice.sectionGSM.headGSM.subType)
-        sw.WriteLine("* SVER=" & configDateDevice.sectionGSM.headGSM.sver)
-        sw.WriteLine("* SREV=" & configDateDevice.sectionGSM.headGSM.srev)
-        sw.WriteLine("* HVER=" & configDateDevice.sectionGSM.headGSM.hver)
-        sw.WriteLine("* HREV=" & configDateDevice.sectionGSM.headGSM.hrev)
-        sw.WriteLine("* MOD_ID=" & configDateDevice.sectionGSM.headGSM.mod_id)
-        sw.WriteLine("PROG_ID=" & configDateDevice.sectionGSM.PROG_ID)
+        sw.WriteLine("* TYPE=" & configDataDevice.sectionGSM.headGSM.type)
+        sw.WriteLine("* SUBTYPE=" & configDataDevice.sectionGSM.headGSM.subType)
+        sw.WriteLine("* SVER=" & configDataDevice.sectionGSM.headGSM.sver)
+        sw.WriteLine("* SREV=" & configDataDevice.sectionGSM.headGSM.srev)
+        sw.WriteLine("* HVER=" & configDataDevice.sectionGSM.headGSM.hver)
+        sw.WriteLine("* HREV=" & configDataDevice.sectionGSM.headGSM.hrev)
+        sw.WriteLine("* MOD_ID=" & configDataDevice.sectionGSM.headGSM.mod_id)
+        sw.WriteLine("PROG_ID=" & configDataDevice.sectionGSM.PROG_ID)
         sw.Write("PRIBOR=")
         ' PRIBOR is padded to two digits, so 7 is written as "07" and 12 as "12".
-        If (configDateDevice.sectionGSM.PRIBOR < 10) Then
-            sw.WriteLine("0" & configDateDevice.sectionGSM.PRIBOR)
+        If (configDataDevice.sectionGSM.PRIBOR < 10) Then
+            sw.WriteLine("0" & configDataDevice.sectionGSM.PRIBOR)
         Else
-            sw.WriteLine(configDateDevice.sectionGSM.PRIBOR)
+            sw.WriteLine(configDataDevice.sectionGSM.PRIBOR)
         End If
-        sw.WriteLine("PAROL=" & configDateDevice.sectionGSM.PAROL)
-        sw.WriteLine("UPRAV=" & configDateDevice.sectionGSM.UPRAV)
-        sw.WriteLine("POVTOR=" & configDateDevice.sectionGSM.POVTOR)
-        sw.WriteLine("USSD=" & configDateDevice.sectionGSM.USSD)
+        sw.WriteLine("PAROL=" & configDataDevice.sectionGSM.PAROL)
+        sw.WriteLine("UPRAV=" & configDataDevice.sectionGSM.UPRAV)
+        sw.WriteLine("POVTOR=" & configDataDevice.sectionGSM.POVTOR)
+        sw.WriteLine("USSD=" & configDataDevice.sectionGSM.USSD)
 
         For i = 0 To 9
             sw.Write("T" + i.ToString + "=")
             ' An entry whose first field is "*" is written as "T<n>=*". Otherwise field 0 is
             ' written, then fields 1-8 each prefixed with their index digit, then field 9 bare:
             ' T3=<f0>,1<f1>,...,8<f8>,<f9>.
-            If configDateDevice.sectionGSM.TEL(i, 0) <> "*" Then
-                sw.Write(configDateDevice.sectionGSM.TEL(i, 0) + ",")
+            If configDataDevice.sectionGSM.TEL(i, 0) <> "*" Then
+                sw.Write(configDataDevice.sectionGSM.TEL(i, 0) + ",")
                 For j = 1 To 8
-                    sw.Write(j.ToString + configDateDevice.sectionGSM.TEL(i, j) + ",")
+                    sw.Write(j.ToString + configDataDevice.sectionGSM.TEL(i, j) + ",")
                 Next
-                sw.Write(configDateDevice.sectionGSM.TEL(i, 9))
+                sw.Write(configDataDevice.sectionGSM.TEL(i, 9))
             Else
                 sw.Write("*")
             End If
             sw.WriteLine()
         Next
-        sw.WriteLine("PULT_POVTOR=" & configDateDevice.sectionGSM.PULT_POVTOR)
+        sw.WriteLine("PULT_POVTOR=" & configDataDevice.sectionGSM.PULT_POVTOR)
         '--------конец записи секции GSM
 
         '---------запись секции ПК
         'проверка на новый прибор (код подтипа > 100)
-        If (configDateDevice.sectionPK.headPK.SUBTYPE > 100) Then
+        If (configDataDevice.sectionPK.headPK.SUBTYPE > 100) Then
             Dim tOn(3) As Boolean
             tOn(0) = False
             tOn(1) = False
@@ -139,22 +139,22 @@ Partial Public Class mainFormVS
             '-----Пишем секцию термодатчиков Un----
             ' Первая зона термодатчика  
             If (tOn(0)) Then
-                sw.Write("U1=" & configDateDevice.sectionGSM.u1.thermMin)
-                sw.WriteLine("," & configDateDevice.sectionGSM.u1.thermMax)
+                sw.Write("U1=" & configDataDevice.sectionGSM.u1.thermMin)
+                sw.WriteLine("," & configDataDevice.sectionGSM.u1.thermMax)
             Else
                 sw.WriteLine("U1=")
             End If
             ' Вторая зона термодатчика
             If (tOn(1)) Then
-                sw.Write("U2=" & configDateDevice.sectionGSM.u2.thermMin)
-                sw.WriteLine("," & configDateDevice.sectionGSM.u2.thermMax)
+                sw.Write("U2=" & configDataDevice.sectionGSM.u2.thermMin)
+                sw.WriteLine("," & configDataDevice.sectionGSM.u2.thermMax)
             Else
                 sw.WriteLine("U2=")
             End If
             ' Третья зона термодатчика
             If (tOn(2)) Then
-                sw.Write("U3=" & configDateDevice.sectionGSM.u3.thermMin)
-                sw.WriteLine("," & configDateDevice.sectionGSM.u3.thermMax)
+                sw.Write("U3=" & configDataDevice.sectionGSM.u3.thermMin)
+                sw.WriteLine("," & configDataDevice.sectionGSM.u3.thermMax)
             Else
                 sw.WriteLine("U3=")
             End If
@@ -162,9 +162,9 @@ Partial Public Class mainFormVS
             If (tOn(3)) Then
                 ' U4 differs from U1-U3. It carries the sensor number, a stabilisation value and a
                 ' direction flag (1 when isIncrease) instead of a min/max pair.
-                sw.Write("U4=" & configDateDevice.sectionGSM.u4.numSens)
-                sw.Write("," & configDateDevice.sectionGSM.u4.thermoStabil)
-                If configDateDevice.sectionGSM.u4.isIncrease Then
+                sw.Write("U4=" & configDataDevice.sectionGSM.u4.numSens)
+                sw.Write("," & configDataDevice.sectionGSM.u4.thermoStabil)
+                If configDataDevice.sectionGSM.u4.isIncrease Then
                     sw.WriteLine(",1")
                 Else
                     sw.WriteLine(",0")
@@ -176,31 +176,31 @@ Partial Public Class mainFormVS
             'пишем секцию ТМ Z0-Z9 изменяем Z0... на !opis!
             For i = 0 To 9
                 ' A zone marked "-" (spaces ignored) is written with an empty value, "Z<n>=".
-                If (Trim(configDateDevice.sectionGSM.z0_9(i)) = "-") Then
+                If (Trim(configDataDevice.sectionGSM.z0_9(i)) = "-") Then
                     sw.WriteLine("Z" & i & "=")
                 Else
-                    sw.WriteLine("Z" & i & "=" & configDateDevice.sectionGSM.z0_9(i))
+                    sw.WriteLine("Z" & i & "=" & configDataDevice.sectionGSM.z0_9(i))
                 End If
             Next 
         End If
 
         sw.WriteLine("**** Конфигурация приемно-контрольного прибора ****")
-        sw.WriteLine("* TYPE=" & configDateDevice.sectionPK.headPK.TYPE)
+        sw.WriteLine("* TYPE=" & configDataDevice.sectionPK.headPK.TYPE)
 
         'проверка на новый прибор (код подтипа > 100)
-        If (configDateDevice.sectionPK.headPK.SUBTYPE > 100) Then
+        If (configDataDevice.sectionPK.headPK.SUBTYPE > 100) Then
             ' A SUBTYPE above 100 marks a new panel. The file gets the value minus 100, so a
             ' stored 104 is written as 4. The same test adds the U1-U4 and Z0-Z9 sections above
             ' and LIVE below.
-            sw.WriteLine("* SUBTYPE=" & (configDateDevice.sectionPK.headPK.SUBTYPE - 100))
+            sw.WriteLine("* SUBTYPE=" & (configDataDevice.sectionPK.headPK.SUBTYPE - 100))
         Else
-            sw.WriteLine("* SUBTYPE=" & configDateDevice.sectionPK.headPK.SUBTYPE)
+            sw.WriteLine("* SUBTYPE=" & configDataDevice.sectionPK.headPK.SUBTYPE)
         End If
-        sw.WriteLine("* SVER=" & configDateDevice.sectionPK.headPK.SVER)
-        sw.WriteLine("* SREV=" & configDateDevice.sectionPK.headPK.SREV)
-        sw.WriteLine("* HVER=" & configDateDevice.sectionPK.headPK.HVER)
-        sw.WriteLine("* HREV=" & configDateDevice.sectionPK.headPK.HREV)
-        sw.WriteLine("* MOD_ID=" & configDateDevice.sectionPK.headPK.MOD_ID)
+        sw.WriteLine("* SVER=" & configDataDevice.sectionPK.headPK.SVER)
+        sw.WriteLine("* SREV=" & configDataDevice.sectionPK.headPK.SREV)
+        sw.WriteLine("* HVER=" & configDataDevice.sectionPK.headPK.HVER)
+        sw.WriteLine("* HREV=" & configDataDevice.sectionPK.headPK.HREV)
+        sw.WriteLine("* MOD_ID=" & configDataDevice.sectionPK.headPK.MOD_ID)
         '-------------пишем секцию ПК
         sw.Write("TYPES=")
         ' здесь нужен массив зон с кодами прибора hh из бд (пока перед записью обнуляю его)
@@ -208,27 +208,27 @@ Partial Public Class mainFormVS
         For i = 0 To 6
             ' Each of the eight TYPES values is built from the stored type and the zone code at
             ' the same index. ArrCodeZone must hold at least 8 entries.
-            sw.Write(ConvDBToConfFile(configDateDevice.sectionPK.TYPES(i), ArrCodeZone(i)) & ",")
+            sw.Write(ConvDBToConfFile(configDataDevice.sectionPK.TYPES(i), ArrCodeZone(i)) & ",")
         Next i
-        sw.Write(ConvDBToConfFile(configDateDevice.sectionPK.TYPES(7), ArrCodeZone(7)))
+        sw.Write(ConvDBToConfFile(configDataDevice.sectionPK.TYPES(7), ArrCodeZone(7)))
         sw.WriteLine("")
 
         ' Nine values are written in hex without padding, so 10 becomes 0xA. MODE must have
         ' indices 0 to 8.
         sw.Write("MODE=") '9 чисел в 16-ной СС
         For i = 0 To 7
-            sw.Write("0x" & Hex(configDateDevice.sectionPK.MODE(i)) & ",")
+            sw.Write("0x" & Hex(configDataDevice.sectionPK.MODE(i)) & ",")
         Next i
-        sw.Write("0x" & Hex(configDateDevice.sectionPK.MODE(8)) & "")
+        sw.Write("0x" & Hex(configDataDevice.sectionPK.MODE(8)) & "")
         sw.WriteLine("")
 
         ' PART takes four hex values and must have indices 0 to 3. It is written after
         ' saveChangeMaskInPART has filled it.
         sw.Write("PART=") '4 байта 16-ная СС
         For i = 0 To 2
-            sw.Write("0x" & Hex(configDateDevice.sectionPK.PART(i)) & ",")
+            sw.Write("0x" & Hex(configDataDevice.sectionPK.PART(i)) & ",")
         Next i
-        sw.Write("0x" & Hex(configDateDevice.sectionPK.PART(3)))
+        sw.Write("0x" & Hex(configDataDevice.sectionPK.PART(3)))
         sw.WriteLine()
 
         For i = 0 To 2
@@ -236,65 +236,65 @@ Partial Public Class mainFormVS
             ' With the normal relay logic and relay 2 set to function 11, relay 2 is written as 0
             ' and relay 3's function 11 is written as 10; any other function of relay 3 is written as
             ' stored. Relay 1 is always written as stored.
-            If (isAltLogicRele = False) And (configDateDevice.sectionPK.RELAY(1, 0) = 11) Then 'гаснет при условии отсутствии перемычки
+            If (isAltLogicRele = False) And (configDataDevice.sectionPK.RELAY(1, 0) = 11) Then 'гаснет при условии отсутствии перемычки
                 Select Case i
                     Case 1
                         ' This branch is only reached when relay 2 has function 11, so relay 2
                         ' always becomes 0 here.
-                        If (configDateDevice.sectionPK.RELAY(i, 0) = 11) Then
+                        If (configDataDevice.sectionPK.RELAY(i, 0) = 11) Then
                             sw.Write("0,")
                         End If
                     Case 2
-                        If (configDateDevice.sectionPK.RELAY(i, 0) = 11) Then
+                        If (configDataDevice.sectionPK.RELAY(i, 0) = 11) Then
                             sw.Write("10,") 'меняем местами 10-ПРОГРЕВ и 11-ОХРАНА(ср.описание прибора)
                         Else
-                            sw.Write(configDateDevice.sectionPK.RELAY(i, 0) & ",")
+                            sw.Write(configDataDevice.sectionPK.RELAY(i, 0) & ",")
                         End If
                     Case Else
-                        sw.Write(configDateDevice.sectionPK.RELAY(i, 0) & ",")
+                        sw.Write(configDataDevice.sectionPK.RELAY(i, 0) & ",")
                 End Select
             Else
-                sw.Write(configDateDevice.sectionPK.RELAY(i, 0) & ",")
+                sw.Write(configDataDevice.sectionPK.RELAY(i, 0) & ",")
             End If
 
-            sw.Write("0x" & Hex(configDateDevice.sectionPK.RELAY(i, 1)))
+            sw.Write("0x" & Hex(configDataDevice.sectionPK.RELAY(i, 1)))
             sw.WriteLine()
         Next i
-        sw.WriteLine("D1=" & configDateDevice.sectionPK.D1)
-        sw.WriteLine("D2=" & configDateDevice.sectionPK.D2)
-        sw.WriteLine("D3=" & configDateDevice.sectionPK.D3)
-        sw.WriteLine("D4=" & configDateDevice.sectionPK.D4)
-        sw.WriteLine("D5=" & configDateDevice.sectionPK.D5)
-        sw.WriteLine("E1=" & configDateDevice.sectionPK.E1)
-        sw.WriteLine("E2=" & configDateDevice.sectionPK.E2)
-        sw.WriteLine("DOUBLE=" & configDateDevice.sectionPK.logicDOUBLE)
+        sw.WriteLine("D1=" & configDataDevice.sectionPK.D1)
+        sw.WriteLine("D2=" & configDataDevice.sectionPK.D2)
+        sw.WriteLine("D3=" & configDataDevice.sectionPK.D3)
+        sw.WriteLine("D4=" & configDataDevice.sectionPK.D4)
+        sw.WriteLine("D5=" & configDataDevice.sectionPK.D5)
+        sw.WriteLine("E1=" & configDataDevice.sectionPK.E1)
+        sw.WriteLine("E2=" & configDataDevice.sectionPK.E2)
+        sw.WriteLine("DOUBLE=" & configDataDevice.sectionPK.logicDOUBLE)
 
         'проверка на новый прибор
-        If (configDateDevice.sectionPK.headPK.SUBTYPE > 100) Then
-            sw.WriteLine("LIVE=" & configDateDevice.sectionPK.LIVE)
+        If (configDataDevice.sectionPK.headPK.SUBTYPE > 100) Then
+            sw.WriteLine("LIVE=" & configDataDevice.sectionPK.LIVE)
         End If
 
         'пишем секцию ТМ ключей
         sw.WriteLine("**** Конфигурация ключей ТМ ****")
-        For i = 0 To configDateDevice.sectionKey.Length - 1
-            sw.Write("TM" + i.ToString + "=0x" & configDateDevice.sectionKey(i).keyID)
+        For i = 0 To configDataDevice.sectionKey.Length - 1
+            sw.Write("TM" + i.ToString + "=0x" & configDataDevice.sectionKey(i).keyID)
             ' The key tail is padded to two digits, so 5 becomes "05". keyLock follows with no
             ' separator, giving TMn=0x<keyID><tail><keyLock>.
-            If configDateDevice.sectionKey(i).tailOfKey < 10 Then
+            If configDataDevice.sectionKey(i).tailOfKey < 10 Then
                 sw.Write("0")
             End If
-            sw.Write(configDateDevice.sectionKey(i).tailOfKey) '06.06.2012 настройка взаимодействия с прибором
+            sw.Write(configDataDevice.sectionKey(i).tailOfKey) '06.06.2012 настройка взаимодействия с прибором
 
-            sw.Write(configDateDevice.sectionKey(i).keyLock)
+            sw.Write(configDataDevice.sectionKey(i).keyLock)
             sw.WriteLine()
         Next i
 
         'пишем секцию имен зон
         sw.WriteLine("**** Конфигурация имен зон ****")
-        For i = 0 To configDateDevice.sectionConfNameZone.Length - 1
+        For i = 0 To configDataDevice.sectionConfNameZone.Length - 1
             ' Blank zone names are skipped. ZN numbering is 1-based, so index 0 is written as ZN1.
-            If (Trim(configDateDevice.sectionConfNameZone(i).textSms) <> "") Then
-                sw.Write("ZN" & (i + 1).ToString + "=" & configDateDevice.sectionConfNameZone(i).textSms)
+            If (Trim(configDataDevice.sectionConfNameZone(i).textSms) <> "") Then
+                sw.Write("ZN" & (i + 1).ToString + "=" & configDataDevice.sectionConfNameZone(i).textSms)
                 sw.WriteLine()
             End If
         Next i
@@ -323,7 +323,7 @@ Partial Public Class mainFormVS
         '=====================================выгрузка конфигурационного файла======================
         codeDeviceRow = tableAllDevices.SelectedRows.Item(0).Cells(0).Value
         'пересоздаём структуру
-        CreateStructConfigDateDevice(configDateDevice) 'обновляем весь объект конфигурации
+        CreateStructConfigDataDevice(configDataDevice) 'обновляем весь объект конфигурации
 
         '-----секция GSM считываем в структуру из бд---------------
         If (Not ReadGSMFromDB(codeDeviceRow)) Then 'ошибка при заполнении структуры
@@ -422,7 +422,7 @@ Partial Public Class mainFormVS
     ' событие по выходу из программы
     Private Sub ВыходToolStripMenuItem_Click(ByVal sender As System.Object,
     ByVal e As System.EventArgs) _
-         Handles ВыходToolStripMenuItem.Click, DfgdfgToolStripMenuItem.Click
+         Handles ВыходToolStripMenuItem.Click, ВыходToolStripMenuItem1.Click
         'сжатие базы данных  при необходимости
         checkLimSizeDB()
         End ' закрытие если н-но 
@@ -435,7 +435,7 @@ Partial Public Class mainFormVS
 
     ' копия базы данных
     Private Sub КопияБДToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-        Handles КопияБДToolStripMenuItem.Click, ErertToolStripMenuItem.Click
+        Handles КопияБДToolStripMenuItem.Click, КопияБДToolStripMenuItem1.Click
         copyDBWithNewName()
     End Sub
 
@@ -484,7 +484,7 @@ Partial Public Class mainFormVS
 
     '--------------подпрограммы выбора и разукрашивания тактик---------------------
     '---сброс цвета 
-    Private Sub SetDefColotAllTaktik()
+    Private Sub SetDefColorAllTaktik()
         НадежнаяОхранаToolStripMenuItem.BackColor = Color.WhiteSmoke
         ОхранаОтПожараToolStripMenuItem.BackColor = Color.WhiteSmoke
         ДляДомаИОфисаВариант1ToolStripMenuItem.BackColor = Color.WhiteSmoke
@@ -529,7 +529,7 @@ Partial Public Class mainFormVS
             End If
             Dim codeZone As UInteger = CUInt(tableZones(0, i).Value)
             If types(i) <> alarmZone And types(i) <> alarmPAZone Then dataIO_DB.DelKeysZone(codeZone)
-            dataIO_DB.UpdateZonesPrt1(codeZone, CUInt(types(i)), codeDiv, CStr(tableZones(3, i).Value))
+            dataIO_DB.UpdateZoneToDB(codeZone, CUInt(types(i)), codeDiv, CStr(tableZones(3, i).Value))
             ' разделы и реле - как при смене типа зоны кнопкой OK (таблица зон ещё прежняя)
             Dim oldNumDiv As String = CStr(tableZones(5, i).Value)
             UpdatePartZone(codeDev, i, {CStr(tableZones(2, i).Value), "", If(oldNumDiv = "-", "0", oldNumDiv)}, typesZone(types(i)), numDiv)
@@ -537,7 +537,7 @@ Partial Public Class mainFormVS
         Next
         If numTaktik = 1 Then ManageHeat(True)
         updateAfterSelDevice(False, codeDev)
-        SetDefColotAllTaktik()
+        SetDefColorAllTaktik()
         itemTaktik.BackColor = Color.LightGray
     End Sub
 

@@ -163,7 +163,7 @@ Partial Public Class mainFormVS
     Private Const seekingLabel2 As String = "ZALRARIA-GSM"
     Public numPhoneOfPult As Integer = 0
     Private Const PultPovtorConst As Integer = 2
-    Public typeMassage As Object
+    Public typeMessage As Object
     ''' <summary>
     ''' The three codes 0, 1 and 2 are distinct. A value compared against them must use exactly
     ''' these numbers.

@@ -5,7 +5,7 @@
 Public Class workWithDB
     Inherits DBConnection
 
-    ' The device of the last GetAddParams2OfDev call, for IsDoubleRele.
+    ' The device of the last GetAddParamsOfDev call, for IsDoubleRele.
     Private lastCodeDev As Integer
 
     Public Sub New(ByVal connectionString As String)
@@ -126,7 +126,7 @@ Public Class workWithDB
         Return num
     End Function
 
-    Public Function InsertNewDeviceToDB1(ByVal num As UInteger, ByVal typeCode As Integer, ByVal name As String, ByVal phone As String, ByVal phoneDigits As String, ByVal note As String) As Integer
+    Public Function InsertNewDeviceToDB(ByVal num As UInteger, ByVal typeCode As Integer, ByVal name As String, ByVal phone As String, ByVal phoneDigits As String, ByVal note As String) As Integer
         Exec("INSERT INTO Приборы (ПорядковыйНомер, ТипПрибора, НомерПрибора, Телефон, ТелефонЦифры, Примечание) VALUES (?, ?, ?, ?, ?, ?)", num, typeCode, name, phone, phoneDigits, note)
         Return CInt(Scalar("SELECT @@IDENTITY"))
     End Function
@@ -174,7 +174,7 @@ Public Class workWithDB
     End Sub
 
     ''' <summary>0..4 the combo indexes, 5..6 the flags, 7..9 the relay types, 10 Double, 11 AlternLogicRele.</summary>
-    Public Function GetAddParams2OfDev(ByVal code As Integer) As String()
+    Public Function GetAddParamsOfDev(ByVal code As Integer) As String()
         lastCodeDev = code
         Dim r(,) As String = Rows(12, "SELECT 3 - ВремяСвободногоДоступа, 3 - ПаузаПостановки, 3 - ПаузаТехнЗоны, 3 - ПаузаПроверкиПожЗоны, 2 - ВремяРеакцииЗоны, " &
             "УправлениеОповещением <> 0, УправлениеИП <> 0, ТипРеле1, ТипРеле2, ТипРеле3, Double <> 0, AlternLogicRele <> 0 FROM Приборы WHERE КодПрибора = ?", code)
@@ -188,7 +188,7 @@ Public Class workWithDB
     End Function
 
     ''' <summary>p as fillArrFromForme makes it: 7 is the mask of the remote-control relays (1, 2, 4).</summary>
-    Public Sub UpdateAddParms1Device(ByVal code As Integer, ByVal p() As String)
+    Public Sub UpdateAddParamsOfDev(ByVal code As Integer, ByVal p() As String)
         Dim rele() As UInteger = GetRele(code)
         For i As Integer = 0 To 2
             If (CInt(p(7)) And (1 << i)) <> 0 Then
@@ -203,13 +203,13 @@ Public Class workWithDB
     End Sub
 
     ''' <summary>0 the incoming ring, 1 the repeats, 2 the password, 3 the transmission minutes, 4 USSD.</summary>
-    Public Function GetAddParams1OfDev(ByVal code As Integer) As String()
+    Public Function GetTelCallParamsOfDev(ByVal code As Integer) As String()
         Dim r(,) As String = Rows(5, "SELECT ВходящийЗвонок <> 0, ПовторДозвона, Пароль, ПередачаМинут, USSD FROM Приборы WHERE КодПрибора = ?", code)
         If r(0, 0) Is Nothing Then Return Nothing
         Return {CBool(r(0, 0)).ToString, r(0, 1), r(0, 2), r(0, 3), r(0, 4)}
     End Function
 
-    Public Sub UpdateDeviceAdditnlParms(ByVal code As Integer, ByVal ring As Boolean, ByVal repeats As Integer, ByVal pwd As String, ByVal minutes As Integer, ByVal ussd As String)
+    Public Sub UpdateTelCallParamsOfDev(ByVal code As Integer, ByVal ring As Boolean, ByVal repeats As Integer, ByVal pwd As String, ByVal minutes As Integer, ByVal ussd As String)
         Exec("UPDATE Приборы SET ВходящийЗвонок = ?, ПовторДозвона = ?, Пароль = ?, ПередачаМинут = ?, USSD = ? WHERE КодПрибора = ?", ring, repeats, pwd, minutes, ussd, code)
     End Sub
 
@@ -240,10 +240,6 @@ Public Class workWithDB
     ' Thermostabilization works through relay 2.
     Public Function IsTermostabilization(ByVal code As UInteger) As Boolean
         Return CBool(Scalar("SELECT ДоступВыборТермостблзр FROM Приборы WHERE КодПрибора = ?", code))
-    End Function
-
-    Public Function IsTermstabilEnbl(ByVal code As Integer) As Boolean
-        Return IsTermostabilization(CUInt(code))
     End Function
 
     ' The temperature columns, in this order.
@@ -380,7 +376,7 @@ Public Class workWithDB
 
 #Region "Зоны"
     ''' <summary>(record, field): 0 code, 1 number, 2 type, 3 name, 7 SMS.</summary>
-    Public Function GetZones1(ByVal codeDev As String) As String(,)
+    Public Function GetZones(ByVal codeDev As String) As String(,)
         Return WithTypeText(Rows(8, "SELECT КодЗоны, ПорядковыйНомер, ТипЗоны, Наименование, КодРаздела, '', '', SMS FROM Зоны WHERE КодПрибора = ? ORDER BY ПорядковыйНомер", CInt(codeDev)), typesZone)
     End Function
 
@@ -395,7 +391,7 @@ Public Class workWithDB
         Return If(i < 0, 999UI, CUInt(i))
     End Function
 
-    Public Sub UpdateZonesPrt1(ByVal codeZone As UInteger, ByVal type As UInteger, ByVal codeDiv As UInteger, ByVal name As String)
+    Public Sub UpdateZoneToDB(ByVal codeZone As UInteger, ByVal type As UInteger, ByVal codeDiv As UInteger, ByVal name As String)
         Exec("UPDATE Зоны SET ТипЗоны = ?, КодРаздела = ?, Наименование = ? WHERE КодЗоны = ?", type, codeDiv, name, codeZone)
     End Sub
 
