@@ -19,10 +19,6 @@ Partial Public Class mainFormVS
 
     Private Sub ListNumDivsZone(ByVal numRow As Integer, ByVal listNumbersDivis() As String)
         Dim col As DataGridViewComboBoxCell
-        Dim xRow As New DataGridViewRow
-        xRow.CreateCells(tableZones)
-        xRow.Cells.RemoveAt(5)
-        xRow.Cells.Insert(5, New DataGridViewComboBoxCell)
         col = tableZones.Rows(numRow).Cells(5)
         If col.Items.Count > 0 Then
             For i As Integer = 0 To (col.Items.Count - 1)
@@ -66,19 +62,7 @@ Partial Public Class mainFormVS
     ''' relay text, and an unused zone gets nothing. Always returns False.
     ''' </summary>
     Private Function OutAddValuesInFieldParamtrs(ByVal numRow As Integer, ByVal typeZone As String, ByVal codeZone As UInt32) As Boolean
-        'типы охранных шлейфов
-        Dim contentTypeAlrm() As Boolean
-        Dim numBord As String = ""
-        Dim codeDev As Integer = 0
-        Dim numEdro As Byte = 0
-        Dim g2 As Boolean = False
-        Dim typeZoneN As Integer
         Dim addParmValuesS As String
-        Dim tmpStr As String
-        typeZoneN = 0
-        ReDim contentTypeAlrm(2)
-
-        tmpStr = ""
         addParmValuesS = ""
 
         ' Clears the cell first, so a type with no parameters does not keep text from an earlier
@@ -87,7 +71,6 @@ Partial Public Class mainFormVS
         Select Case typeZone
             Case "Охранная", "Охранная - Точка доступа"
                 Dim addParmValues As String
-                typeZoneN = 0
                 addParmValues = dataIO_DB.GetAddParmsZoneAlrmForScr(codeZone)
                 If addParmValues IsNot Nothing Then
                     addParmValuesS = addParmValues
@@ -96,11 +79,6 @@ Partial Public Class mainFormVS
                 End If
             Case "Пожарная"
                 Dim addParmValues As String
-                typeZoneN = 2
-                Dim numSignal As Integer = 0
-                Dim contentTypeFire As Boolean = False
-                Dim isExitCntc As Boolean = False
-                Dim isIntesMode As Boolean = False
                 addParmValues = dataIO_DB.GetAddParmsZoneFireForScr(codeZone)
                 If addParmValues IsNot Nothing Then
                     addParmValuesS = addParmValues
@@ -108,11 +86,7 @@ Partial Public Class mainFormVS
                     addParmValuesS = ""
                 End If
             Case "Технологическая"
-                typeZoneN = 3
                 Dim addParmValues As String
-                Dim xCancelResetZone As Boolean = False
-                Dim xCanRestoreZone As Boolean = False
-                Dim xTypeViewEvent As Boolean = False
                 addParmValues = dataIO_DB.GetAddParmsZoneTechForScr(codeZone)
                 If addParmValues IsNot Nothing Then
                     addParmValuesS = addParmValues
@@ -122,28 +96,23 @@ Partial Public Class mainFormVS
         End Select
         'добавляем SMS и Реле относящиеся к зоне
         If typeZone <> "Неиспользуемая" Then
-            tmpStr += dataIO_DB.GetSMSAndReleZone(codeZone)
-            If tmpStr IsNot Nothing Then
-                addParmValuesS += tmpStr
-            End If
+            addParmValuesS += dataIO_DB.GetSMSAndReleZone(codeZone)
         End If
         tableZones.Rows(numRow).Cells(4).Value = addParmValuesS
-        g2 = False
-        Return g2
+        Return False
     End Function
 
     Private Function selectTelCalls(ByVal codeDev As String) As Boolean
         Dim numTel As Integer
-        Dim g As Integer
+        Dim answer As MsgBoxResult
         Dim cntRjctTel As Integer = 0
         Dim numTelvtlTabl As Integer = 0
-        Dim g2 As Boolean = False
         Dim allTelefonsFromDB(,) As String
         allTelefonsFromDB = dataIO_DB.GetAllRecTablTelCalls(codeDev)
         'Обрабатываем присланные телефоны
         cntRjctTel = 0
-        ' An empty result is marked by a Nothing in the first cell. The user may quit, since 6 is
-        ' the Yes answer, or keep the current grid contents.
+        ' An empty result is marked by a Nothing in the first cell. The user may quit, or keep the
+        ' current grid contents.
         If allTelefonsFromDB(0, 0) IsNot Nothing Then
             For numTel = 0 To UBound(allTelefonsFromDB, 1) Step 1
                 ' A row whose column 13 is true is skipped only while fewer than two have been
@@ -185,8 +154,8 @@ Partial Public Class mainFormVS
                 End If
             Next
         Else 'если данных по прибору в базе не оказалось, рекомендуем выйти из программы 
-            g = MsgBox(" Отсутствуют данные по 'Телефонам Дозвона' прибора ! Возможная причина - сбой при чтении/записи данных БД (Код прибора = " & codeDev & "). Выйти из программы?", MsgBoxStyle.YesNo)
-            If g = 6 Then End
+            answer = MsgBox(" Отсутствуют данные по 'Телефонам Дозвона' прибора ! Возможная причина - сбой при чтении/записи данных БД (Код прибора = " & codeDev & "). Выйти из программы?", MsgBoxStyle.YesNo)
+            If answer = MsgBoxResult.Yes Then End
             Return False
         End If
         ' At most two skipped rows count towards trimming the grid.
@@ -202,39 +171,36 @@ Partial Public Class mainFormVS
             End While
         End If
         tableTel_GrpEvents.CurrentCell = tableTel_GrpEvents(1, 0)
-        g2 = True
 
         ' Resizes after reloading, because the row count may have changed.
         ReSizeTable(True)
 
-        Return g2
+        Return True
 
 
     End Function
 
     Private Function selectDivisions(ByVal addRequired As Boolean, ByVal codeDev As String) As Boolean
-        Dim datar(,) As String
+        Dim divisions(,) As String
         Dim t As Integer
-        Dim y As Integer
-        Dim tDev As Integer = 0
-        y = 0
+        Dim answer As MsgBoxResult
+        Dim countDivisions As Integer
+        Dim countTail As Integer = 0
 
-        tDev = 0
-
-        datar = dataIO_DB.GetDivisions(codeDev)
+        divisions = dataIO_DB.GetDivisions(codeDev)
 
 
-        If datar(0, 0) Is Nothing Then
-            y = MsgBox(" Отсутствуют данные по 'Разделам' прибора! Возможная причина - сбой при чтении/записи данных БД (Код прибора = " & codeDev & "). Выйти из программы?", MsgBoxStyle.YesNo)
-            If y = 6 Then End
+        If divisions(0, 0) Is Nothing Then
+            answer = MsgBox(" Отсутствуют данные по 'Разделам' прибора! Возможная причина - сбой при чтении/записи данных БД (Код прибора = " & codeDev & "). Выйти из программы?", MsgBoxStyle.YesNo)
+            If answer = MsgBoxResult.Yes Then End
             Return False
         End If
         'Проверяем - на какую модель таблицей загружаем (4 или 8 строк)
         If tableAllDevices.SelectedRows.Count > 0 Then
-            tDev = CountTailDevice(tableAllDevices(2, tableAllDevices.SelectedRows(0).Index).Value)
+            countTail = CountTailDevice(tableAllDevices(2, tableAllDevices.SelectedRows(0).Index).Value)
         Else
             If tableAllDevices.RowCount > 0 Then
-                tDev = CountTailDevice(tableAllDevices(2, 0).Value)
+                countTail = CountTailDevice(tableAllDevices(2, 0).Value)
             Else
                 MsgBox(" Не могу отобразить таблицу Разделы, зависимую от таблицы Приборы! Выходим из программы!", MsgBoxStyle.Exclamation)
                 End
@@ -242,25 +208,25 @@ Partial Public Class mainFormVS
         End If
         ' Division rows follow the zone count, except that 8-zone devices get 4 divisions.
         ' Example: 2 zones gives 2 rows, 4 gives 4, and 8 gives 4.
-        y = tDev
-        If tDev = 8 Then
-            y = 4
+        countDivisions = countTail
+        If countTail = 8 Then
+            countDivisions = 4
         End If
 
-        If datar IsNot Nothing Then
-            For t = 0 To y - 1
+        If divisions IsNot Nothing Then
+            For t = 0 To countDivisions - 1
                 ' A new row is added only when asked to or while the grid has fewer than 4 rows.
                 ' Otherwise existing rows are overwritten.
                 If (addRequired = True) Or (tableDivisions.RowCount < 4) Then
                     tableDivisions.Rows.Add()
                 End If
-                tableDivisions(0, t).Value = datar(t, 0) 'Это всегда код раздела
+                tableDivisions(0, t).Value = divisions(t, 0) 'Это всегда код раздела
                 tableDivisions(1, t).Value = (t + 1)
                 Dim typesDivision() As String
                 ReDim typesDivision(0)
                 ' An access-point division is offered only its own type. Every other division is
                 ' offered types 0, 2, 3 and 4.
-                If (datar(t, 2) = "Охранный - Точка доступа") Then
+                If (divisions(t, 2) = "Охранный - Точка доступа") Then
                     typesDivision(0) = PrjConstants.typesDivision(1)
                 Else
                     ReDim typesDivision(3)
@@ -273,20 +239,20 @@ Partial Public Class mainFormVS
 
 
                 ' A blank or missing division type shows as typesDivision(4).
-                If datar(t, 2) = " " Or datar(t, 2) Is Nothing Then
+                If divisions(t, 2) = " " Or divisions(t, 2) Is Nothing Then
                     tableDivisions(2, t).Value = PrjConstants.typesDivision(4)
                 Else
-                    tableDivisions(2, t).Value = datar(t, 2)
+                    tableDivisions(2, t).Value = divisions(t, 2)
                 End If
-                tableDivisions(3, t).Value = datar(t, 3)
-                tableDivisions(4, t).Value = dataIO_DB.GetNumKeyForDivision(datar(t, 0))
+                tableDivisions(3, t).Value = divisions(t, 3)
+                tableDivisions(4, t).Value = dataIO_DB.GetNumKeyForDivision(divisions(t, 0))
 
 
             Next t
             ' A 2-zone device keeps only two division rows, and a type with no zones none; rows
             ' left from a larger device are dropped.
-            If tDev < 4 Then
-                For t = tableDivisions.RowCount - 1 To y Step -1
+            If countTail < 4 Then
+                For t = tableDivisions.RowCount - 1 To countDivisions Step -1
                     tableDivisions.Rows.Remove(tableDivisions.Rows(t))
                 Next t
             End If
@@ -298,37 +264,36 @@ Partial Public Class mainFormVS
     End Function
 
     Private Function selectZones(ByVal addRequired As Boolean, ByVal codeDev As String, ByVal numZoneRowCurr As Integer) As Boolean
-        Dim g3 As Boolean = False
         Dim dataZone() As String = Nothing
         Dim typesZone() As String
         ReDim typesZone(0)
-        Dim s As Integer = -1
+        Dim answer As MsgBoxResult
 
-        Dim tDev As Integer
+        Dim countTail As Integer
         If tableAllDevices.SelectedRows.Count > 0 Then
-            tDev = CountTailDevice(tableAllDevices(2, tableAllDevices.SelectedRows(0).Index).Value)
+            countTail = CountTailDevice(tableAllDevices(2, tableAllDevices.SelectedRows(0).Index).Value)
         Else
             If tableAllDevices.RowCount > 0 Then
-                tDev = CountTailDevice(tableAllDevices(2, 0).Value)
+                countTail = CountTailDevice(tableAllDevices(2, 0).Value)
             Else
                 MsgBox(" Не могу отобразить таблицу Зоны, зависимую от таблицы Приборы! Выходим из программы!", MsgBoxStyle.Exclamation)
                 End
             End If
         End If
 
-        Dim res(,) As String = dataIO_DB.GetZones(codeDev)
-        If res(0, 0) IsNot Nothing Then
+        Dim zones(,) As String = dataIO_DB.GetZones(codeDev)
+        If zones(0, 0) IsNot Nothing Then
             ' One zone row is loaded per zone of the device type (see CountTailDevice), so the
             ' result must hold at least that many records.
-            For j As Integer = 0 To tDev - 1
+            For j As Integer = 0 To countTail - 1
                 ' A new row is added only when asked to or while the grid has fewer than 8 rows.
                 ' Otherwise existing rows are overwritten.
                 If (addRequired = True) Or (tableZones.RowCount < 8) Then
                     tableZones.Rows.Add()
                 End If
-                tableZones(0, j).Value = res(j, 0)
+                tableZones(0, j).Value = zones(j, 0)
                 tableZones(1, j).Value = (j + 1)
-                If (res(j, 2) = "Охранная - Точка доступа") Then
+                If (zones(j, 2) = "Охранная - Точка доступа") Then
                     ReDim typesZone(0)
                     typesZone(0) = PrjConstants.typesZone(1)
                 Else
@@ -339,11 +304,11 @@ Partial Public Class mainFormVS
                     typesZone(3) = PrjConstants.typesZone(4)
                 End If
                 CreateListTypesZone(j, typesZone)
-                tableZones(2, j).Value = res(j, 2) ' в res - выходной параметр sql-запроса с БД
-                tableZones(3, j).Value = res(j, 3)
+                tableZones(2, j).Value = zones(j, 2) ' в zones - выходной параметр sql-запроса с БД
+                tableZones(3, j).Value = zones(j, 3)
                 ' Extra parameters are loaded only while the parameters column is visible.
                 If (tableZones.Columns(4).Visible = True) Then
-                    OutAddValuesInFieldParamtrs(j, res(j, 2), res(j, 0))
+                    OutAddValuesInFieldParamtrs(j, zones(j, 2), zones(j, 0))
                 End If
 
                 ' Division choices depend on the numeric zone type. A single-entry list means the
@@ -355,23 +320,23 @@ Partial Public Class mainFormVS
                 If (dataZone.Length = 1) Then
                     tableZones(5, j).Value = "-"
                 Else
-                    tableZones(5, j).Value = dataIO_DB.GetNumDivForZone(res(j, 0))
+                    tableZones(5, j).Value = dataIO_DB.GetNumDivForZone(zones(j, 0))
                 End If
                 'Присвоение номера ключа для зоны ЭДС (проверка сделана для случая, когда значение из БД не определилось)
-                If (Not (Mid(Trim(res(j, 2)), 1, 8) = PrjConstants.typesZone(0)) Or ((res(j, 0) Is Nothing) Or (res(j, 0) < 1))) Then
+                If (Not (Mid(Trim(zones(j, 2)), 1, 8) = PrjConstants.typesZone(0)) Or ((zones(j, 0) Is Nothing) Or (zones(j, 0) < 1))) Then
                     tableZones(6, j).Value = "-"
                 Else
-                    tableZones(6, j).Value = dataIO_DB.GetNumKeyForZone(res(j, 0))
+                    tableZones(6, j).Value = dataIO_DB.GetNumKeyForZone(zones(j, 0))
                 End If
-                tableZones(7, j).Value = res(j, 7)
+                tableZones(7, j).Value = zones(j, 7)
             Next j
-            ' Removes rows left from a device with more zones, so exactly tDev rows remain.
-            For s = tableZones.RowCount - 1 To tDev Step -1
+            ' Removes rows left from a device with more zones, so exactly countTail rows remain.
+            For s As Integer = tableZones.RowCount - 1 To countTail Step -1
                 tableZones.Rows.Remove(tableZones.Rows(s))
             Next
         Else ' это - когда данных по прибору нет вообще (таблиц "Приборы" "Зоны" и т.д.) 
-            s = MsgBox(" Отсутствуют данные по зонам прибора! Возможная причина - сбой при чтении/записи данных БД (Код прибора = " & codeDev & "). Выйти из программы?", MsgBoxStyle.YesNo)
-            If s = 6 Then End
+            answer = MsgBox(" Отсутствуют данные по зонам прибора! Возможная причина - сбой при чтении/записи данных БД (Код прибора = " & codeDev & "). Выйти из программы?", MsgBoxStyle.YesNo)
+            If answer = MsgBoxResult.Yes Then End
             Return False
         End If
         ' A type with no zones (see CountTailDevice) leaves no row to select.
@@ -429,7 +394,6 @@ Partial Public Class mainFormVS
 
     Private Sub mainFormVS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim connStr As String
-        Dim tDev As Integer = 0
 
         GetPathToDB(pathToDBS, pathToCopyDBS, pathToHelpS)
         numEditRowDivins = 55555
@@ -498,22 +462,21 @@ Partial Public Class mainFormVS
         End Try
 
 
-        Dim datar(,) As String
-        datar = dataIO_DB.GetAllRecTablDev()
+        Dim devices(,) As String
+        devices = dataIO_DB.GetAllRecTablDev()
 
         Dim t As Integer
-        If datar IsNot Nothing AndAlso datar.Length > 0 Then
+        If devices IsNot Nothing AndAlso devices.Length > 0 Then
             ' The device array is indexed as (field, record), the reverse of the phone, division
             ' and zone arrays, so UBound over dimension 2 gives the last device.
-            For t = 0 To UBound(datar, 2)
+            For t = 0 To UBound(devices, 2)
                 tableAllDevices.Rows.Add()
-                tableAllDevices(0, t).Value = datar(0, t).ToString
-                tableAllDevices(1, t).Value = datar(1, t).ToString
-                tableAllDevices(2, t).Value = datar(2, t)
-                tDev = CountTailDevice(datar(2, t))
-                tableAllDevices(3, t).Value = datar(3, t)
-                tableAllDevices(4, t).Value = datar(4, t)
-                tableAllDevices(5, t).Value = datar(5, t)
+                tableAllDevices(0, t).Value = devices(0, t).ToString
+                tableAllDevices(1, t).Value = devices(1, t).ToString
+                tableAllDevices(2, t).Value = devices(2, t)
+                tableAllDevices(3, t).Value = devices(3, t)
+                tableAllDevices(4, t).Value = devices(4, t)
+                tableAllDevices(5, t).Value = devices(5, t)
             Next
             If tableAllDevices.Rows.Count > 0 Then
                 ' The first device is loaded at once, with rows added to the empty grids.

@@ -7,12 +7,8 @@ Partial Public Class mainFormVS
 
   '================================= Список дисков системы ================================================================            
     Function ListAllDrives() As String()
-        Dim lglDrives() As String
-
         '===================================  Получение списка дисков в системе =================================================
-        lglDrives = Directory.GetLogicalDrives() '******** список логических дисков
-
-        Return lglDrives
+        Return Directory.GetLogicalDrives() '******** список логических дисков
     End Function
     '============================== Проверка версии программ секций прибора и ПК, прочитанных с БД конфигураций ==============================
     Function checkVERAndREVConfig(ByVal arrParam As Byte()) As String
@@ -35,28 +31,27 @@ Partial Public Class mainFormVS
     End Function
     '================== Для теста в отладочном режиме =========================
     Function getPathToDeviceVSPKGSM()
-        Dim Drive_ As String = ""
-        Dim labelDrivesSystem() As String
-        Dim Drive_1 As DriveInfo
+        Dim drive As String = ""
+        Dim drivesSystem() As String
+        Dim driveInfo As DriveInfo
 
-        labelDrivesSystem = ListAllDrives()
+        drivesSystem = ListAllDrives()
 
-        For Each Drive_ In labelDrivesSystem
+        For Each drive In drivesSystem
 
-            Drive_1 = FileIO.FileSystem.GetDriveInfo(Drive_)
+            driveInfo = FileIO.FileSystem.GetDriveInfo(drive)
             ' VolumeLabel throws on a drive that is not ready, such as an empty card reader, so
             ' readiness is checked first.
-            If Drive_1.IsReady Then
+            If driveInfo.IsReady Then
                 ' The first ready drive whose label equals seekingLabel wins.
                 ' Under Mono a drive is a mount point named after the label, given without the separator.
-                If Drive_1.VolumeLabel = seekingLabel Or GetFileName(Drive_.TrimEnd(DirectorySeparatorChar)) = seekingLabel Then
-                    Return Drive_.TrimEnd(DirectorySeparatorChar) & DirectorySeparatorChar
+                If driveInfo.VolumeLabel = seekingLabel Or GetFileName(drive.TrimEnd(DirectorySeparatorChar)) = seekingLabel Then
+                    Return drive.TrimEnd(DirectorySeparatorChar) & DirectorySeparatorChar
                 End If
             End If
         Next
         ' An empty string tells the caller that no drive carries the label.
-        Drive_ = ""
-        Return Drive_
+        Return ""
     End Function
 
     '=====================================Составление списка номеров зон для заполнения столбца c именами зон секции приборов при выборе номеров зон ===============================================
@@ -66,12 +61,6 @@ Partial Public Class mainFormVS
 
         Dim comboCell As DataGridViewComboBoxCell
         '' составление списка номеров ШС   для TXCtrlNumZone varCbox
-        Dim newRow As New DataGridViewRow()
-
-        newRow.CreateCells(tableTel_GrpEvents)
-        newRow.Cells.RemoveAt(12)   'numzone
-        newRow.Cells.Insert(12, New DataGridViewComboBoxCell)
-
         ' Column 12 must hold a combo cell here, or the conversion from DataGridViewCell fails.
         comboCell = tableTel_GrpEvents.Rows(numRow).Cells(12)
         If (comboCell.Items.Count > 0) Then
@@ -123,25 +112,23 @@ Partial Public Class mainFormVS
     Private Sub GetPathToDB(ByRef pathToDB_ As String, _
                             ByRef pathToCopyDB_ As String, _
                             ByRef pathToHelp_ As String)
-        Dim path__ As String
-        Dim ChangeDirPath As String = ""
-        Dim pathDBy__ As String = ""
-        Dim var_ As Integer = 0
-        path__ = Replace(My.Application.Info.DirectoryPath, "/", "\")           '******** путь к директории программы
-        var_ = InStrRev(path__, "\")
+        Dim path As String
+        Dim posSlash As Integer = 0
+        path = Replace(My.Application.Info.DirectoryPath, "/", "\")           '******** путь к директории программы
+        posSlash = InStrRev(path, "\")
         ' Drops the last three folders from the program directory, so "C:\Prog\App\bin\Debug"
         ' becomes "C:\Prog". A path with fewer folders stops at its root ("C:\App" becomes "C:").
-        If var_ > 0 Then path__ = Mid(path__, 1, var_ - 1)
-        var_ = InStrRev(path__, "\")
-        If var_ > 0 Then path__ = Mid(path__, 1, var_ - 1)
-        var_ = InStrRev(path__, "\")
-        If var_ > 0 Then path__ = Mid(path__, 1, var_ - 1)
+        If posSlash > 0 Then path = Mid(path, 1, posSlash - 1)
+        posSlash = InStrRev(path, "\")
+        If posSlash > 0 Then path = Mid(path, 1, posSlash - 1)
+        posSlash = InStrRev(path, "\")
+        If posSlash > 0 Then path = Mid(path, 1, posSlash - 1)
 
         ' The database and its temporary copy sit side by side in DB_DOM under that trimmed
         ' folder.
-        pathToCopyDB_ = path__ & "\DB_DOM\ZalrariaDom.tmp"
-        pathToHelp_ = path__
-        pathToDB_ = path__ & "\DB_DOM\ZalrariaDom.vdb"
+        pathToCopyDB_ = path & "\" & dirNameDB & "\" & fileNameCopyDB
+        pathToHelp_ = path
+        pathToDB_ = path & "\" & dirNameDB & "\" & fileNameDB
     End Sub
     '=========================================  Настройка интерфейса при отсутствии приборов ===========================================
 
