@@ -68,7 +68,7 @@ Partial Public Class mainFormVS
         ' Ten elements, indexes 0 to 9. Booleans are stored as "True" or "False", and numbers as
         ' their decimal text.
         Dim arrPropValues(9) As String
-        Dim RelemDrvRP As Byte = 0
+        Dim maskRele As Byte = 0
 
         ' Combo indexes are stored inverted, so SelectedIndex 0 is saved as "3" and SelectedIndex
         ' 3 as "0". A reader of these values has to apply the same inversion, 3 - value.
@@ -84,12 +84,12 @@ Partial Public Class mainFormVS
 
         ' Relay mask bits are relay1 = 1, relay2 = 2 and relay3 = 4, giving a range of 0 to 7.
         ' With relays 1 and 3 checked the mask is 5.
-        If forma.chbRele3.Checked Then RelemDrvRP += 4
-        If forma.chbRele2.Checked Then RelemDrvRP += 2
-        If forma.chbRele1.Checked Then RelemDrvRP += 1
+        If forma.chbRele3.Checked Then maskRele += 4
+        If forma.chbRele2.Checked Then maskRele += 2
+        If forma.chbRele1.Checked Then maskRele += 1
 
         ' The Byte mask is stored as its decimal text, "0" to "7".
-        arrPropValues(7) = RelemDrvRP
+        arrPropValues(7) = maskRele
 
         arrPropValues(8) = forma.doubleRele.Checked.ToString
         arrPropValues(9) = forma.altLogicRele.Checked.ToString
@@ -123,7 +123,7 @@ Partial Public Class mainFormVS
         Dim arrDigParams() As String
         Dim isPointDoctp As Integer = 0
         'переменная для хранения текущего параметра "Точка доступа" перед изменением настроек
-        Dim oldChckPDocTp As Boolean = PrjConstants.checkPointAccess
+        Dim oldCheckPointAccess As Boolean = PrjConstants.checkPointAccess
 
         ' With an empty device table nothing is read. A negative selection falls back to row 0.
         If tableAllDevices.RowCount < 1 Then Return
@@ -156,9 +156,9 @@ Partial Public Class mainFormVS
             '----------------------------------------------- данные инженера
             Select Case CInt(arrDigParams(7))
 
-                ' The relay box is checked only when the stored value is exactly 20. Any other
-                ' number unchecks it.
-                Case 20
+                ' The relay box is checked only when the stored type is constTRele_DIST. Any other
+                ' type unchecks it.
+                Case constTRele_DIST
                     childExtraOnDevice.chbRele1.Checked = True
                 Case Else
                     childExtraOnDevice.chbRele1.Checked = False
@@ -166,7 +166,7 @@ Partial Public Class mainFormVS
 
             Select Case CInt(arrDigParams(8))
 
-                Case 20
+                Case constTRele_DIST
                     childExtraOnDevice.chbRele2.Checked = True
                 Case Else
                     childExtraOnDevice.chbRele2.Checked = False
@@ -174,7 +174,7 @@ Partial Public Class mainFormVS
 
             Select Case CInt(arrDigParams(9))
 
-                Case 20
+                Case constTRele_DIST
                     childExtraOnDevice.chbRele3.Checked = True
                 Case Else
                     childExtraOnDevice.chbRele3.Checked = False
@@ -261,8 +261,8 @@ Partial Public Class mainFormVS
 
             ' The zone type list is rebuilt only when the dialog changed
             ' PrjConstants.checkPointAccess. The value it had before the dialog is held in
-            ' oldChckPDocTp.
-            If oldChckPDocTp <> PrjConstants.checkPointAccess Then
+            ' oldCheckPointAccess.
+            If oldCheckPointAccess <> PrjConstants.checkPointAccess Then
 
                 If PrjConstants.checkPointAccess Then
                     addTypeZone(0) = PrjConstants.typesZone(1)
@@ -295,7 +295,7 @@ Partial Public Class mainFormVS
 
 
             ' при переходе в отдельную Охранную зону из зоны "Точка Доступа": заново обновляем значения в форме "Ключи"
-            If oldChckPDocTp <> PrjConstants.checkPointAccess Then
+            If oldCheckPointAccess <> PrjConstants.checkPointAccess Then
 
                 If PrjConstants.checkPointAccess Then MsgBox("Внимание! Для корректной работы 'Точки доступа' не забудьте ввести ключ доступа! ", MsgBoxStyle.Information, "Внимание! Введите ключ доступа!")
 
@@ -373,21 +373,20 @@ Partial Public Class mainFormVS
     '   Д О П О Л Н И Т Е Л Ь Н А Я    Ф О Р М А    З О Н Ы
     '
     '########################################################################################################################
-    Private Sub fillArrFromForme(ByRef forma As extParamAlarmZon, ByVal typeZone As String)
+    Private Sub EnableControlsNotForPointAccess(ByRef forma As extParamAlarmZon, ByVal typeZone As String)
 
-        ' Despite the name, this overload reads and writes no values. It only enables or disables
-        ' the controls that an access point zone must not use.
-        Dim flgZoneCheckPointAccess As Boolean = False
+        ' Enables or disables the controls that an access point zone must not use.
+        Dim isNotPointAccess As Boolean = False
 
         'Если зона - точка доступа - тогда гасим (делаем неактивными) элементы
-        If CStr(typeZone) <> "Охранная - Точка доступа" Then flgZoneCheckPointAccess = True
+        If CStr(typeZone) <> "Охранная - Точка доступа" Then isNotPointAccess = True
 
-        forma.alarmButton.Enabled = flgZoneCheckPointAccess
-        forma.controlTailOff.Enabled = flgZoneCheckPointAccess
-        forma.chb24hour.Enabled = flgZoneCheckPointAccess
-        forma.lbAlarmButton.Enabled = flgZoneCheckPointAccess
-        forma.lbControlTailOff.Enabled = flgZoneCheckPointAccess
-        forma.lbChb24hour.Enabled = flgZoneCheckPointAccess
+        forma.alarmButton.Enabled = isNotPointAccess
+        forma.controlTailOff.Enabled = isNotPointAccess
+        forma.chb24hour.Enabled = isNotPointAccess
+        forma.lbAlarmButton.Enabled = isNotPointAccess
+        forma.lbControlTailOff.Enabled = isNotPointAccess
+        forma.lbChb24hour.Enabled = isNotPointAccess
 
     End Sub
 
@@ -411,15 +410,15 @@ Partial Public Class mainFormVS
         Dim chgData As Boolean 'Были в форме изменения или нет
 
         Dim arrDigParams() As Boolean
-        Dim arrAdditionParams As String = ""
+        Dim smsZone As String = ""
         Dim ctrlRele1, ctrlRele2, ctrlRele3 As Byte
-        Dim LOGstr As String = ""
-        Dim rders As OleDb.OleDbDataReader
+        Dim sqlCount24h As String = ""
+        Dim reader As OleDb.OleDbDataReader
 
         chgData = False
 
         'перем для хранения данных о количестве зон с пост. под охрану в выбранном разделе
-        Dim amountZonCheckPointAccess As Integer = 0
+        Dim count24hZones As Integer = 0
 
         '1. Определяем выбранную строку и соответствующий код зоны
         nTZoneSelect = tableZones.SelectedRows(0).Index
@@ -447,23 +446,23 @@ Partial Public Class mainFormVS
 
                 ' Column 5 holds the division number, or "-" for none. Division N is read from row
                 ' N - 1 of tableDivisions.
-                Dim flgZoneCheckPointAccess As Integer = 0
+                Dim numDivZone As Integer = 0
                 'проверяем наличие в разделах взятых под охр. зон с круглосуток. тактикой
                 If tableZones.Item(5, tableZones.CurrentRow.Index).Value <> "-" Then
 
-                    flgZoneCheckPointAccess = tableZones.Item(5, tableZones.CurrentRow.Index).Value
-                    LOGstr = "SELECT count(Зоны.Т_Круглосуточно) FROM Зоны WHERE Зоны.КодРаздела=" & CLng(tableDivisions.Item(0, flgZoneCheckPointAccess - 1).Value)
-                    rders = dataIO_DB.MakeQuery(LOGstr)
+                    numDivZone = tableZones.Item(5, tableZones.CurrentRow.Index).Value
+                    sqlCount24h = "SELECT count(Зоны.Т_Круглосуточно) FROM Зоны WHERE Зоны.КодРаздела=" & CLng(tableDivisions.Item(0, numDivZone - 1).Value)
+                    reader = dataIO_DB.MakeQuery(sqlCount24h)
 
-                    amountZonCheckPointAccess = 0
-                    If rders.Read Then
-                        amountZonCheckPointAccess = rders.GetInt32(0)
+                    count24hZones = 0
+                    If reader.Read Then
+                        count24hZones = reader.GetInt32(0)
 
                         ' When more than one zone of the division is counted, the 24-hour panel is
                         ' locked.
-                        If amountZonCheckPointAccess > 1 Then childExtraZoneAL.panelForEnabledT24h.Enabled = False
+                        If count24hZones > 1 Then childExtraZoneAL.panelForEnabledT24h.Enabled = False
                     End If
-                    rders.Close()
+                    reader.Close()
 
                 End If
                 arrDigParams = dataIO_DB.GetAddParamsZoneAlarm(codeZone)
@@ -498,10 +497,10 @@ Partial Public Class mainFormVS
                 End If
 
                 'Заполнение полей форм расширенных свойств выбранной зоны
-                fillArrFromForme(childExtraZoneAL, typeZone)
+                EnableControlsNotForPointAccess(childExtraZoneAL, typeZone)
 
                 'Заполнение дополнительных параметров зоны
-                dataIO_DB.GetAddParamsZone(codeZone, arrAdditionParams, ctrlRele1, ctrlRele2, ctrlRele3)
+                dataIO_DB.GetAddParamsZone(codeZone, smsZone, ctrlRele1, ctrlRele2, ctrlRele3)
 
                 ' Each relay byte holds one bit per zone row. For row 2 with ctrlRele1 = 5, (5 And
                 ' 4) >> 2 = 1, which reads as True. This only works for rows 0 to 7, which is why
@@ -510,7 +509,7 @@ Partial Public Class mainFormVS
                 childExtraZoneAL.chbRele2.Checked = (ctrlRele2 And (1 << nTZoneSelect)) >> nTZoneSelect
                 childExtraZoneAL.chbRele3.Checked = (ctrlRele3 And (1 << nTZoneSelect)) >> nTZoneSelect
 
-                childExtraZoneAL.valueSMS.Text = arrAdditionParams
+                childExtraZoneAL.valueSMS.Text = smsZone
 
                 ' The selected row index is published through PrjConstants before the dialog
                 ' opens.
@@ -537,41 +536,41 @@ Partial Public Class mainFormVS
                     dataIO_DB.UpdateAddParmsZoneAlarm(codeZone, arrDigParams)
 
                     'Обновление Доп параметров зоны:
-                    arrAdditionParams = childExtraZoneAL.valueSMS.Text
+                    smsZone = childExtraZoneAL.valueSMS.Text
 
                     'Сохраняем (обновляем) в файле и поле смс-текст и управляющие реле
-                    saveSmsReleInZone(codeZone, arrAdditionParams, childExtraZoneAL.chbRele1.Checked, _
+                    saveSmsReleInZone(codeZone, smsZone, childExtraZoneAL.chbRele1.Checked, _
                       childExtraZoneAL.chbRele2.Checked, childExtraZoneAL.chbRele3.Checked)
 
                     'Обновляем представление в таблице
-                    tableZones.Item(7, tableZones.CurrentRow.Index).Value = arrAdditionParams
+                    tableZones.Item(7, tableZones.CurrentRow.Index).Value = smsZone
                 End If
 
                 '--------------- ПОЖАРНАЯ ЗОНА ----------------------------------------------------------------------
             Case "Пож"
 
                 Dim childExtraZoneFr As New extParmFireZon
-                Dim arrPrtPWZ As Integer 'флаг "Проверять пож зону..." уст. в 0 или 1
-                Dim arrPwzAutoset As Boolean = False 'значение парам. "Автовзвод" в таблице доп. полей зоны
+                Dim pollFireVerif As Integer 'флаг "Проверять пож зону..." уст. в 0 или 1
+                Dim autosetFire As Boolean = False 'значение парам. "Автовзвод" в таблице доп. полей зоны
                 'значение параметра "Круглосуточно" в Таблице Доп.параметров зоны
-                Dim arrPwz24h As Boolean = False
-                Dim arrTailBigDirectionPwz As Boolean = False
+                Dim is24hFire As Boolean = False
+                Dim tailBigFire As Boolean = False
                 Dim patternPWZ As Integer = 0
 
                 ' Читаем текущие настройки из буферной таблицы БД
-                if dataIO_DB.GetAddParamsZoneFire(codeZone, patternPWZ, arrPwz24h, arrPwzAutoset, arrTailBigDirectionPwz) = 0 then
+                if dataIO_DB.GetAddParamsZoneFire(codeZone, patternPWZ, is24hFire, autosetFire, tailBigFire) = 0 then
 
                     'Заполнение полей форм расширенных свойств выбранной зоны
-                    childExtraZoneFr.chbAutoset.Checked = arrPwzAutoset
-                    childExtraZoneFr.chb24hour.Checked = arrPwz24h
-                    childExtraZoneFr.tailBigJobPower.Checked = arrTailBigDirectionPwz
+                    childExtraZoneFr.chbAutoset.Checked = autosetFire
+                    childExtraZoneFr.chb24hour.Checked = is24hFire
+                    childExtraZoneFr.tailBigJobPower.Checked = tailBigFire
                 End if
-                arrPrtPWZ = dataIO_DB.GetPollFireZoneVerif(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value) '0-нет 1-да
+                pollFireVerif = dataIO_DB.GetPollFireZoneVerif(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value) '0-нет 1-да
                 ' When the device verifies fire zones, autoset is forced off and locked. The
                 ' warning appears only if autoset was stored as on.
-                If arrPrtPWZ > 0 Then
+                If pollFireVerif > 0 Then
 
-                    If arrPwzAutoset Then _
+                    If autosetFire Then _
                             MsgBox("ВНИМАНИЕ!  Конфигурация по 'тактикам' (для пожарной зоны) противоречива!" & _
                                     " Восстановлены заводские настройки, см. руководство. ", MsgBoxStyle.Critical, "Внимание!")
 
@@ -587,31 +586,31 @@ Partial Public Class mainFormVS
 
                 'Заполнение дополнительных параметров зоны
 
-                dataIO_DB.GetAddParamsZone(codeZone, arrAdditionParams, ctrlRele1, ctrlRele2, ctrlRele3)
+                dataIO_DB.GetAddParamsZone(codeZone, smsZone, ctrlRele1, ctrlRele2, ctrlRele3)
 
                 childExtraZoneFr.chbRele1.Checked = (ctrlRele1 And (1 << nTZoneSelect)) >> nTZoneSelect
                 childExtraZoneFr.chbRele2.Checked = (ctrlRele2 And (1 << nTZoneSelect)) >> nTZoneSelect
                 childExtraZoneFr.chbRele3.Checked = (ctrlRele3 And (1 << nTZoneSelect)) >> nTZoneSelect
 
-                childExtraZoneFr.valueSMS.Text = arrAdditionParams
-                'pwz24h - если в разделе 2 и более пож. зон с круглосут. - то нельзя сделать пож. зону круглосуточной
-                Dim pwz24h As Integer = 0
+                childExtraZoneFr.valueSMS.Text = smsZone
+                'если в разделе 2 и более пож. зон с круглосут. - то нельзя сделать пож. зону круглосуточной
+                Dim numDivZone As Integer = 0
 
                 If tableZones.Item(5, tableZones.CurrentRow.Index).Value <> "-" Then
 
-                    pwz24h = tableZones.Item(5, tableZones.CurrentRow.Index).Value
-                    LOGstr = "SELECT count(Зоны.Т_Круглосуточно) FROM Зоны WHERE Зоны.КодРаздела=" & CLng(tableDivisions.Item(0, pwz24h - 1).Value)
-                    rders = dataIO_DB.MakeQuery(LOGstr)
+                    numDivZone = tableZones.Item(5, tableZones.CurrentRow.Index).Value
+                    sqlCount24h = "SELECT count(Зоны.Т_Круглосуточно) FROM Зоны WHERE Зоны.КодРаздела=" & CLng(tableDivisions.Item(0, numDivZone - 1).Value)
+                    reader = dataIO_DB.MakeQuery(sqlCount24h)
 
-                    amountZonCheckPointAccess = 0
-                    If rders.Read Then
+                    count24hZones = 0
+                    If reader.Read Then
 
-                        amountZonCheckPointAccess = rders.GetInt32(0)
+                        count24hZones = reader.GetInt32(0)
 
-                        If amountZonCheckPointAccess > 1 Then childExtraZoneFr.chb24hour.Enabled = False
+                        If count24hZones > 1 Then childExtraZoneFr.chb24hour.Enabled = False
 
                     End If
-                    rders.Close()
+                    reader.Close()
 
                 End If
 
@@ -621,21 +620,21 @@ Partial Public Class mainFormVS
 
                     chgData = True
 
-                    arrPwzAutoset = childExtraZoneFr.chbAutoset.Checked
-                    arrPwz24h = childExtraZoneFr.chb24hour.Checked
-                    arrTailBigDirectionPwz = childExtraZoneFr.tailBigJobPower.Checked
+                    autosetFire = childExtraZoneFr.chbAutoset.Checked
+                    is24hFire = childExtraZoneFr.chb24hour.Checked
+                    tailBigFire = childExtraZoneFr.tailBigJobPower.Checked
 
-                    dataIO_DB.UpdateAddParmsZoneFire(codeZone, arrPwzAutoset, arrPwz24h, arrTailBigDirectionPwz, patternPWZ)
+                    dataIO_DB.UpdateAddParmsZoneFire(codeZone, autosetFire, is24hFire, tailBigFire, patternPWZ)
 
                     'Обновление Доп параметров зоны:
-                    arrAdditionParams = childExtraZoneFr.valueSMS.Text
+                    smsZone = childExtraZoneFr.valueSMS.Text
 
                     'Сохраняем (обновляем) в файле смс-текст и управл реле
-                    saveSmsReleInZone(codeZone, arrAdditionParams, childExtraZoneFr.chbRele1.Checked, _
+                    saveSmsReleInZone(codeZone, smsZone, childExtraZoneFr.chbRele1.Checked, _
                       childExtraZoneFr.chbRele2.Checked, childExtraZoneFr.chbRele3.Checked)
 
                     'Обновляем представление в таблице
-                    tableZones.Item(7, tableZones.CurrentRow.Index).Value = arrAdditionParams
+                    tableZones.Item(7, tableZones.CurrentRow.Index).Value = smsZone
                 End If
 
                 '---------------------- ТЕХНОЛОГИЧЕСКАЯ ЗОНА ----------------------------------------------------
@@ -657,30 +656,30 @@ Partial Public Class mainFormVS
                 End If
 
                 'Заполнение дополнительных параметров зоны
-                dataIO_DB.GetAddParamsZone(codeZone, arrAdditionParams, ctrlRele1, ctrlRele2, ctrlRele3)
+                dataIO_DB.GetAddParamsZone(codeZone, smsZone, ctrlRele1, ctrlRele2, ctrlRele3)
 
                 childExtraZoneT.chbRele1.Checked = (ctrlRele1 And (1 << nTZoneSelect)) >> nTZoneSelect
                 childExtraZoneT.chbRele2.Checked = (ctrlRele2 And (1 << nTZoneSelect)) >> nTZoneSelect
                 childExtraZoneT.chbRele3.Checked = (ctrlRele3 And (1 << nTZoneSelect)) >> nTZoneSelect
 
-                childExtraZoneT.valueSMS.Text = arrAdditionParams
+                childExtraZoneT.valueSMS.Text = smsZone
 
-                Dim tech24h As Integer = 0
+                Dim numDivZone As Integer = 0
                 'cчитывание кол-ва зон круглосуточн в таблице
                 If tableZones.Item(5, tableZones.CurrentRow.Index).Value <> "-" Then
-                    tech24h = tableZones.Item(5, tableZones.CurrentRow.Index).Value
-                    LOGstr = "SELECT count(Зоны.Т_Круглосуточно) FROM Зоны WHERE Зоны.КодРаздела=" & CLng(tableDivisions.Item(0, tech24h - 1).Value)
-                    rders = dataIO_DB.MakeQuery(LOGstr)
-                    amountZonCheckPointAccess = 0
+                    numDivZone = tableZones.Item(5, tableZones.CurrentRow.Index).Value
+                    sqlCount24h = "SELECT count(Зоны.Т_Круглосуточно) FROM Зоны WHERE Зоны.КодРаздела=" & CLng(tableDivisions.Item(0, numDivZone - 1).Value)
+                    reader = dataIO_DB.MakeQuery(sqlCount24h)
+                    count24hZones = 0
 
                     'в случае 2-х и более круглосуточных зон в разделе запрещается круглосуточный режим
-                    If rders.Read Then
+                    If reader.Read Then
 
-                        amountZonCheckPointAccess = rders.GetInt32(0)
-                        If amountZonCheckPointAccess > 1 Then childExtraZoneT.chb24hour.Enabled = False
+                        count24hZones = reader.GetInt32(0)
+                        If count24hZones > 1 Then childExtraZoneT.chb24hour.Enabled = False
 
                     End If
-                    rders.Close()
+                    reader.Close()
                 End If
                 'Заполнение полей отображения
                 childExtraZoneT.ShowDialog()
@@ -694,13 +693,13 @@ Partial Public Class mainFormVS
 
                     dataIO_DB.UpdateAddParmsZoneTech(codeZone, T24hour, FailVTS, FixActive)
 
-                    arrAdditionParams = childExtraZoneT.valueSMS.Text
+                    smsZone = childExtraZoneT.valueSMS.Text
 
-                    saveSmsReleInZone(codeZone, arrAdditionParams, childExtraZoneT.chbRele1.Checked, _
+                    saveSmsReleInZone(codeZone, smsZone, childExtraZoneT.chbRele1.Checked, _
                       childExtraZoneT.chbRele2.Checked, childExtraZoneT.chbRele3.Checked)
 
 
-                    tableZones.Item(7, tableZones.CurrentRow.Index).Value = arrAdditionParams
+                    tableZones.Item(7, tableZones.CurrentRow.Index).Value = smsZone
 
                 End If
 
@@ -736,11 +735,11 @@ Partial Public Class mainFormVS
         ' The zone code is published through PrjConstants before the keys form is created.
         PrjConstants.codeZonePublic = codeZone
 
-        If lastSelectTypeZone = 0 Then
+        If lastSelectTypeZone = alarmZone Then
 
             arrKeysZone = dataIO_DB.GetAllKeysZone(PrjConstants.sSelAlarmKeysZone, codeZone)
 
-        ElseIf lastSelectTypeZone = 1 Then
+        ElseIf lastSelectTypeZone = alarmPAZone Then
 
             arrKeysZone = dataIO_DB.GetAllKeysZone(PrjConstants.sSelKeysZone, codeZone)
 
@@ -758,8 +757,8 @@ Partial Public Class mainFormVS
             If tableZones.CurrentRow.Index = 0 Then childKeys.grpTypeKey.Visible = True
         End If
 
-        Dim LsAccessColumn As Integer = 0
-        Dim LsZonesColumn As Integer = 0
+        Dim numAccessKey As Integer = 0
+        Dim numControlKey As Integer = 0
 
         ' The key array is indexed (field, key), so the second dimension runs over the keys.
         If Not arrKeysZone Is Nothing Then
@@ -777,12 +776,12 @@ Partial Public Class mainFormVS
                 ' point key.
                 If arrKeysZone(4, nTKeys) = 0 Then
                     childKeys.keysZone.Item(4, nTKeys).Value = "Управления"
-                    LsZonesColumn += 1
-                    childKeys.keysZone.Item(1, nTKeys).Value = LsZonesColumn
+                    numControlKey += 1
+                    childKeys.keysZone.Item(1, nTKeys).Value = numControlKey
                 Else
                     childKeys.keysZone.Item(4, nTKeys).Value = "Точка Доступа"
-                    LsAccessColumn += 1
-                    childKeys.keysZone.Item(1, nTKeys).Value = LsAccessColumn
+                    numAccessKey += 1
+                    childKeys.keysZone.Item(1, nTKeys).Value = numAccessKey
                 End If
 
                 childKeys.keysZone.Item(5, nTKeys).Value = arrKeysZone(5, nTKeys)
