@@ -56,7 +56,7 @@ Partial Public Class mainFormVS
         Call SaveParamsDevice() 'Сохраняем значения текущих ячеек в строки таблиц
 
         tableAllDevices.ReadOnly = False
-        ' Number and type are locked. Only speed, phone and link can be changed on an existing
+        ' Number and type are locked. Only name, phone and note can be changed on an existing
         ' device, so editing starts in the first of them.
         tableAllDevices.Columns(1).ReadOnly = True
         tableAllDevices.Columns(2).ReadOnly = True
@@ -77,7 +77,7 @@ Partial Public Class mainFormVS
     Private Function CreateNewDeviceTelCalls() As Integer
 
         Dim typeDevNum As Integer
-        Dim speedProt As String 'скорость передачи
+        Dim nameDevice As String
         Dim newNum As Integer = 0
         Dim numNewDevice As Integer
         Dim numOrderType As Integer = 0
@@ -89,8 +89,8 @@ Partial Public Class mainFormVS
 
         typeDev = CType(tableAllDevices.Item(2, tableAllDevices.Rows.Count - 1).Value, String)
 
-        ' An empty type is stored as type number 7. An empty speed defaults to "00", and empty
-        ' phone and link default to "".
+        ' An empty type is stored as type number 7. An empty name defaults to "00", and empty
+        ' phone and note default to "".
         If typeDev Is Nothing Then
             typeDev = ""
             typeDevNum = 7
@@ -98,9 +98,9 @@ Partial Public Class mainFormVS
             typeDevNum = dataIO_DB.ConvTypeDeviceTextToDig(typeDev, numOrderType)
         End If
 
-        speedProt = CType(tableAllDevices.Item(3, tableAllDevices.Rows.Count - 1).Value, String)
-        If speedProt Is Nothing Then
-            speedProt = "00"
+        nameDevice = CType(tableAllDevices.Item(3, tableAllDevices.Rows.Count - 1).Value, String)
+        If nameDevice Is Nothing Then
+            nameDevice = "00"
         End If
 
         phoneDevice = CType(tableAllDevices.Item(4, tableAllDevices.Rows.Count - 1).Value, String)
@@ -114,8 +114,8 @@ Partial Public Class mainFormVS
 
         End If
 
-        'Номер прибора, тип контроллера, скорость передачи, номер телефон, коммуникация
-        newNum = dataIO_DB.InsertNewDeviceToDB(CUInt(numNewDevice), typeDevNum, speedProt, phoneDevice, dataIO_DB.GetOnlyDigitInStr(phoneDevice), commDevice) 'Возвращаем номер созданного прибора
+        'Номер прибора, тип контроллера, наименование, номер телефона, примечание
+        newNum = dataIO_DB.InsertNewDeviceToDB(CUInt(numNewDevice), typeDevNum, nameDevice, phoneDevice, dataIO_DB.GetOnlyDigitInStr(phoneDevice), commDevice) 'Возвращаем номер созданного прибора
         ' Column 0 receives the key even when it is 0. A zero key creates no child records, and 0
         ' is returned to the caller.
         tableAllDevices.Item(0, tableAllDevices.Rows.Count - 1).Value = newNum
@@ -197,7 +197,7 @@ Partial Public Class mainFormVS
         Dim i As Integer
         ' Zones of type 0 and 1 may both be placed in divisions of type 0 or 1. Other zone types
         ' need a division of exactly their own type.
-        If typeZone = 0 Or typeZone = 1 Then
+        If typeZone = alarmZone Or typeZone = alarmPAZone Then
             'Для Охранной или Охранной - Точка доступа
             newStr = "Select Разделы.ПорядковыйНомер FROM Разделы where (Разделы.КодПрибора = " & nDevice & " ) and " & _
       "((Разделы.ТипРаздела = " & 0 & " ) or (Разделы.ТипРаздела = " & 1 & "))"
@@ -222,7 +222,6 @@ Partial Public Class mainFormVS
     Private Sub btnNewChgZone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewChgZone.Click
         Dim strDiv() As String
         Dim tempStrTypeZone() As String
-        Dim defaultZoneNum As Integer = 4
 
         strDiv = Nothing
         ReDim tempStrTypeZone(0)
@@ -375,23 +374,23 @@ Partial Public Class mainFormVS
             Case typesZone(4)
                 btnKeysZone.Enabled = False
                 btnExtraZone.Enabled = False
-                lastSelectTypeZone = 4
+                lastSelectTypeZone = notUseZone
 
             Case typesZone(0)
                 btnKeysZone.Enabled = True
-                lastSelectTypeZone = 0
+                lastSelectTypeZone = alarmZone
 
             Case typesZone(1)
                 btnKeysZone.Enabled = True
-                lastSelectTypeZone = 1
+                lastSelectTypeZone = alarmPAZone
 
             Case typesZone(2)
                 btnKeysZone.Enabled = False
-                lastSelectTypeZone = 2
+                lastSelectTypeZone = fireZone
 
             Case typesZone(3)
                 btnKeysZone.Enabled = False
-                lastSelectTypeZone = 3
+                lastSelectTypeZone = techZone
 
             Case Else
                 btnKeysZone.Enabled = False
@@ -436,20 +435,20 @@ Partial Public Class mainFormVS
     Private Sub btnDelDivsn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelDivsn.Click
 
         Dim numDivDel As Integer = 0
-        Dim oldNum As String
+        Dim nameDiv As String
 
         If MsgBox("ВНИМАНИЕ!  При удалении раздела, его параметры будут удалены из базы и восстановить их будет невозможно!     Продолжить удаление раздела?", _
      MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Внимание!") = MsgBoxResult.Cancel Then Exit Sub
 
         numDivDel = CInt(tableDivisions.Item(0, tableDivisions.CurrentRow.Index).Value)
-        oldNum = " "
+        nameDiv = " "
         'Сначала убираем ссылки на разделы у зон
         dataIO_DB.DelRelationDivAndZones(CUInt(numDivDel))
         selectZones(False, CStr(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value), 0)
         CalcTypeZone()
 
         'Потом у раздела меняем тип
-        dataIO_DB.UpdateDivisToDB(CUInt(numDivDel), 4UI, oldNum)
+        dataIO_DB.UpdateDivisToDB(CUInt(numDivDel), typeDivAndZone(notUseZone), nameDiv)
         ' The grid is updated by hand to match the database update instead of being reloaded.
         tableDivisions.Item(2, tableDivisions.CurrentRow.Index).Value = "Неиспользуемый"
         tableDivisions.Item(3, tableDivisions.CurrentRow.Index).Value = " "
@@ -464,10 +463,8 @@ Partial Public Class mainFormVS
     ''' </summary>
     Private Sub deleteDevice(ByVal isAllDel As Boolean)
         Dim numDevDel As UInteger
-        Dim oldNumName As String = ""
         numDevDel = 0
         Dim answer As MsgBoxResult
-        Dim resultSQLFunction As UInteger = 999
         If tableAllDevices.RowCount < 1 Then Exit Sub
         numDevDel = CUInt(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value)
 
@@ -478,17 +475,11 @@ Partial Public Class mainFormVS
             End If
 
             'Удаляем записи в таблице Приборы (удаление сопровождаем удалением связанных записей в таблицах Зоны, Разделы, Таблица Номеров телефонов
-            resultSQLFunction = dataIO_DB.DelKeysDev(CStr(numDevDel))
+            dataIO_DB.DelKeysDev(CStr(numDevDel))
 
-            If tableZones.RowCount > 0 Then
-                oldNumName = CStr(tableZones.Rows(tableZones.SelectedRows(0).Index).Cells(2).Value)
-                oldNumName = Mid(Trim(oldNumName), 1, 3)
-            End If
-
-
-            resultSQLFunction = dataIO_DB.DelZonesDev(CStr(numDevDel))
-            resultSQLFunction = dataIO_DB.DelDivisionsDev(CStr(numDevDel))
-            resultSQLFunction = dataIO_DB.DelTelCallsDev(CStr(numDevDel))
+            dataIO_DB.DelZonesDev(CStr(numDevDel))
+            dataIO_DB.DelDivisionsDev(CStr(numDevDel))
+            dataIO_DB.DelTelCallsDev(CStr(numDevDel))
             dataIO_DB.DeleteDeviceToDB(numDevDel)
 
             ' The grid row is removed only after the database calls. The child tables are then
@@ -672,10 +663,10 @@ Partial Public Class mainFormVS
         Dim numberRecChg, ind As Integer
         Dim i As Integer
         Dim lastNumber As Integer = tableTel_GrpEvents.RowCount - 1
-        Dim oldAliasName As String
-        Dim oldComment As String
-        Dim oldNumMessage As String
-        Dim numberTypeAudio As String
+        Dim oldNumTel As String
+        Dim oldNumZone As String
+        Dim oldProlong As String
+        Dim oldAbonent As String
 
         With tableTel_GrpEvents
             ' Assumes one row is selected. The swap touches only the grid; nothing reaches the
@@ -694,16 +685,16 @@ Partial Public Class mainFormVS
 
             oldValueMustBeMove = CStr(.Rows(numberRecChg).Cells(0).Value)
 
-            oldAliasName = CStr(.Rows(numberRecChg).Cells(2).Value)
-            oldNumMessage = CStr(.Rows(numberRecChg).Cells(11).Value)
+            oldNumTel = CStr(.Rows(numberRecChg).Cells(2).Value)
+            oldProlong = CStr(.Rows(numberRecChg).Cells(11).Value)
 
             For i = 0 To 7
                 strTmp(i) = CStr(.Rows(numberRecChg).Cells(indGrTelCall(i)).Value)
             Next
 
-            numberTypeAudio = CStr(.Rows(numberRecChg).Cells(13).Value)
+            oldAbonent = CStr(.Rows(numberRecChg).Cells(13).Value)
 
-            oldComment = CStr(.Rows(numberRecChg).Cells(12).Value)
+            oldNumZone = CStr(.Rows(numberRecChg).Cells(12).Value)
 
             'Перезаписываем строки First в сTwo воспользовавшись массивом
             .Rows(numberRecChg).Cells(0).Value = .Rows(ind).Cells(0).Value
@@ -720,14 +711,14 @@ Partial Public Class mainFormVS
             '........................................................................
             'Перезаписываем в Two 
             .Rows(ind).Cells(0).Value = oldValueMustBeMove
-            .Rows(ind).Cells(2).Value = oldAliasName
-            .Rows(ind).Cells(11).Value = oldNumMessage
+            .Rows(ind).Cells(2).Value = oldNumTel
+            .Rows(ind).Cells(11).Value = oldProlong
             For i = 0 To 7
                 .Rows(ind).Cells(indGrTelCall(i)).Value = strTmp(i)
             Next
 
-            .Rows(ind).Cells(13).Value = numberTypeAudio
-            .Rows(ind).Cells(12).Value = oldComment
+            .Rows(ind).Cells(13).Value = oldAbonent
+            .Rows(ind).Cells(12).Value = oldNumZone
 
             ' Selection follows the moved row, so repeated Up/Down presses keep moving the same
             ' record.
@@ -765,9 +756,9 @@ Partial Public Class mainFormVS
         panelChangeTelCall.Enabled = True
 
         'Вместо восстановления бывшей таблицы вспомогательной таблицы, выводим записи считанные базы, пренебрегая изменением
-        Dim newNum As Integer = CType(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value, Integer)
+        Dim codeDev As Integer = CType(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value, Integer)
 
-        Call selectTelCalls(CStr(newNum))
+        Call selectTelCalls(CStr(codeDev))
         EnabledOtherTableBtn(1, True)
     End Sub
 
@@ -775,7 +766,6 @@ Partial Public Class mainFormVS
         Dim newNumber As String
         Dim oldNumber As String
         Dim numberRows As Integer
-        Dim command As New OleDb.OleDbCommand
         Dim i As Integer
 
         numberRows = tableTel_GrpEvents.RowCount
