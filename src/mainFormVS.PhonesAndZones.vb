@@ -10,14 +10,11 @@ Partial Public Class mainFormVS
     Private Sub btnChgTelDev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnChgTelDev.Click
         Dim currColumn As Int32
         Dim cnt As Integer = 0
-        Dim isReadOnly As Boolean
         Dim listNumZoneForTelepfCall() As String
         Dim i As Integer
 
         ' Marks the calls table as being edited.
         isExitEditRowT = True
-
-        isReadOnly = tableTel_GrpEvents.SelectedRows.IsReadOnly
 
         panelMoveTelCall.Enabled = False  ' блокируются кнопки перемещ больше/меньше номеров телефонов
         btnCancelTelDev.Enabled = True
@@ -75,28 +72,23 @@ Partial Public Class mainFormVS
     Public Function FindNumStrTelephona(ByVal tableTeleph As DataGridView, ByVal IDTeleph As Integer) As Integer
         ' -111 means the ID was not found or the table is empty. Otherwise this is the index of
         ' the first row whose column 0 equals the ID.
-        Dim NumStr As Integer = -111
         Dim i As Integer
 
         If tableTeleph.RowCount > 0 Then
             For i = 0 To tableTeleph.RowCount - 1
                 If tableTeleph.Item(0, i).Value = IDTeleph Then
-                    NumStr = i
-                    Return NumStr
+                    Return i
                 End If
             Next
-        Else
-            Return -111
         End If
 
-        Return NumStr
+        Return -111
     End Function
     ' ===================================================================================
     Private Sub btnExtraDev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExtraDev.Click
         Dim extraParamDeviceForm As New extraParmTelCallDev
         Dim numDevice As Integer
-        Dim isNumPhoneApartLinkOldDev As Boolean = False  ' признак есть льготный номер для старого устройства или его нет
-        ' пока из прошлой базы не ногут ввести
+        Dim isInputRing As Boolean = False
         Dim repeatRing As Integer = 0
         Dim addParams() As String
         Dim passwd As String = ""
@@ -104,17 +96,17 @@ Partial Public Class mainFormVS
         Dim strTelphon2 As String
         Dim ussdDeviceField As String = ""
         Dim transMints As Integer = 0
-        Dim allParamArray As String(,)
+        Dim telForPult As String(,)
         Dim currType As String = ""
         Dim numTypeDev As Integer = 0
         Dim isMitavik50GSM As Boolean = False  ' флаг, что это пульт Teldetor-50 GSM - 
-        Dim cntTelOldDev As Integer = 0   ' количество телефонов
-        Dim tailsTel(-1) As Integer
-        Dim nTail As Integer
+        Dim cntTelForPult As Integer = 0   ' количество телефонов
+        Dim idsTelForPult(-1) As Integer
+        Dim idTel As Integer
         Dim nStrFind As Integer  ' номер строки таблицы телефоны и группы
         ' numPhoneOfPult is a field and counts afresh for each opening of the dialog.
         numPhoneOfPult = 0  ' количество заполненных телеф
-        Dim i_tailTelCalls As Integer
+        Dim iTel As Integer
 
         numDevice = Me.tableAllDevices(0, nTDevSelect).Value
         addParams = dataIO_DB.GetTelCallParamsOfDev(numDevice)
@@ -141,22 +133,22 @@ Partial Public Class mainFormVS
             extraParamDeviceForm.grpTransmission2.Enabled = False
         End If
 
-        allParamArray = dataIO_DB.GetTelForPult(numDevice, cntTelOldDev)
+        telForPult = dataIO_DB.GetTelForPult(numDevice, cntTelForPult)
 
 
-        ' Loads up to two station numbers, and their record IDs go into tailsTel.
-        If cntTelOldDev > 0 Then
+        ' Loads up to two station numbers, and their record IDs go into idsTelForPult.
+        If cntTelForPult > 0 Then
             numPhoneOfPult = numPhoneOfPult + 1
-            extraParamDeviceForm.telForPult1.Text = allParamArray(0, 1)
-            ' ReDim Preserve with the current length grows the array by one. tailsTel starts
+            extraParamDeviceForm.telForPult1.Text = telForPult(0, 1)
+            ' ReDim Preserve with the current length grows the array by one. idsTelForPult starts
             ' empty, declared with bound -1.
-            ReDim Preserve tailsTel(tailsTel.Length)
-            tailsTel(tailsTel.Length - 1) = CInt(allParamArray(0, 0))
-            If cntTelOldDev = 2 Then
-                extraParamDeviceForm.telForPult2.Text = allParamArray(1, 1)
+            ReDim Preserve idsTelForPult(idsTelForPult.Length)
+            idsTelForPult(idsTelForPult.Length - 1) = CInt(telForPult(0, 0))
+            If cntTelForPult = 2 Then
+                extraParamDeviceForm.telForPult2.Text = telForPult(1, 1)
                 numPhoneOfPult = numPhoneOfPult + 1
-                ReDim Preserve tailsTel(tailsTel.Length)
-                tailsTel(tailsTel.Length - 1) = CInt(allParamArray(1, 0))
+                ReDim Preserve idsTelForPult(idsTelForPult.Length)
+                idsTelForPult(idsTelForPult.Length - 1) = CInt(telForPult(1, 0))
 
             End If
 
@@ -167,7 +159,7 @@ Partial Public Class mainFormVS
 
         ' 0 means no problem to report. It is set to 1 when only one station number can be linked
         ' and to 2 when none can.
-        typeMessage = 0
+        typeMessage = freeTel
 
         If numTypeDev > 3 And numTypeDev < 7 Then
             ' работаем  только  приборами серии Mitavik2
@@ -177,13 +169,13 @@ Partial Public Class mainFormVS
                 For steps = 0 To tableTel_GrpEvents.RowCount - 1
                     strToAll = Trim(CStr(tableTel_GrpEvents(2, steps).Value))
                     If strToAll = "" OrElse strToAll = "-" Then
-                        ReDim Preserve tailsTel(tailsTel.Length)
-                        tailsTel(tailsTel.Length - 1) = CInt(tableTel_GrpEvents(0, steps).Value)
+                        ReDim Preserve idsTelForPult(idsTelForPult.Length)
+                        idsTelForPult(idsTelForPult.Length - 1) = CInt(tableTel_GrpEvents(0, steps).Value)
                         ' Stores the claimed row's ID in the same slot an existing station number
                         ' would use, so the save branch below treats both alike.
-                        allParamArray(numPhoneOfPult, 0) = CStr(tailsTel(tailsTel.Length - 1))
+                        telForPult(numPhoneOfPult, 0) = CStr(idsTelForPult(idsTelForPult.Length - 1))
                         numPhoneOfPult = numPhoneOfPult + 1
-                        If tailsTel.Length = 2 Then
+                        If idsTelForPult.Length = 2 Then
                             Exit For
 
                         End If
@@ -197,14 +189,14 @@ Partial Public Class mainFormVS
                 If numPhoneOfPult = 0 Then
                     ' Разоравались с подключением пультов к таблице "ТелВызовы" - все номера телефонов заняты
                     ' таблица не будет увеличиваться в количестве строк  (новые номера )
-                    typeMessage = 2
+                    typeMessage = notTelForPult
                     extraParamDeviceForm.Panel1.Visible = False  ' прячем все элременты - "телефон 1, телефон2, галка "TeldeTor-50 GSM
 
                 ElseIf numPhoneOfPult = 1 Then
                     ' осталось подключить 1-й номер для пульта
                     ' при этом второй номер задать нельзя - прячем его из окна редактирования доп параметров
                     extraParamDeviceForm.telForPult2.Visible = False
-                    typeMessage = 1
+                    typeMessage = onlyOneTelForPult
 
                 End If
 
@@ -218,21 +210,21 @@ Partial Public Class mainFormVS
         End If
 
 
-        ' cntTelOldDev is reused from here on to count the station numbers actually linked on save
+        ' cntTelForPult is reused from here on to count the station numbers actually linked on save
         ' (0, 1 or 2).
-        cntTelOldDev = 0
+        cntTelForPult = 0
 
         ' Cleared before the dialog opens so a value left from an earlier dialog cannot be taken
         ' for a press of "Записать" (2).
         PrjConstants.endBttnPrsExtForm = -1
         extraParamDeviceForm.ShowDialog()
         If PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ok Then  '  только при нажатии кнопки "Записать"
-            isNumPhoneApartLinkOldDev = extraParamDeviceForm.yesInputRing.Checked
+            isInputRing = extraParamDeviceForm.yesInputRing.Checked
             repeatRing = CInt(extraParamDeviceForm.valueRepeatRings.Text)
             passwd = extraParamDeviceForm.valueRepeatPasswd.Text
             ussdDeviceField = extraParamDeviceForm.uSSD.Text
             transMints = extraParamDeviceForm.valueTransMints.Value
-            Call dataIO_DB.UpdateTelCallParamsOfDev(numDevice, isNumPhoneApartLinkOldDev, repeatRing, passwd, transMints, ussdDeviceField)
+            Call dataIO_DB.UpdateTelCallParamsOfDev(numDevice, isInputRing, repeatRing, passwd, transMints, ussdDeviceField)
             ' пишем в базу максимальное количество попыток и пауз  в случае пропадания связи с прибором
             strTelphon1 = extraParamDeviceForm.telForPult1.Text
             strTelphon2 = extraParamDeviceForm.telForPult2.Text
@@ -240,34 +232,34 @@ Partial Public Class mainFormVS
 
             If isMitavik50GSM = True Then
                 ' отработка подключения номеров для пульта Вставка в случае, если меняется тип пульта с Лин на Вставка 
-                nTail = tailsTel(0)
+                idTel = idsTelForPult(0)
                 If Trim(strTelphon1) = "" Then
                     ' если пустая строка, то удаляем этот телефон и требуем выбрать его в таблице
-                    Call dataIO_DB.UpdateTelephForPult(nTail, "", False)
+                    Call dataIO_DB.UpdateTelephForPult(idTel, "", False)
                 Else
-                    Call dataIO_DB.UpdateTelephForPult(nTail, strTelphon1, True)
-                    cntTelOldDev = 1
+                    Call dataIO_DB.UpdateTelephForPult(idTel, strTelphon1, True)
+                    cntTelForPult = 1
                 End If
                 ' номер 2
-                If allParamArray(1, 0) <> 0 Then
+                If telForPult(1, 0) <> 0 Then
                     ' The second number is written only when its text is not blank and two row IDs
                     ' were collected.
-                    If Trim(strTelphon2) <> "" And tailsTel.Length = 2 Then
+                    If Trim(strTelphon2) <> "" And idsTelForPult.Length = 2 Then
                         ' сейчас выделяем номер для подключения в таблицу Вызовы
-                        nTail = tailsTel(1)
-                        Call dataIO_DB.UpdateTelephForPult(nTail, strTelphon2, True)
-                        cntTelOldDev = 2
+                        idTel = idsTelForPult(1)
+                        Call dataIO_DB.UpdateTelephForPult(idTel, strTelphon2, True)
+                        cntTelForPult = 2
                     End If
                     If Trim(strTelphon2) = "" And tableTel_GrpEvents.RowCount = 8 Then
-                        nTail = tailsTel(1)
-                        Call dataIO_DB.UpdNotLinkTelphPult(numDevice, allParamArray(1, 0))
+                        idTel = idsTelForPult(1)
+                        Call dataIO_DB.UpdNotLinkTelphPult(numDevice, telForPult(1, 0))
 
                     End If
                 End If
             Else
                 ' лин2 или Уфоборн - удаляем из таблицы Вызовы номера телефонов
-                Call dataIO_DB.UpdNotLinkTelphPult(numDevice, allParamArray(0, 0))
-                Call dataIO_DB.UpdNotLinkTelphPult(numDevice, allParamArray(1, 0))
+                Call dataIO_DB.UpdNotLinkTelphPult(numDevice, telForPult(0, 0))
+                Call dataIO_DB.UpdNotLinkTelphPult(numDevice, telForPult(1, 0))
             End If
 
 
@@ -276,17 +268,17 @@ Partial Public Class mainFormVS
 
             ' Forecasts the row count after the station numbers are linked: the current rows plus
             ' the 0 to 2 numbers just saved.
-            steps = Me.tableTel_GrpEvents.RowCount + cntTelOldDev  'прогнозируемое количество строк-номеров, 
+            steps = Me.tableTel_GrpEvents.RowCount + cntTelForPult  'прогнозируемое количество строк-номеров, 
             ' для проверки возможности увеличения количества строк таблицы при увеличении количества 
             ' строк в таблице Телеф вызовов при полном заполнении табл Все приборы
 
             If steps > 10 Then
                 ' можно все телефоны для пультов удалить из таблицы Тел вызовы
-                For i_tailTelCalls = cntTelOldDev To 1 Step -1
+                For iTel = cntTelForPult To 1 Step -1
                     nStrFind = 0
                     ' Each lookup is by record ID, not by position, so removing one row does not
                     ' misdirect the next search.
-                    nStrFind = FindNumStrTelephona(Me.tableTel_GrpEvents, tailsTel(i_tailTelCalls - 1))
+                    nStrFind = FindNumStrTelephona(Me.tableTel_GrpEvents, idsTelForPult(iTel - 1))
                     If nStrFind >= 0 Then
                         Me.tableTel_GrpEvents.Rows.RemoveAt(nStrFind)
                     End If
@@ -305,11 +297,11 @@ Partial Public Class mainFormVS
     End Sub
     ' ==================================================================================
     Private Sub btnDelTelDev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelTelDev.Click
-        Dim stringToBD As String = ""
-        Dim nTail As Integer
-        Dim nTmTail As Integer
-        Dim str_idTel As String = ""
-        Dim idTel As String = ""
+        Dim emptyPhone As String = ""
+        Dim idTel As Integer
+        Dim orderTel As Integer
+        Dim abonent As String = ""
+        Dim numZone As String = ""
 
         Dim groupNull(7) As Char
         Dim isProlong As Boolean = False
@@ -325,20 +317,20 @@ Partial Public Class mainFormVS
 
         ' The row is blanked, not deleted. Its record IDs in columns 0 and 1 are kept and only the
         ' data fields are reset.
-        nTail = Me.tableTel_GrpEvents(0, Me.tableTel_GrpEvents.CurrentRow.Index).Value  ' меняем только номер телефона в соот строке ТелВызовы, Гр событий не меняется, хотя
+        idTel = Me.tableTel_GrpEvents(0, Me.tableTel_GrpEvents.CurrentRow.Index).Value  ' меняем только номер телефона в соот строке ТелВызовы, Гр событий не меняется, хотя
         ' устройство отключается от выбора
         ' при этом у устр. меняется признак подключения правильной линии
-        nTmTail = Me.tableTel_GrpEvents(1, Me.tableTel_GrpEvents.CurrentRow.Index).Value
-        stringToBD = "-"
+        orderTel = Me.tableTel_GrpEvents(1, Me.tableTel_GrpEvents.CurrentRow.Index).Value
+        emptyPhone = "-"
         For i = 0 To 7
             groupNull(i) = "-"c
         Next
         isProlong = False
-        str_idTel = " "
-        idTel = "0"
+        abonent = " "
+        numZone = "0"
 
         ' The database is written first, and the grid is then set to match it.
-        Call dataIO_DB.UpdateTelCallsToDB(nTail, nTmTail, stringToBD, stringToBD, groupNull, isProlong, str_idTel, idTel)
+        Call dataIO_DB.UpdateTelCallsToDB(idTel, orderTel, emptyPhone, emptyPhone, groupNull, isProlong, abonent, numZone)
 
         ' обновление грида после обновления данных в БД
         Me.tableTel_GrpEvents(2, Me.tableTel_GrpEvents.CurrentRow.Index).Value = "-"
@@ -516,36 +508,23 @@ Partial Public Class mainFormVS
         ' если задана, то номер сработавшего ключа будет со маки, т.е.
         ' если ключ в маске и  сработал ключд с номером 4, то сработал ключ №2 по нумерации массива PART
         Dim cmdText As String
-        Dim codeDeviceInMDB As Integer
+        Dim codeDev As Integer
         Dim arrCodeZone() As Integer
         Dim arrNumZone() As Integer
-        Dim maskLinkDefault(3) As Integer
         Dim readerDB As OleDb.OleDbDataReader         ' datareader чтения данных из базы
-        Dim i, iZone, iTycntZone, iTyZone As Integer
+        Dim i, iZone, iTyZone As Integer
         Dim tempMaskZones, numBitKey As UInt32
 
-        codeDeviceInMDB = CInt(Me.tableAllDevices(0, Me.tableAllDevices.CurrentRow.Index).Value)
-        Dim tycntZone As Integer
+        codeDev = CInt(Me.tableAllDevices(0, Me.tableAllDevices.CurrentRow.Index).Value)
 
         ReDim arrCodeZone(-1)
         ReDim arrNumZone(-1)
         tempMaskZones = 0UI
-        iTycntZone = 8
-        tycntZone = 4
-
-        ' Device type names are compared as exact strings, so the zone counts change only for
-        ' these two names.
-        If Me.tableAllDevices(2, Me.tableAllDevices.CurrentRow.Index).Value = "ВС-ПК4 GSM" Then
-            iTycntZone = 4
-        ElseIf Me.tableAllDevices(2, Me.tableAllDevices.CurrentRow.Index).Value = "ВС-ПК2 GSM" Then
-            tycntZone = 2
-            iTycntZone = 2
-        End If
 
 
         ' делаем запрос в базу <Ключи> о номерах зон, к которым подключены ключи для ПАРТ, дневным  
         cmdText = "SELECT Ключи.КодЗоны FROM Ключи WHERE (Ключи.ТипКлюча = 0) AND (Ключи.КодЗоны in " & _
-        "(select Зоны.КодЗоны from Зоны where Зоны.КодПрибора = " & CStr(codeDeviceInMDB) & " ) " & _
+        "(select Зоны.КодЗоны from Зоны where Зоны.КодПрибора = " & CStr(codeDev) & " ) " & _
              ")" & " GROUP BY Ключи.КодЗоны"
         readerDB = dataIO_DB.MakeQuery(cmdText)
         While readerDB.Read() = True
