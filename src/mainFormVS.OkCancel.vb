@@ -4,46 +4,42 @@ Partial Public Class mainFormVS
     Inherits System.Windows.Forms.Form
 
     Private Sub btnOkZone_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkZone.MouseDown
-        Dim newCode As Object
-        Dim newNumDivReset As Integer, OldCode As UInteger
-        Dim rel As UInteger
-        Dim oldTypeZone As Integer
+        Dim codeDev As Object
+        Dim newNumDivReset As Integer, codeTypeZone As UInteger
+        Dim codeDiv As UInteger
+        Dim numRowZone As Integer
 
-        Dim mass_() As UInteger
-        newCode = tableAllDevices(0, tableAllDevices.CurrentRow.Index).Value
+        codeDev = tableAllDevices(0, tableAllDevices.CurrentRow.Index).Value
         'Preparation executed query
         Dim type_zone As String = 4
         Dim query As String = ""
         Dim reader As OleDbDataReader
-        'Preparation data for executed query
-        Dim inMaskRel() As UInteger = {1, 0, 10}
-        mass_ = inMaskRel
         ' This row index, not a zone type, is the bit position used in the partition and relay
         ' masks; for example, row 3 gives 1 << 3 = 8.
-        oldTypeZone = tableZones.CurrentRow.Index
+        numRowZone = tableZones.CurrentRow.Index
         If Not btnNewChgZone.Enabled Then
             newNumDivReset = 0
             Dim indSel As Integer = 0
-            Dim NewName As UInteger
+            Dim codeZone As UInteger
 
-            Dim splith(0) As String
-            splith(0) = "'"
+            Dim forbiddenChars(0) As String
+            forbiddenChars(0) = "'"
             Dim oldNumDiv As Integer = 0
 
-            Dim sim As String = ""
+            Dim sql As String = ""
             ' A "-" in the partition column means the zone is in no partition.
             If tableZones(5, tableZones.CurrentRow.Index).Value <> "-" Then
                 oldNumDiv = tableZones(5, tableZones.CurrentRow.Index).Value
                 ' The partition column holds a 1-based number, and row number-1 of tableDivisions
                 ' holds that partition's code. Only the first zone returned is compared, and a
                 ' partition with no zones skips the check.
-                sim = "SELECT Зоны.Т_Круглосуточно FROM Зоны WHERE Зоны.КодРаздела=" & tableDivisions(0, oldNumDiv - 1).Value
-                reader = dataIO_DB.MakeQuery(sim)
+                sql = "SELECT Зоны.Т_Круглосуточно FROM Зоны WHERE Зоны.КодРаздела=" & tableDivisions(0, oldNumDiv - 1).Value
+                reader = dataIO_DB.MakeQuery(sql)
                 Dim oldFullDay, newFullDay As Boolean
                 If reader.Read Then
                     oldFullDay = reader.GetBoolean(0)
-                    sim = "Select  Зоны.Т_Круглосуточно FROM Зоны WHERE Зоны.КодЗоны=" & tableZones(0, tableZones.CurrentRow.Index).Value
-                    reader = dataIO_DB.MakeQuery(sim)
+                    sql = "Select  Зоны.Т_Круглосуточно FROM Зоны WHERE Зоны.КодЗоны=" & tableZones(0, tableZones.CurrentRow.Index).Value
+                    reader = dataIO_DB.MakeQuery(sql)
                     If reader.Read Then
                         newFullDay = reader.GetBoolean(0)
                     End If
@@ -56,14 +52,14 @@ Partial Public Class mainFormVS
 
             ' Values are spliced into SQL text inside quotes, so an apostrophe is rejected before
             ' anything is saved.
-            If Not CheckDateSimAndLen(tableZones(3, tableZones.CurrentRow.Index).Value, "Наименование", splith, maxLenStr) Then Exit Sub
-            If Not CheckDateSimAndLen(tableZones(7, tableZones.CurrentRow.Index).Value, "SMS", splith, 15) Then Exit Sub
+            If Not CheckDateSimAndLen(tableZones(3, tableZones.CurrentRow.Index).Value, "Наименование", forbiddenChars, maxLenStr) Then Exit Sub
+            If Not CheckDateSimAndLen(tableZones(7, tableZones.CurrentRow.Index).Value, "SMS", forbiddenChars, maxLenSMS) Then Exit Sub
             ' The SMS text is written before the change check below, so it is saved even when
             ' type, name and partition are unchanged.
-            sim = "update Зоны Set Зоны.SMS = '" & tableZones(7, tableZones.CurrentRow.Index).Value & "'  where Зоны.КодЗоны = " & _
+            sql = "update Зоны Set Зоны.SMS = '" & tableZones(7, tableZones.CurrentRow.Index).Value & "'  where Зоны.КодЗоны = " & _
                         tableZones(0, tableZones.CurrentRow.Index).Value
-            reader = dataIO_DB.MakeQuery(sim)
-            rel = 0
+            reader = dataIO_DB.MakeQuery(sql)
+            codeDiv = 0
 
             indSel = tableZones.SelectedRows(0).Index
             btnCancelZone.Enabled = False
@@ -71,23 +67,23 @@ Partial Public Class mainFormVS
             btnNewChgZone.Enabled = True
 
             type_zone = CType(tableZones(2, indSel).Value, String)
-            Dim Name As String = CType(tableZones(3, indSel).Value, String)
-            NewName = tableZones(0, indSel).Value
+            Dim nameZone As String = CType(tableZones(3, indSel).Value, String)
+            codeZone = tableZones(0, indSel).Value
             If tableZones(5, indSel).Value = "-" Then
                 newNumDivReset = 0
             Else
                 newNumDivReset = tableZones(5, indSel).Value
             End If
-            OldCode = dataIO_DB.ConvTypeZoneTextToDig(type_zone)
-            Dim sectn As String = Nothing
-            sectn = Trim(tableZones(6, indSel).Value)
-            If Not sectn = "-" And Not sectn = "" Then
+            codeTypeZone = dataIO_DB.ConvTypeZoneTextToDig(type_zone)
+            Dim numKeys As String = Nothing
+            numKeys = Trim(tableZones(6, indSel).Value)
+            If Not numKeys = "-" And Not numKeys = "" Then
                 Dim TZona As Object
                 TZona = tableZones(2, indSel).Value
                 ' Keys are deleted only for these three types and only when column 6 holds
                 ' something other than "-" or blank.
                 If (TZona = "Неиспользуемая") OrElse (TZona = "Пожарная") OrElse (TZona = "Технологическая") Then
-                    query = " DELETE * FROM Ключи WHERE Ключи.КодЗоны = " & NewName.ToString
+                    query = " DELETE * FROM Ключи WHERE Ключи.КодЗоны = " & codeZone.ToString
                     dataIO_DB.ExecuteQuery(query)
                 End If
 
@@ -95,15 +91,15 @@ Partial Public Class mainFormVS
 
             ' recTabZones holds the type, name and partition number taken before editing. The zone
             ' row is updated only if one of them differs.
-            If recTabZones(0) <> type_zone Or recTabZones(1) <> Name Or CInt(recTabZones(2)) <> newNumDivReset Then
+            If recTabZones(0) <> type_zone Or recTabZones(1) <> nameZone Or CInt(recTabZones(2)) <> newNumDivReset Then
                 ' An unused zone whose name was not edited gets the default name.
-                If type_zone = "Неиспользуемая" And recTabZones(1) = Name Then
-                    Name = "Имя зоны"
-                    tableZones(3, indSel).Value = Name
+                If type_zone = "Неиспользуемая" And recTabZones(1) = nameZone Then
+                    nameZone = "Имя зоны"
+                    tableZones(3, indSel).Value = nameZone
                 End If
-                ' rel is the partition's code, or 0 when the zone has no partition.
-                If newNumDivReset > 0 Then rel = tableDivisions(0, newNumDivReset - 1).Value
-                dataIO_DB.UpdateZoneToDB(NewName, OldCode, rel, Name)
+                ' codeDiv is the partition's code, or 0 when the zone has no partition.
+                If newNumDivReset > 0 Then codeDiv = tableDivisions(0, newNumDivReset - 1).Value
+                dataIO_DB.UpdateZoneToDB(codeZone, codeTypeZone, codeDiv, nameZone)
                 If tableZones.Columns(4).Visible Then OutAddValuesInFieldParamtrs(indSel, tableZones.Rows(indSel).Cells(2).Value, tableZones.Rows(indSel).Cells(0).Value)
             End If
             tableZones.ReadOnly = True
@@ -112,37 +108,37 @@ Partial Public Class mainFormVS
             If Mid(Trim(type_zone), 1, 8) = "Охранная" Then CalcTypeZone()
             updAftrChngDivOrZone(False, tableAllDevices.SelectedRows(0).Cells(0).Value, tableDivisions.CurrentRow.Index, indSel)
             isExitEditRowZ = False
-            UpdatePartZone(newCode, oldTypeZone, recTabZones, type_zone, newNumDivReset)
+            UpdatePartZone(codeDev, numRowZone, recTabZones, type_zone, newNumDivReset)
         End If ' for if_NewChgZone_Enabled
         'Update data in tableParamTypeDev and Relay in the tableAllDevices if changed type zone
         If recTabZones(0) <> type_zone Then
-            Dim newNumZn As Integer = CType(tableZones(0, tableZones.CurrentRow.Index).Value, Integer)
-            ResetZoneOfNewType(newCode, newNumZn, oldTypeZone)
+            Dim codeZone As Integer = CType(tableZones(0, tableZones.CurrentRow.Index).Value, Integer)
+            ResetZoneOfNewType(codeDev, codeZone, numRowZone)
         End If
     End Sub
 
-    ' Маски разделов прибора после смены типа или раздела зоны (бит - номер строки зоны oldTypeZone);
+    ' Маски разделов прибора после смены типа или раздела зоны (бит - номер строки зоны numRowZone);
     ' recTabZones - тип, имя и номер раздела зоны до смены, type_zone и newNumDivReset - после (0 - без раздела)
-    Private Sub UpdatePartZone(ByVal newCode As Object, ByVal oldTypeZone As Integer, ByVal recTabZones() As String, ByVal type_zone As String, ByVal newNumDivReset As Integer)
-        Dim sim As String
+    Private Sub UpdatePartZone(ByVal codeDev As Object, ByVal numRowZone As Integer, ByVal recTabZones() As String, ByVal type_zone As String, ByVal newNumDivReset As Integer)
+        Dim sql As String
         Dim reader As OleDbDataReader
         Dim mask() As UInteger
         ReDim mask(3)
-        Dim nmb_Up_PurSectn As Integer
-        nmb_Up_PurSectn = 4
+        Dim countDivisions As Integer
+        countDivisions = 4
         Dim model As String = Trim(tableAllDevices(2, tableAllDevices.SelectedRows(0).Index).Value)
 
 
         ' These models have two partitions, so only the first two PART masks are written back
         ' later; all other models write four.
-        If model = "ВС-ПК2 GSM" Or model = "ВС-ПК2 GSM 2" Or model = "MIRAVIO – ДОМ  GSM – В2" Then nmb_Up_PurSectn = 2
+        If model = "ВС-ПК2 GSM" Or model = "ВС-ПК2 GSM 2" Or model = "MIRAVIO – ДОМ  GSM – В2" Then countDivisions = 2
         ' PART masks are recalculated only when type or partition changed; a name-only edit
         ' leaves them alone.
         If recTabZones(0) <> type_zone Or CInt(recTabZones(2)) <> newNumDivReset Then
             ' mask(i) is written back to the partition in tableDivisions row i, so this
             ' ordering must match the grid's row order.
-            sim = "Select Разделы.PART FROM Разделы WHERE Разделы.КодПрибора = " & newCode & " ORDER BY Разделы.ПорядковыйНомер;"
-            reader = dataIO_DB.MakeQuery(sim)
+            sql = "Select Разделы.PART FROM Разделы WHERE Разделы.КодПрибора = " & codeDev & " ORDER BY Разделы.ПорядковыйНомер;"
+            reader = dataIO_DB.MakeQuery(sql)
             Dim i_indx_mask As Integer = 0
             Do While reader.Read
                 mask(i_indx_mask) = reader.GetInt32(0)
@@ -152,53 +148,53 @@ Partial Public Class mainFormVS
                 ' And binds tighter than Or. The old partition loses this zone's bit when the
                 ' type changed, unless it is only "Охранная" to "Охранная - Точка доступа", or
                 ' when the partition changed.
-                If recTabZones(0) <> type_zone And Not (recTabZones(0) = "Охранная" And type_zone = "Охранная - Точка доступа") Or CInt(recTabZones(2)) <> newNumDivReset Then mask(CInt(recTabZones(2)) - 1) = (mask(CInt(recTabZones(2)) - 1) And maxLenStr - (1 << oldTypeZone))
+                If recTabZones(0) <> type_zone And Not (recTabZones(0) = "Охранная" And type_zone = "Охранная - Точка доступа") Or CInt(recTabZones(2)) <> newNumDivReset Then mask(CInt(recTabZones(2)) - 1) = (mask(CInt(recTabZones(2)) - 1) And maxLenStr - (1 << numRowZone))
             End If
             ' The bit is set in the new partition only when the partition actually changed.
-            If newNumDivReset > 0 And Not (CInt(recTabZones(2)) = newNumDivReset) Then mask((newNumDivReset - 1)) = (mask((newNumDivReset - 1)) Or (1 << oldTypeZone))
-            For ind As Integer = 0 To nmb_Up_PurSectn - 1
-                sim = "update Разделы Set Разделы.PART = " & CType(mask(ind), String) & "  where Разделы.Кодраздела = " & tableDivisions(0, ind).Value
-                reader = dataIO_DB.MakeQuery(sim)
+            If newNumDivReset > 0 And Not (CInt(recTabZones(2)) = newNumDivReset) Then mask((newNumDivReset - 1)) = (mask((newNumDivReset - 1)) Or (1 << numRowZone))
+            For ind As Integer = 0 To countDivisions - 1
+                sql = "update Разделы Set Разделы.PART = " & CType(mask(ind), String) & "  where Разделы.Кодраздела = " & tableDivisions(0, ind).Value
+                reader = dataIO_DB.MakeQuery(sql)
             Next
         End If
     End Sub
 
-    ' Зона нового типа (newNumZn - код зоны, oldTypeZone - номер её строки): тактики по умолчанию,
+    ' Зона нового типа (codeZone - код зоны, numRowZone - номер её строки): тактики по умолчанию,
     ' без SMS и реле; реле прибора без зон - типа по умолчанию
-    Private Sub ResetZoneOfNewType(ByVal newCode As Object, ByVal newNumZn As Integer, ByVal oldTypeZone As Integer)
-        Dim maskT(8) As Boolean
+    Private Sub ResetZoneOfNewType(ByVal codeDev As Object, ByVal codeZone As Integer, ByVal numRowZone As Integer)
+        Dim takts(8) As Boolean
         Dim query As String
         Dim reader As OleDbDataReader
         ' All nine tactic flags are cleared, so a zone whose type changed starts from default
         ' tactics.
         For ind_tkt As Integer = 0 To 8
-            maskT(ind_tkt) = False
+            takts(ind_tkt) = False
         Next
         'Record takts and numdivision in table Zones
-        dataIO_DB.SetDefTaktsZone(newNumZn, maskT)
-        saveSmsReleInZone(newNumZn, "", False, False, False)
-        Dim tabRelDev() As UInteger = dataIO_DB.GetRele(CType(newCode, String))
+        dataIO_DB.SetDefTaktsZone(codeZone, takts)
+        saveSmsReleInZone(codeZone, "", False, False, False)
+        Dim rele() As UInteger = dataIO_DB.GetRele(CType(codeDev, String))
         ' With both options checked, all three relay masks are emptied; otherwise only this
         ' zone's bit is removed from each.
         If (childSetting.cbResetZoneToRele.Checked AndAlso childExtraOnDevice.doubleRele.Checked) Then
-            tabRelDev(3) = 0 : tabRelDev(4) = 0 : tabRelDev(5) = 0
+            rele(3) = 0 : rele(4) = 0 : rele(5) = 0
         Else
-            tabRelDev(3) = tabRelDev(3) And maxLenStr - (1 << oldTypeZone)
-            tabRelDev(4) = tabRelDev(4) And maxLenStr - (1 << oldTypeZone)
-            tabRelDev(5) = tabRelDev(5) And maxLenStr - (1 << oldTypeZone)
+            rele(3) = rele(3) And maxLenStr - (1 << numRowZone)
+            rele(4) = rele(4) And maxLenStr - (1 << numRowZone)
+            rele(5) = rele(5) And maxLenStr - (1 << numRowZone)
         End If
         For indRel = 0 To 2
             ' A relay left with no zones reverts to its default type from releDefault, except
-            ' type 20, which is kept.
-            If tabRelDev(indRel + 3) = 0 And tabRelDev(indRel) <> 20 Then tabRelDev(indRel) = releDefault(indRel, 0)
+            ' a remote-controlled one (constTRele_DIST), which is kept.
+            If rele(indRel + 3) = 0 And rele(indRel) <> constTRele_DIST Then rele(indRel) = releDefault(indRel, 0)
         Next
         ' Every zone type change also clears the Double and AlternLogicRele flags of the
         ' device.
         query = " UPDATE Приборы SET Приборы.Double = false, Приборы.AlternLogicRele = false " & _
-                        " , Приборы.ТипРеле1 = " & tabRelDev(0) & ", Приборы.ТипРеле2 = " & tabRelDev(1) & _
-                        ", Приборы.ТипРеле3 = " & tabRelDev(2) & ", Приборы.Реле1 = " & CType(tabRelDev(3), String) & _
-                        ", Приборы.Реле2 = " & CType(tabRelDev(4), String) & ", Приборы.Реле3 = " & CType(tabRelDev(5), String) & _
-                        " WHERE Приборы.КодПРИБОРА=" & newCode
+                        " , Приборы.ТипРеле1 = " & rele(0) & ", Приборы.ТипРеле2 = " & rele(1) & _
+                        ", Приборы.ТипРеле3 = " & rele(2) & ", Приборы.Реле1 = " & CType(rele(3), String) & _
+                        ", Приборы.Реле2 = " & CType(rele(4), String) & ", Приборы.Реле3 = " & CType(rele(5), String) & _
+                        " WHERE Приборы.КодПРИБОРА=" & codeDev
         reader = dataIO_DB.MakeQuery(query)
     End Sub
     Private Sub tableAllDevices_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles tableAllDevices.RowValidating
@@ -237,18 +233,16 @@ Partial Public Class mainFormVS
         Return True
     End Function
     Private Sub btnOkDevice_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkDevice.MouseDown
-        Dim oldType As Integer = 0
-        Dim thin_cln As Object = False
-        Dim recModel_ As String = "", newModel As String
-        Dim strError As String = ""
-        Dim numTel As String = ""
+        Dim codeTypeDevice As Integer = 0
+        Dim addRows As Boolean = False
+        Dim newModel As String
         Dim newNumDevice As String
-        Dim splith(0) As String
+        Dim forbiddenChars(0) As String
         Dim subtypeDev As Integer = 0
         ВыборТактикиToolStripMenuItem.Enabled = True
-        splith(0) = "'"
+        forbiddenChars(0) = "'"
         'Проверка имени прибора  на наличие "'"
-        If Not CheckDateSimAndLen(tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value, "Номер прибора", splith, maxLenStr) Then Exit Sub
+        If Not CheckDateSimAndLen(tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value, "Номер прибора", forbiddenChars, maxLenStr) Then Exit Sub
         ' One or two spaces would trim to an empty string, which the digit loop below accepts, so
         ' they are rejected here.
         If tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value = " " Or tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value = "  " Then
@@ -266,29 +260,29 @@ Partial Public Class mainFormVS
             End If
         Next
         'Проверка примечания к прибору  на наличие "'"
-        If Not CheckDateSimAndLen(tableAllDevices(5, tableAllDevices.CurrentRow.Index).Value, "Примечание", splith, maxLenStr) Then Exit Sub
+        If Not CheckDateSimAndLen(tableAllDevices(5, tableAllDevices.CurrentRow.Index).Value, "Примечание", forbiddenChars, maxLenStr) Then Exit Sub
 
-        Dim CellValue As String
+        Dim phoneDevice As String
         'Проверка правильности номера телефона СМС
-        CellValue = tableAllDevices(4, tableAllDevices.CurrentRow.Index).Value
-        If CellValue Is Nothing Then CellValue = ""
-        Dim recNumTelSMS As String = dataIO_DB.GetOnlyDigitInStr(CellValue)
+        phoneDevice = tableAllDevices(4, tableAllDevices.CurrentRow.Index).Value
+        If phoneDevice Is Nothing Then phoneDevice = ""
+        Dim recNumTelSMS As String = dataIO_DB.GetOnlyDigitInStr(phoneDevice)
         ' "error" is the failure result of GetOnlyDigitInStr; no further checks or saves follow
         ' it.
         If recNumTelSMS = "error" Then Exit Sub
         ' The 15-digit limit is measured after separators are stripped.
-        If recNumTelSMS.Length > 15 Then
-            MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & CType(15, String) & " символов !", MsgBoxStyle.OkOnly, "")
+        If recNumTelSMS.Length > maxLengthTelefWDiv Then
+            MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & CType(maxLengthTelefWDiv, String) & " символов !", MsgBoxStyle.OkOnly, "")
             Exit Sub
         End If
         'Define New Type device
         newModel = tableAllDevices(2, tableAllDevices.CurrentRow.Index).Value
 
         If isPressNew Then
-            Dim inx_ As Integer = 0, SetNewTypeDev As Integer = CreateNewDeviceTelCalls()
+            CreateNewDeviceTelCalls()
             tableAllDevices.CurrentCell = tableAllDevices(3, tableAllDevices.RowCount - 1)
-            If tableTel_GrpEvents.RowCount < 1 Then thin_cln = True
-            checkAndUpdate(CType(thin_cln, Boolean))
+            If tableTel_GrpEvents.RowCount < 1 Then addRows = True
+            checkAndUpdate(addRows)
             isPressNew = False
             ReSizeTable(isResize)
             УправлениетепломToolStripMenuItem.BackColor = Color.LightGray
@@ -305,22 +299,22 @@ Partial Public Class mainFormVS
             Dim numNewType As Integer = AscW(newModel(5)) - 48
             IsChangeTypeDev(CUInt(numNewType), CUInt(numOldType))
 
-            Dim selectTypeDev As String = tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value
+            Dim nameDevice As String = tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value
             ' An empty device number is stored as "0" in both the grid and the save.
-            If selectTypeDev Is Nothing Then
-                selectTypeDev = "0"
+            If nameDevice Is Nothing Then
+                nameDevice = "0"
                 tableAllDevices(3, tableAllDevices.CurrentRow.Index).Value = "0"
             End If
-            Dim recNumTelCall As String = tableAllDevices(5, tableAllDevices.CurrentRow.Index).Value
+            Dim noteDevice As String = tableAllDevices(5, tableAllDevices.CurrentRow.Index).Value
 
             ' The device is written only if the model, number, SMS phone or column 5 text differs
             ' from the snapshot taken before editing.
-            If recTablDevices_(0) <> newModel Or recTablDevices_(1) <> selectTypeDev Or recTablDevices_(2) <> CellValue Or recTablDevices_(3) <> recNumTelCall Then
-                Dim cellOldIndex As Integer = tableAllDevices(0, tableAllDevices.CurrentRow.Index).Value
-                Dim NewName_ As Integer = tableAllDevices(1, tableAllDevices.CurrentRow.Index).Value
+            If recTablDevices_(0) <> newModel Or recTablDevices_(1) <> nameDevice Or recTablDevices_(2) <> phoneDevice Or recTablDevices_(3) <> noteDevice Then
+                Dim codeDev As Integer = tableAllDevices(0, tableAllDevices.CurrentRow.Index).Value
+                Dim numDevice As Integer = tableAllDevices(1, tableAllDevices.CurrentRow.Index).Value
                 'Find Modification device and Subtype 
-                oldType = dataIO_DB.ConvTypeDeviceTextToDig(newModel, subtypeDev)
-                dataIO_DB.UpdateDeviceToDB(CType(cellOldIndex, UInteger), CType(NewName_, UInteger), CType(oldType, String), selectTypeDev, CellValue, recNumTelSMS, recNumTelCall)
+                codeTypeDevice = dataIO_DB.ConvTypeDeviceTextToDig(newModel, subtypeDev)
+                dataIO_DB.UpdateDeviceToDB(CType(codeDev, UInteger), CType(numDevice, UInteger), CType(codeTypeDevice, String), nameDevice, phoneDevice, recNumTelSMS, noteDevice)
             End If
         End If  ' for if_Only_recNewModel_changed
         btnCancelDev.Enabled = False : btnOkDevice.Enabled = False
@@ -343,7 +337,7 @@ Partial Public Class mainFormVS
         ЗаписьКонфигурацииToolStripMenuItem.Enabled = True
         ' Called again only to get subtypeDev. Temperature control is offered only for subtypes 4
         ' to 6.
-        oldType = dataIO_DB.ConvTypeDeviceTextToDig(newModel, subtypeDev)
+        codeTypeDevice = dataIO_DB.ConvTypeDeviceTextToDig(newModel, subtypeDev)
         If subtypeDev > 3 And subtypeDev < 7 Then
             КонтрольТемпературыToolStripMenuItem1.Enabled = True
         Else
@@ -392,18 +386,18 @@ Partial Public Class mainFormVS
         Dim prlngTCall As Boolean = False, recAbonent As String = "", recZoneTCall As String = ""
         Dim recUpdatTComm As Boolean
         Dim newNumTelCall As String = ""
-        Dim splith(0) As String
-        splith(0) = "'"
-        Dim strError As String = "", strNum As String = ""
+        Dim forbiddenChars(0) As String
+        forbiddenChars(0) = "'"
+        Dim strNum As String = ""
         'Проверка правильности номера телефона СОУ
-        If Not CheckDateSimAndLen(tableTel_GrpEvents(13, tableTel_GrpEvents.CurrentRow.Index).Value, "Абонент", splith, maxLenStr) Then Exit Sub
+        If Not CheckDateSimAndLen(tableTel_GrpEvents(13, tableTel_GrpEvents.CurrentRow.Index).Value, "Абонент", forbiddenChars, maxLenStr) Then Exit Sub
         strNum = tableTel_GrpEvents(2, tableTel_GrpEvents.CurrentRow.Index).Value
         newNumTelCall = dataIO_DB.GetOnlyDigitInStr(strNum)
         If newNumTelCall = "error" Then Exit Sub
         'Проверка правильности номера телефона
         If Trim(strNum).Length > 0 Then
-            If newNumTelCall.Length > 15 Then
-                MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & CType(15, String) & " символов !", MsgBoxStyle.OkOnly, "")
+            If newNumTelCall.Length > maxLengthTelefWDiv Then
+                MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & CType(maxLengthTelefWDiv, String) & " символов !", MsgBoxStyle.OkOnly, "")
                 Exit Sub
             End If
         End If
@@ -424,10 +418,10 @@ Partial Public Class mainFormVS
         Next
 
         If Not recTablTelCalls.numTel = strNum Or Not recTablTelCalls.prolongTCall = prlngTCall Or recUpdatTComm Or Not recTablTelCalls.abonent = recAbonent Or Not recTablTelCalls.numZone = recZoneTCall Then
-            Dim numDev, rec4 As Integer
-            numDev = tableTel_GrpEvents(0, tableTel_GrpEvents.CurrentRow.Index).Value
-            rec4 = tableTel_GrpEvents(1, tableTel_GrpEvents.CurrentRow.Index).Value
-            dataIO_DB.UpdateTelCallsToDB(numDev, rec4, strNum, newNumTelCall, groupT, prlngTCall, recAbonent, recZoneTCall)
+            Dim idTel, orderTel As Integer
+            idTel = tableTel_GrpEvents(0, tableTel_GrpEvents.CurrentRow.Index).Value
+            orderTel = tableTel_GrpEvents(1, tableTel_GrpEvents.CurrentRow.Index).Value
+            dataIO_DB.UpdateTelCallsToDB(idTel, orderTel, strNum, newNumTelCall, groupT, prlngTCall, recAbonent, recZoneTCall)
         End If
         tableTel_GrpEvents.ReadOnly = True
         EnabledOtherTableBtn(1, True)
@@ -466,13 +460,13 @@ Partial Public Class mainFormVS
         isExitEditRowS = False
     End Sub
     Private Sub btnOkDivsn_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkDivsn.MouseDown
-        Dim splith(0) As String
-        splith(0) = "'"
+        Dim forbiddenChars(0) As String
+        forbiddenChars(0) = "'"
         Dim indDiv As Integer = tableDivisions.CurrentRow.Index
         Dim codeDiv As UInteger = CUInt(tableDivisions(0, indDiv).Value)
         Dim typeDiv As String = CStr(tableDivisions(2, indDiv).Value)
         Dim nameDiv As String = CStr(tableDivisions(3, indDiv).Value)
-        If Not CheckDateSimAndLen(nameDiv, "Наименование", splith, maxLenStr) Then Exit Sub
+        If Not CheckDateSimAndLen(nameDiv, "Наименование", forbiddenChars, maxLenStr) Then Exit Sub
         btnCancelDivsn.Enabled = False : btnOkDivsn.Enabled = False
         btnNewChgDivsn.Enabled = True : btnDelDivsn.Enabled = True
         ' Zones of the division's old type leave it when its type changes.
