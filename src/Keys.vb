@@ -35,7 +35,7 @@ Public Class Keys
     End Sub
 
     Public Sub Keys_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim i, j As Integer
+        Dim i As Integer
 
         PrjConstants.endBttnPrsExtForm = constEBttnPrsExtForm_Ch
         isPressReadKey = False
@@ -82,7 +82,7 @@ Public Class Keys
         Next
     End Sub
 
-    Sub asa()
+    Sub ShowKeysCtrl()
         Dim i As Integer
         If Not keysCtrl Is Nothing Then
             For i = 0 To UBound(keysCtrl, 2) Step 1
@@ -103,10 +103,10 @@ Public Class Keys
 
     Sub inputValueKey_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles inputValueKey.Click
         attribPressInputOrCodePortal = pressInput
-        Dim ssss As String = ""
+        Dim sql As String = ""
         isPressBtnInput = True
 
-        ssss = " SELECT Ключи.НомерКлючаВПриборе " & _
+        sql = " SELECT Ключи.НомерКлючаВПриборе " & _
                "FROM Ключи where Ключи.КодЗоны in (SELECT Зоны.КодЗоны FROM Зоны WHERE КодПрибора = " & codeDev.ToString() & ") " & _
                "ORDER BY Ключи.НомерКлючаВПриборе"
 
@@ -119,7 +119,7 @@ Public Class Keys
         cancelEditKey.Enabled = True
         keysZone.Rows.Add()
         keysZone.Item(1, keysZone.RowCount - 1).Value = maxOrdNumRowOnScreen + 1
-        maxNumInDev = dataIO_DB.MinNumForDevice(ssss).ToString
+        maxNumInDev = dataIO_DB.MinNumForDevice(sql).ToString
         keysZone.Item(2, keysZone.RowCount - 1).Value = maxNumInDev
         keysZone.Item(3, keysZone.RowCount - 1).Value = " "
         If typeKey_Control.Checked Then
@@ -144,7 +144,6 @@ Public Class Keys
     End Sub
 
     Public Sub typeKey_Control_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles typeKey_Control.Click
-        Dim ok As Boolean = True
         Dim i As Integer
         Dim okCell As Boolean = False
         maxOrdNumRowOnScreen = 0
@@ -174,7 +173,6 @@ Public Class Keys
 
     End Sub
     Public Sub typeKey_PointAccess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles typeKey_PointAccess.Click
-        Dim ok As Boolean = True
         Dim i As Integer
         Dim okCell As Boolean = False
         maxOrdNumRowOnScreen = 0
@@ -344,29 +342,27 @@ Public Class Keys
     End Function
 
     Private Sub okEditKey_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles okEditKey.MouseDown
-        Dim nameDeviceS As String
+        Dim ownerKeyS As String
         Dim codeKeyS As String
         Dim idKeyCodePortalS As String
-        Dim isExitB As Boolean
 
         Dim isCodeKeyIn_ As Boolean
-        Dim ssss As String = ""
+        Dim sql As String = ""
         Dim nTKeyS As Integer = 0
         Dim typeKeyS_ As Integer
         Dim codeZoneS As Integer
         Dim codeSectionS As Integer = 0
         Dim numInListS As Integer
-        Dim codeAffizedS As Integer = 0
+        Dim codeUserS As Integer = 0
         Dim nListCodS As Integer
         Dim nNumS As Integer
-        Dim ok As Boolean
-        Dim rr As OleDbDataReader
+        Dim reader As OleDbDataReader
 
         Dim isLetSymb_ As Boolean
         Dim isEngLowLetSymb_ As Boolean
         Dim isEngUpLetSymb_ As Boolean
-        Dim koundRecorS As Integer = 0
-        Dim kolVKey_ As Integer = 0
+        Dim countOwnKey As Integer = 0
+        Dim countSameKey As Integer = 0
         idKeyCodePortalS = "0"
 
         Dim comStr As String = ""
@@ -381,22 +377,22 @@ Public Class Keys
 
         comStr = "Select count(Ключи.КодКлюча) FROM Ключи WHERE (Ключи.ИД_КЛЮЧА='" & Replace(keysZone.Item(5, keysZone.CurrentRow.Index).Value & "", "'", "''")
         comStr = comStr & "') and Ключи.КодЗоны in (SELECT Зоны.КодЗоны FROM Зоны WHERE Зоны.КодПрибора=" & codeDev.ToString() & " )"
-        rr = dataIO_DB.MakeQuery(comStr)
+        reader = dataIO_DB.MakeQuery(comStr)
 
-        kolVKey_ = 0
-        If rr.Read Then
-            kolVKey_ = rr.GetInt32(0)
+        countSameKey = 0
+        If reader.Read Then
+            countSameKey = reader.GetInt32(0)
 
 
         End If
-        rr.Close()
+        reader.Close()
 
         If Not inputValueKey.Visible And recTablKeys(1) = keysZone.Item(5, keysZone.CurrentRow.Index).Value Then
-            koundRecorS = 1
+            countOwnKey = 1
         Else
-            koundRecorS = 0
+            countOwnKey = 0
         End If
-        If kolVKey_ > koundRecorS Then
+        If countSameKey > countOwnKey Then
             MsgBox("Внимание! Ключ уже используется в приборе! Пожалуйста, введите другой ключ или нажмите 'Отменить' .", MsgBoxStyle.Information, "Внимание! Ключ уже используется!")
             Exit Sub
         End If
@@ -483,20 +479,20 @@ Public Class Keys
         If keysZone.Item(4, nTS).Value = "Управления" Then typeKeyS_ = 0
         codeZoneS = PrjConstants.codeZonePublic
         codeSectionS = 0
-        codeAffizedS = 0
+        codeUserS = 0
 
-        nameDeviceS = keysZone.Item(3, nTS).Value
+        ownerKeyS = keysZone.Item(3, nTS).Value
         codeKeyS = keysZone.Item(5, nTS).Value
         nNumS = keysZone.Item(0, nTS).Value
 
         If isPressNewKey Then
             maxOrdNumRowOnScreen += 1
 
-            ssss = "INSERT INTO Ключи ( НомерКлючаВСистеме, НомерКлючаВПриборе, ТипКлюча,  ИД_КЛЮЧА, ИД_КЛЮЧА_ПОРТАЛ, ФИО, КодЗоны, КодРаздела, КодПользователя ) VALUES ( " _
-                   & maxOrdNumRowOnScreen.ToString() & ", " & maxNumInDev.ToString() & ", " & typeKeyS_.ToString() & ", '" & Replace(codeKeyS, "'", "''") & "', '" & idKeyCodePortalS & "', '" & Replace(nameDeviceS, "'", "''") & "', " _
-                   & codeZoneS.ToString() & ", " & codeSectionS.ToString() & ", " & codeAffizedS.ToString() & ");"
+            sql = "INSERT INTO Ключи ( НомерКлючаВСистеме, НомерКлючаВПриборе, ТипКлюча,  ИД_КЛЮЧА, ИД_КЛЮЧА_ПОРТАЛ, ФИО, КодЗоны, КодРаздела, КодПользователя ) VALUES ( " _
+                   & maxOrdNumRowOnScreen.ToString() & ", " & maxNumInDev.ToString() & ", " & typeKeyS_.ToString() & ", '" & Replace(codeKeyS, "'", "''") & "', '" & idKeyCodePortalS & "', '" & Replace(ownerKeyS, "'", "''") & "', " _
+                   & codeZoneS.ToString() & ", " & codeSectionS.ToString() & ", " & codeUserS.ToString() & ");"
 
-            dataIO_DB.ExecuteQuery(ssss)
+            dataIO_DB.ExecuteQuery(sql)
             ' код нового ключа - для его изменения и удаления в этом окне
             Dim newCode As OleDb.OleDbDataReader = dataIO_DB.MakeQuery("SELECT @@IDENTITY")
             If newCode.Read() Then keysZone.Item(0, nTS).Value = newCode.GetInt32(0)
@@ -506,19 +502,19 @@ Public Class Keys
             btnDelKey.Enabled = True
         Else
 
-            If recTablKeys(0) <> nameDeviceS Or recTablKeys(1) <> codeKeyS Then
+            If recTablKeys(0) <> ownerKeyS Or recTablKeys(1) <> codeKeyS Then
 
 
                 nListCodS = CInt(keysZone.Item(1, nTS).Value)
                 numInListS = CInt(keysZone.Item(2, nTS).Value)
 
-                ssss = "UPDATE Ключи SET Ключи.НомерКлючаВСистеме = " & nListCodS.ToString() & " , Ключи.НомерКлючаВПриборе =" & numInListS.ToString() _
+                sql = "UPDATE Ключи SET Ключи.НомерКлючаВСистеме = " & nListCodS.ToString() & " , Ключи.НомерКлючаВПриборе =" & numInListS.ToString() _
                     & " , Ключи.ТипКлюча = " & typeKeyS_.ToString() & ", Ключи.ИД_КЛЮЧА = '" & Replace(codeKeyS, "'", "''") & "', Ключи.ИД_КЛЮЧА_ПОРТАЛ= '" & idKeyCodePortalS _
-                    & "', Ключи.ФИО = '" & Replace(nameDeviceS, "'", "''") & "', Ключи.КодЗоны = " _
-                   & codeZoneS.ToString() & ", Ключи.КодРаздела = " & codeSectionS.ToString() & ", Ключи.КодПользователя = " & codeAffizedS.ToString() _
+                    & "', Ключи.ФИО = '" & Replace(ownerKeyS, "'", "''") & "', Ключи.КодЗоны = " _
+                   & codeZoneS.ToString() & ", Ключи.КодРаздела = " & codeSectionS.ToString() & ", Ключи.КодПользователя = " & codeUserS.ToString() _
                    & " WHERE Ключи.КодКлюча = " & nNumS.ToString()
 
-                dataIO_DB.ExecuteQuery(ssss)
+                dataIO_DB.ExecuteQuery(sql)
 
             End If
 
@@ -550,9 +546,9 @@ Public Class Keys
         attribPressInputOrCodePortal = pressCodePortal
         lbIdKeyCodePortal.Visible = True
         idKeyCodePortal.Visible = True
-        Dim ssss As String = ""
+        Dim sql As String = ""
         isPressBtnInput = False
-        ssss = " SELECT Ключи.НомерКлючаВПриборе " & _
+        sql = " SELECT Ключи.НомерКлючаВПриборе " & _
                "FROM Ключи where Ключи.КодЗоны in (SELECT Зоны.КодЗоны FROM Зоны WHERE КодПрибора = " & codeDev.ToString() & ") " & _
                "ORDER BY Ключи.НомерКлючаВПриборе"
 
@@ -564,7 +560,7 @@ Public Class Keys
         cancelEditKey.Enabled = True
         keysZone.Rows.Add()
         keysZone.Item(1, keysZone.RowCount - 1).Value = maxOrdNumRowOnScreen + 1
-        maxNumInDev = dataIO_DB.MinNumForDevice(ssss).ToString
+        maxNumInDev = dataIO_DB.MinNumForDevice(sql).ToString
         keysZone.Item(2, keysZone.RowCount - 1).Value = maxNumInDev
         keysZone.Item(3, keysZone.RowCount - 1).Value = " "
         If typeKey_Control.Checked Then

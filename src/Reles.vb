@@ -570,7 +570,7 @@ Public Class Reles
         Me.RefreshZoneOnReleToScreen(indRele)
         ' True when any zone box of the relay is checked. Only then are the boxes narrowed to the
         ' relay's type; otherwise all stay enabled.
-        isSetRele = SetReleOnDefault(indRele)
+        isSetRele = IsZoneOnRele(indRele)
         If isSetRele Then
           Me.SetEnabledZoneOnRele(indRele)
           Me.ShowEnabledZoneOnRele(indRele)
@@ -626,9 +626,9 @@ Public Class Reles
 
   End Sub 'Reles_Load
   ''' <summary>
-  ''' Changes nothing; it only reports whether the relay has at least one zone box checked.
+  ''' Whether the relay has at least one zone box checked.
   ''' </summary>
-  Private Function SetReleOnDefault(ByVal numRele As Integer) As Boolean
+  Private Function IsZoneOnRele(ByVal numRele As Integer) As Boolean
     Select Case numRele
       Case 0
         If Me.cbZone1OnRele1.Checked Or Me.cbZone2OnRele1.Checked Or Me.cbZone3OnRele1.Checked Or Me.cbZone4OnRele1.Checked Or Me.cbZone5OnRele1.Checked Or Me.cbZone6OnRele1.Checked Or Me.cbZone7OnRele1.Checked Or Me.cbZone8OnRele1.Checked Then Return True

@@ -17,13 +17,13 @@ Partial Public Class mainFormVS
         Dim sw As StreamWriter
         Dim i As Integer
         Dim j As Integer
-        Dim tStr As String
+        Dim pathDevice As String
         namePathToFileConfD = ""
         '---------присваиваем путь по умолчанию
         'если прибор подключен (на всякий случай проверка без доп. необходимости)
-        tStr = getPathToDeviceVSPKGSM()
-        If (tStr <> "") Then
-            SaveFileDialog1.InitialDirectory = tStr & "CFG" 'прибор подключен 
+        pathDevice = getPathToDeviceVSPKGSM()
+        If (pathDevice <> "") Then
+            SaveFileDialog1.InitialDirectory = pathDevice & "CFG" 'прибор подключен 
         Else
             'прибор не обнаружен
             'инструкция по сохранению файла на диск
@@ -55,7 +55,7 @@ Partial Public Class mainFormVS
             End If
             If File.Exists(namePathToFileConfD) = False Then
                 File.Create(namePathToFileConfD).Dispose()
-            ElseIf tStr <> "" Then 'сохраняем текущее название на диске и перезаписываем файл
+            ElseIf pathDevice <> "" Then 'сохраняем текущее название на диске и перезаписываем файл
                 File.Create(namePathToFileConfD).Dispose()
             End If
         Else
@@ -71,7 +71,7 @@ Partial Public Class mainFormVS
             ' For types 4 to 6 with a panel found, the file goes straight to CFG\LOAD.TXT without
             ' asking. The dialog is shown only when no panel was found.
             SaveFileDialog1.FileName = SaveFileDialog1.InitialDirectory & SaveFileDialog1.FileName
-            If (tStr = "") Then
+            If (pathDevice = "") Then
                 If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then
                     Return 111
                 End If
@@ -128,13 +128,8 @@ Partial Public Class mainFormVS
         '---------запись секции ПК
         'проверка на новый прибор (код подтипа > 100)
         If (configDataDevice.sectionPK.headPK.SUBTYPE > 100) Then
-            Dim tOn(3) As Boolean
-            tOn(0) = False
-            tOn(1) = False
-            tOn(2) = False
-            tOn(3) = False
-            ' The returned array replaces the defaults above and must hold at least four flags,
-            ' one per thermo zone.
+            Dim tOn() As Boolean
+            ' The returned array must hold at least four flags, one per thermo zone.
             tOn = ReadEnabledThermoSensor(codeDevice) 'считываем включенные зоны
             '-----Пишем секцию термодатчиков Un----
             ' Первая зона термодатчика  
@@ -236,16 +231,16 @@ Partial Public Class mainFormVS
             ' With the normal relay logic and relay 2 set to function 11, relay 2 is written as 0
             ' and relay 3's function 11 is written as 10; any other function of relay 3 is written as
             ' stored. Relay 1 is always written as stored.
-            If (isAltLogicRele = False) And (configDataDevice.sectionPK.RELAY(1, 0) = 11) Then 'гаснет при условии отсутствии перемычки
+            If (isAltLogicRele = False) And (configDataDevice.sectionPK.RELAY(1, 0) = constTRele_AltLogic) Then 'гаснет при условии отсутствии перемычки
                 Select Case i
                     Case 1
                         ' This branch is only reached when relay 2 has function 11, so relay 2
                         ' always becomes 0 here.
-                        If (configDataDevice.sectionPK.RELAY(i, 0) = 11) Then
+                        If (configDataDevice.sectionPK.RELAY(i, 0) = constTRele_AltLogic) Then
                             sw.Write("0,")
                         End If
                     Case 2
-                        If (configDataDevice.sectionPK.RELAY(i, 0) = 11) Then
+                        If (configDataDevice.sectionPK.RELAY(i, 0) = constTRele_AltLogic) Then
                             sw.Write("10,") 'меняем местами 10-ПРОГРЕВ и 11-ОХРАНА(ср.описание прибора)
                         Else
                             sw.Write(configDataDevice.sectionPK.RELAY(i, 0) & ",")
@@ -402,7 +397,7 @@ Partial Public Class mainFormVS
 #End Region
 
     ' Проверка на размер Базы данных
-    Private Function checkLimSizeDB() As Boolean
+    Private Sub checkLimSizeDB()
 
         Dim curSizeDB As Integer = 0 'текущий размер Бд
         'проверка на размер
@@ -417,7 +412,7 @@ Partial Public Class mainFormVS
             compressionDB() ' сжатие базы данных 
         End If
         Cursor = Cursors.Default 'курсор обычный
-    End Function
+    End Sub
 
     ' событие по выходу из программы
     Private Sub ВыходToolStripMenuItem_Click(ByVal sender As System.Object,
@@ -578,20 +573,20 @@ Partial Public Class mainFormVS
 
     ' ------------Проверка наличия типа и выбор доступности такик
     Private Sub ВыборТактикиToolStripMenuItem_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ВыборТактикиToolStripMenuItem.MouseDown
-        Dim mTypeDevice As Integer 'тип прибора
+        Dim codeTypeDevice As Integer 'тип прибора
         Dim sizeDevice As Integer = 0
         Dim answer As Integer
-        Dim tStr As String
+        Dim typeDeviceText As String
         ' With no current row nothing changes, and the menu items keep their previous Enabled
         ' state.
         If (tableAllDevices.CurrentRow Is Nothing) Then
         Else
-            tStr = tableAllDevices.Item(2, tableAllDevices.CurrentRow.Index).Value
-            If (tStr Is Nothing) Then
-                tStr = ""
+            typeDeviceText = tableAllDevices.Item(2, tableAllDevices.CurrentRow.Index).Value
+            If (typeDeviceText Is Nothing) Then
+                typeDeviceText = ""
                 ' If the user chooses to stay, no item is enabled or disabled and the previous
                 ' state remains.
-                mTypeDevice = 7
+                codeTypeDevice = 7
                 answer = MsgBox(" Внимание! Тип прибора не удалось определить. Выйти из программы?",
                                 MsgBoxStyle.YesNo)
                 If answer = MsgBoxResult.Yes Then
@@ -602,7 +597,7 @@ Partial Public Class mainFormVS
             Else
                 ' All modes are enabled first and then removed per panel type. An old code and its
                 ' code plus 100 get the same set, for example 4 and 104.
-                mTypeDevice = dataIO_DB.ConvTypeDeviceTextToDig(tStr, sizeDevice)
+                codeTypeDevice = dataIO_DB.ConvTypeDeviceTextToDig(typeDeviceText, sizeDevice)
                 'из таблицы устанавливаем доступность и выводим все доступные тактики
                 НадежнаяОхранаToolStripMenuItem.Enabled = True
                 ОхранаОтПожараToolStripMenuItem.Enabled = True
@@ -612,7 +607,7 @@ Partial Public Class mainFormVS
                 УправлениетепломToolStripMenuItem.Enabled = True
                 ДачаToolStripMenuItem.Enabled = True
 
-                Select Case mTypeDevice
+                Select Case codeTypeDevice
                     Case 8, 108
                         МинимальнаяВСПК2ToolStripMenuItem.Enabled = False
                         ДачаToolStripMenuItem.Enabled = False

@@ -153,7 +153,7 @@ Partial Public Class mainFormVS
     Private numEditRowDivins As Integer = 0
     Private TextBox2 As String
     Public pathDBJou As String
-    Private limSizeDB As Object = 1000000
+    Private limSizeDB As Integer = 1000000
     ''' <summary>
     ''' seekingLabel2 is declared below this line, but a Const is fixed at compile time, so
     ''' declaration order does not matter. The label starts as the second of the two constants.
