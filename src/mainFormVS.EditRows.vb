@@ -52,7 +52,7 @@ Partial Public Class mainFormVS
         btnDelDevice.Enabled = False
         'Строка для проверке нажатия New
         isPressNew = False
-        EnabledOtherTableBtn(0, False)
+        EnabledOtherTableBtn(tablDevice, False)
         Call SaveParamsDevice() 'Сохраняем значения текущих ячеек в строки таблиц
 
         tableAllDevices.ReadOnly = False
@@ -143,7 +143,7 @@ Partial Public Class mainFormVS
         btnOkDivsn.Enabled = True
         btnNewChgDivsn.Enabled = False
         btnDelDivsn.Enabled = False
-        EnabledOtherTableBtn(2, False)
+        EnabledOtherTableBtn(tablDivision, False)
 
         ' Snapshot of columns 1 to 4 into recTablDivis(0) to (3). This assumes a current row
         ' exists.
@@ -232,7 +232,7 @@ Partial Public Class mainFormVS
         btnNewChgZone.Enabled = False
         btnExtraZone.Enabled = False
         btnKeysZone.Enabled = False
-        EnabledOtherTableBtn(3, False)
+        EnabledOtherTableBtn(tablZones, False)
 
         ' Snapshot of columns 2, 3, 5 and 7 of the edited zone row, stored in recTabZones(0) to
         ' (3).
@@ -325,7 +325,7 @@ Partial Public Class mainFormVS
         btnChgDevice.Enabled = False
         newDevice.Enabled = False
         btnDelDevice.Enabled = False
-        EnabledOtherTableBtn(0, False)
+        EnabledOtherTableBtn(tablDevice, False)
         'Строка для проверке нажатия New
         isPressNew = True
 
@@ -500,7 +500,7 @@ Partial Public Class mainFormVS
             If tableAllDevices.RowCount - 1 < nTDevSelect Then nTDevSelect = tableAllDevices.RowCount - 1
             If nTDevSelect < 0 Then
                 BlockButtonForNoDevices()
-                EnabledOtherTableBtn(0, False)
+                EnabledOtherTableBtn(tablDevice, False)
                 ЗаписьКонфигурацииToolStripMenuItem.Enabled = False
 
             End If
@@ -734,7 +734,7 @@ Partial Public Class mainFormVS
     ''' Ok or Cancel.
     ''' </summary>
     Private Sub moveRecTelCall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveRecTelCall.Click
-        EnabledOtherTableBtn(4, False)
+        EnabledOtherTableBtn(moveRecTelCall_, False)
         isExitEditRowT = False
         moveRecTelCall.Enabled = False
         cancelMoveRecTelCall.Enabled = True
@@ -759,7 +759,7 @@ Partial Public Class mainFormVS
         Dim codeDev As Integer = CType(tableAllDevices.Item(0, tableAllDevices.CurrentRow.Index).Value, Integer)
 
         Call selectTelCalls(CStr(codeDev))
-        EnabledOtherTableBtn(1, True)
+        EnabledOtherTableBtn(tablTelCalls, True)
     End Sub
 
     Private Sub okMoveRecTelCall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles okMoveRecTelCall.Click
@@ -785,7 +785,7 @@ Partial Public Class mainFormVS
             dataIO_DB.UpdOrderInTelCalls(oldNumber, newNumber)
         Next
 
-        EnabledOtherTableBtn(1, True)
+        EnabledOtherTableBtn(tablTelCalls, True)
 
     End Sub
 

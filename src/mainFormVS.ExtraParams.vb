@@ -320,32 +320,32 @@ Partial Public Class mainFormVS
         ' valueEnabled, and values outside 0 to 4 change nothing.
         Select Case numberTable
 
-            Case 0
+            Case tablDevice
                 SplitVtlDevice.Panel2.Enabled = valueEnabled
                 SplitVtlDivisionZones.Panel1.Enabled = valueEnabled
                 SplitVtlDivisionZones.Panel2.Enabled = valueEnabled
 
-            Case 1
+            Case tablTelCalls
                 SplitVtlDevice.Panel1.Enabled = valueEnabled
                 SplitVtlDivisionZones.Panel1.Enabled = valueEnabled
                 SplitVtlDivisionZones.Panel2.Enabled = valueEnabled
 
-            Case 2
+            Case tablDivision
                 SplitVtlDevice.Panel1.Enabled = valueEnabled
                 SplitVtlDevice.Panel2.Enabled = valueEnabled
                 SplitVtlDivisionZones.Panel2.Enabled = valueEnabled
 
-            Case 3
+            Case tablZones
                 SplitVtlDevice.Panel1.Enabled = valueEnabled
                 SplitVtlDevice.Panel2.Enabled = valueEnabled
                 SplitVtlDivisionZones.Panel1.Enabled = valueEnabled
 
-            Case 4
+            Case moveRecTelCall_
                 SplitVtlDevice.Panel1.Enabled = valueEnabled
                 SplitVtlDivisionZones.Panel1.Enabled = valueEnabled
                 SplitVtlDivisionZones.Panel2.Enabled = valueEnabled
 
-                ' Only case 4 also switches the telephone event table itself.
+                ' Only moveRecTelCall_ also switches the telephone event table itself.
                 tableTel_GrpEvents.Enabled = valueEnabled
         End Select
     End Sub

@@ -486,7 +486,7 @@ Partial Public Class mainFormVS
             ' With no devices, the editing buttons and the configuration and temperature menus are
             ' disabled.
             BlockButtonForNoDevices()
-            EnabledOtherTableBtn(0, False)
+            EnabledOtherTableBtn(tablDevice, False)
             ЗаписьКонфигурацииToolStripMenuItem.Enabled = False
             КонтрольТемпературыToolStripMenuItem1.Enabled = False
         End If

@@ -103,7 +103,7 @@ Partial Public Class mainFormVS
                 If tableZones.Columns(4).Visible Then OutAddValuesInFieldParamtrs(indSel, tableZones.Rows(indSel).Cells(2).Value, tableZones.Rows(indSel).Cells(0).Value)
             End If
             tableZones.ReadOnly = True
-            EnabledOtherTableBtn(3, True)
+            EnabledOtherTableBtn(tablZones, True)
             ' Zone types are recalculated only for types whose text starts with "Охранная".
             If Mid(Trim(type_zone), 1, 8) = "Охранная" Then CalcTypeZone()
             updAftrChngDivOrZone(False, tableAllDevices.SelectedRows(0).Cells(0).Value, tableDivisions.CurrentRow.Index, indSel)
@@ -329,7 +329,7 @@ Partial Public Class mainFormVS
 
         isPressNew = False
         tableAllDevices.ReadOnly = True
-        EnabledOtherTableBtn(0, True)
+        EnabledOtherTableBtn(tablDevice, True)
         Dim indD As Integer
         indD = tableAllDevices.CurrentRow.Index
         isExitEditRowD = False
@@ -361,7 +361,7 @@ Partial Public Class mainFormVS
         isExitEditRowD = False
         If tableAllDevices.RowCount > 0 Then
             tableAllDevices.CurrentCell = tableAllDevices(tableAllDevices.CurrentCell.ColumnIndex, nTDevSelect)
-            btnChgDevice.Enabled = True : btnDelDevice.Enabled = True : EnabledOtherTableBtn(0, True)
+            btnChgDevice.Enabled = True : btnDelDevice.Enabled = True : EnabledOtherTableBtn(tablDevice, True)
         End If
         isPressNew = False : tableAllDevices.ReadOnly = True
     End Sub
@@ -377,7 +377,7 @@ Partial Public Class mainFormVS
         tableTel_GrpEvents(13, tableTel_GrpEvents.CurrentRow.Index).Value = recTablTelCalls.abonent
         tableTel_GrpEvents(12, tableTel_GrpEvents.CurrentRow.Index).Value = recTablTelCalls.numZone
         tableTel_GrpEvents.ReadOnly = True
-        EnabledOtherTableBtn(1, True)
+        EnabledOtherTableBtn(tablTelCalls, True)
         changeStyleDGCombColmn(DataGridViewComboBoxDisplayStyle.Nothing, FlatStyle.Standard)
         isExitEditRowT = False
     End Sub
@@ -424,7 +424,7 @@ Partial Public Class mainFormVS
             dataIO_DB.UpdateTelCallsToDB(idTel, orderTel, strNum, newNumTelCall, groupT, prlngTCall, recAbonent, recZoneTCall)
         End If
         tableTel_GrpEvents.ReadOnly = True
-        EnabledOtherTableBtn(1, True)
+        EnabledOtherTableBtn(tablTelCalls, True)
         changeStyleDGCombColmn(DataGridViewComboBoxDisplayStyle.Nothing, FlatStyle.Standard)
         isExitEditRowT = False
     End Sub
@@ -456,7 +456,7 @@ Partial Public Class mainFormVS
         tableDivisions(3, tableDivisions.CurrentRow.Index).Value = recTablDivis(2)
         tableDivisions(4, tableDivisions.CurrentRow.Index).Value = recTablDivis(3)
         tableDivisions.ReadOnly = True
-        EnabledOtherTableBtn(2, True)
+        EnabledOtherTableBtn(tablDivision, True)
         isExitEditRowS = False
     End Sub
     Private Sub btnOkDivsn_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOkDivsn.MouseDown
@@ -473,7 +473,7 @@ Partial Public Class mainFormVS
         If typeDiv <> recTablDivis(1) Then dataIO_DB.DelRelationDivAndZones(codeDiv)
         dataIO_DB.UpdateDivisToDB(codeDiv, CUInt(Array.IndexOf(typesDivision, typeDiv)), nameDiv)
         tableDivisions.ReadOnly = True
-        EnabledOtherTableBtn(2, True)
+        EnabledOtherTableBtn(tablDivision, True)
         isExitEditRowS = False
         updAftrChngDivOrZone(False, tableAllDevices.SelectedRows(0).Cells(0).Value, indDiv, tableZones.CurrentRow.Index)
     End Sub

@@ -21,7 +21,7 @@ Partial Public Class mainFormVS
         btnOkTelDev.Enabled = True
         btnChgTelDev.Enabled = False
         btnDelTelDev.Enabled = False
-        EnabledOtherTableBtn(1, False) ' отключаем возможность изменять другие таблицы - не <телеф. вызовы>
+        EnabledOtherTableBtn(tablTelCalls, False) ' отключаем возможность изменять другие таблицы - не <телеф. вызовы>
         ' каждого прибора
         Me.tableTel_GrpEvents.CurrentCell = Me.tableTel_GrpEvents(Me.tableTel_GrpEvents.CurrentCell.ColumnIndex, Me.tableTel_GrpEvents.CurrentRow.Index)
         currColumn = Me.tableTel_GrpEvents.CurrentCell.ColumnIndex
@@ -482,7 +482,7 @@ Partial Public Class mainFormVS
             Me.tableZones.ReadOnly = True
 
 
-            Call EnabledOtherTableBtn(3, True)
+            Call EnabledOtherTableBtn(tablZones, True)
             isExitEditRowZ = False  ' выходим из режима редактирования ячейки в таблице Зоны - происходит отмена редак записи
 
             Call CalcTypeZone()
