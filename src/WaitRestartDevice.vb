@@ -23,7 +23,7 @@ Public Class WaitRestartDevice
             resWork = 222
             calcTick += 1
             ' With the 1000 ms interval, 30 ticks give about a 30-second timeout.
-            If (calcTick = 30) Then
+            If (calcTick = maxTick) Then
                 Me.Close()
             End If
         End If

@@ -5,7 +5,6 @@ Public Class jrnEvents
     Private Sub jrnEvents_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' i stays 0, so the caret ends at the start of the log.
         Dim i As Integer = 0          'Для счёта переносов строки между частным
-        Dim j As Integer = 0           'Для счёта позиции считывания с файла
         'Подхватываем путь до устройства
         pathToFile = mainFormVS.getPathToDeviceVSPKGSM
         'Проверяем наличие файла, и если его не было, то создаём его
@@ -29,13 +28,13 @@ Public Class jrnEvents
             objfrmWaitRestartDevice.ShowDialog()
         End If
 
-        ShowDateOnScreen()
+        ShowDataOnScreen()
 
         'ветка успешного сноса данных на экран
         Me.RichTextBox1.SelectionStart = i
     End Sub
 
-    Private Sub ShowDateOnScreen()
+    Private Sub ShowDataOnScreen()
         'Задаем имя файла
         OpenFileDialog1.FileName = "LOG.TXT"
         'Задаем расширение файла по умолчанию
@@ -86,7 +85,7 @@ Public Class jrnEvents
         ObjFrmWaitRestartDevice.Dispose()
 
         'после успешного прочтения - перевыводим данные на экран
-        ShowDateOnScreen()
+        ShowDataOnScreen()
 
     End Sub
 
