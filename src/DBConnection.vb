@@ -53,7 +53,6 @@ Public Class DBConnection
     '* внутри транзакции, это подходит
     '* для SQL-операций типа INSERT, DELETE, обновление Записи.
     Public Function MakeNonReaderQuery_ChkErr(ByVal query As String) As Integer
-        Dim err As Integer = 0
         Try
             Dim cmd As OleDbCommand
             ' The connection must already be open, because BeginTransaction fails on a closed one.
@@ -64,7 +63,7 @@ Public Class DBConnection
             cmd.ExecuteNonQuery()
             cmd.Transaction.Commit()
             ' Always 0. On failure the program ends instead of returning.
-            Return err
+            Return 0
         Catch ex As Exception
             MsgBox(ex.ToString)
             MsgBox(" Возможная причина сбоя - в БД отсутствуют запрашиваемые данные! Нажмите кнопку 'OK' для выхода из программы.", MsgBoxStyle.Exclamation)

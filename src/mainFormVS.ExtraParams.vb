@@ -215,7 +215,7 @@ Partial Public Class mainFormVS
 
             ' Point access controls depend on the type text of zone row 0, judged by its first
             ' three characters. This needs at least one zone row.
-            If CStr(Mid(tableZones.Item(2, 0).Value, 1, 3)) <> "Охр" Then
+            If Mid(tableZones.Item(2, 0).Value, 1, 3) <> "Охр" Then
                 childExtraOnDevice.timeFreeAccess.Enabled = False
                 childExtraOnDevice.timeFreeAccess.Text = 0
                 childExtraOnDevice.modePointAccess.Enabled = False
@@ -227,7 +227,7 @@ Partial Public Class mainFormVS
 
         ' This runs even when no stored parameters were found, so the lock state always follows
         ' the current device row.
-        If CStr(Mid(tableZones.Item(2, 0).Value, 1, 3)) = "Охр" Then IfPK8_LockPointAccess()
+        If Mid(tableZones.Item(2, 0).Value, 1, 3) = "Охр" Then IfPK8_LockPointAccess()
 
         'PK8Light и ПКШС не имеют парам. по точкам доступа
         If tableAllDevices.Item(2, tableAllDevices.CurrentRow.Index).Value = PrjConstants.typesDevice(0) _
@@ -379,7 +379,7 @@ Partial Public Class mainFormVS
         Dim isNotPointAccess As Boolean = False
 
         'Если зона - точка доступа - тогда гасим (делаем неактивными) элементы
-        If CStr(typeZone) <> "Охранная - Точка доступа" Then isNotPointAccess = True
+        If typeZone <> "Охранная - Точка доступа" Then isNotPointAccess = True
 
         forma.alarmButton.Enabled = isNotPointAccess
         forma.controlTailOff.Enabled = isNotPointAccess

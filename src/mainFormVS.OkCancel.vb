@@ -272,7 +272,7 @@ Partial Public Class mainFormVS
         If recNumTelSMS = "error" Then Exit Sub
         ' The 15-digit limit is measured after separators are stripped.
         If recNumTelSMS.Length > maxLengthTelefWDiv Then
-            MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & CType(maxLengthTelefWDiv, String) & " символов !", MsgBoxStyle.OkOnly, "")
+            MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & maxLengthTelefWDiv & " символов !", MsgBoxStyle.OkOnly, "")
             Exit Sub
         End If
         'Define New Type device
@@ -397,7 +397,7 @@ Partial Public Class mainFormVS
         'Проверка правильности номера телефона
         If Trim(strNum).Length > 0 Then
             If newNumTelCall.Length > maxLengthTelefWDiv Then
-                MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & CType(maxLengthTelefWDiv, String) & " символов !", MsgBoxStyle.OkOnly, "")
+                MsgBox("Внимание! Длинна номера телефона (без разделителей) не может превышать " & maxLengthTelefWDiv & " символов !", MsgBoxStyle.OkOnly, "")
                 Exit Sub
             End If
         End If

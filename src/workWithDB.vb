@@ -387,7 +387,7 @@ Public Class workWithDB
 
     ''' <summary>The place of the text in typesZone, 999 when it has none.</summary>
     Public Function ConvTypeZoneTextToDig(ByVal text As String) As UInteger
-        Dim i As Integer = Array.IndexOf(typesZone, Trim(CStr(text)))
+        Dim i As Integer = Array.IndexOf(typesZone, Trim(text))
         Return If(i < 0, 999UI, CUInt(i))
     End Function
 
