@@ -1,24 +1,6 @@
 Partial Public Class mainFormVS
     Inherits System.Windows.Forms.Form
 
-#Region "Объявление рабочих строк таблиц Приборы, Разделы, Зоны"
-
-#End Region
-
-#Region "Работа с таблицей Приборы"
-
-#End Region
-
-#Region "Работа с таблицей Зоны"
-
-#End Region
-
-    'Работа с базой данных
-
-#Region "Обновление Выделенных записей Приборов"
-
-#End Region
-
 #Region "Сохраняем значения текущих выделенных ячеек в строках таблиц Приборы, Телефонные номера дозвона, Разделы, Зоны"
 
     ''' <summary>

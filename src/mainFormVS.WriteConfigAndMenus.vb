@@ -640,8 +640,4 @@ Partial Public Class mainFormVS
         End If
     End Sub
 
-#Region " Объявления "
-
-#End Region
-
 End Class
